@@ -1,0 +1,84 @@
+Imports ProgBar
+
+Partial Class frmMonitorPollData
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _prgTank_0 As ProgBarPlus
+    Public WithEvents _prgVer_0 As ProgBarPlus
+    Public WithEvents _prgPumpDisp_0 As ProgBarPlus
+    Public WithEvents _prgFlow_0 As ProgBarPlus
+    Public WithEvents _cmdClose_1 As System.Windows.Forms.Button
+    Public WithEvents _lbAlarms_0 As System.Windows.Forms.ListBox
+    Public WithEvents _lblFVDiffMid2_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankPressMid2_0 As System.Windows.Forms.Label
+    Public WithEvents lblLocationH As System.Windows.Forms.Label
+    Public WithEvents lblModelH As System.Windows.Forms.Label
+    Public WithEvents lblSNH As System.Windows.Forms.Label
+    Public WithEvents lblSysStatusH As System.Windows.Forms.Label
+    Public WithEvents lblSysConfigH As System.Windows.Forms.Label
+    Public WithEvents lblNextStrokeH As System.Windows.Forms.Label
+    Public WithEvents lblStrokeIntervalH As System.Windows.Forms.Label
+    Public WithEvents _lblTotStrokesH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTotOdorantH_0 As System.Windows.Forms.Label
+    Public WithEvents lblTimeH As System.Windows.Forms.Label
+    Public WithEvents lblDateH As System.Windows.Forms.Label
+    Public WithEvents lblMMPresentH As System.Windows.Forms.Label
+    Public WithEvents lblLocation As System.Windows.Forms.Label
+    Public WithEvents lblModel As System.Windows.Forms.Label
+    Public WithEvents lblSN As System.Windows.Forms.Label
+    Public WithEvents lblSysStatus As System.Windows.Forms.Label
+    Public WithEvents lblSysConfig As System.Windows.Forms.Label
+    Public WithEvents lblNextStroke As System.Windows.Forms.Label
+    Public WithEvents lblStrokeInterval As System.Windows.Forms.Label
+    Public WithEvents _lblTotStrokes_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTotOdorant_0 As System.Windows.Forms.Label
+    Public WithEvents lblTime As System.Windows.Forms.Label
+    Public WithEvents lblDate As System.Windows.Forms.Label
+    Public WithEvents lblMMPresent As System.Windows.Forms.Label
+    Public WithEvents _lblBattMax_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBattNom_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBattMid_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBattMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBattVH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFVDiffMax_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFVDiffMid_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFVDiffMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFVDiffH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankPressMax_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankPressMid_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankPressMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblExpTankH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankMax_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankMid_0 As System.Windows.Forms.Label
+    Public WithEvents _lblTankMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBulkLevelH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblVerMax_0 As System.Windows.Forms.Label
+    Public WithEvents _lblVerTop_0 As System.Windows.Forms.Label
+    Public WithEvents _lblVerMid_0 As System.Windows.Forms.Label
+    Public WithEvents _lblVerMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblVerLevelH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDispHigh_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDispNom_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDispLow_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDispLow2_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDispMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDispH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFlowMax_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFlowTop_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFlowMid_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFlowMin_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFlowH_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBattV_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFVDiff_0 As System.Windows.Forms.Label
+    Public WithEvents _lblExpTank_0 As System.Windows.Forms.Label
+    Public WithEvents _lblBulkLevel_0 As System.Windows.Forms.Label
+    Public WithEvents _lblVerLevel_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPumpDisp_0 As System.Windows.Forms.Label
+    Public WithEvents _lblFlow_0 As System.Windows.Forms.Label
+    Public WithEvents _Label20_0 As System.Windows.Forms.Label
+    Public WithEvents _fraPollData_2 As System.Windows.Forms.GroupBox
+    Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+    Public WithEvents Frame5 As System.Windows.Forms.Panel
+    Public WithEvents ckBatteryEnN As System.Windows.Forms.CheckBox
+
+End Class

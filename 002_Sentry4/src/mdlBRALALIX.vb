@@ -1,0 +1,82 @@
+Module mdlBRALALIX
+
+    '   For use in converting LOGFONT structures to twips, pixels, and points, 
+    '   x- and y-coordinates have to be converted separately.
+
+    Private Const DpiX = 96
+    ''' <summary>
+    ''' Conversions assume 96 dpi whatever the display's actual setting; 1440 twips make one inch.
+    ''' </summary>
+    Private Const DpiY = 96
+
+    Public Function FontChangeSize(mFont As System.Drawing.Font, mSize As Integer) As System.Drawing.Font
+
+        ' Size is in points, the Font default unit; the caller owns and disposes the new Font.
+        FontChangeSize = New Font(mFont.FontFamily, mSize, mFont.Style)
+
+    End Function
+
+    '============================================================================================================
+    Public Function bralalixLeft(str As String, Length As Integer) As String
+
+        ' Length must lie between 0 and str.Length, otherwise Substring throws.
+        bralalixLeft = str.Substring(0, Length)
+    End Function
+
+    '============================================================================================================
+    Public Function bralalixRight(str As String, Length As Integer) As String
+
+        ' Length must lie between 0 and str.Length, otherwise Substring throws.
+        bralalixRight = str.Substring(str.Length - Length)
+    End Function
+
+    '============================================================================================================
+    Public Function bralalixFormat(source As Object, Optional formatStr As String = "") As String
+
+        '''''' Fix for IsDate() issue 
+        If MM_N400.DateFix.IsDate_US(source) Then
+            Dim dateObj As Date = MM_N400.DateFix.CDate_US(source)
+            bralalixFormat = Format(dateObj, formatStr).ToString
+        ElseIf IsNumeric(source) Then
+            ' Goes through Decimal, so numbers outside its range throw OverflowException.
+            bralalixFormat = CDbl(CDec(source)).ToString(formatStr)
+        Else
+            bralalixFormat = CStr(Format(source, formatStr)).Trim
+        End If
+    End Function
+
+    '============================================================================================================
+    Public Function TwipsToPixelsX(intPixels As Integer) As Integer
+        Dim ReturnVal As Integer = 0
+
+        ' Result is rounded to Integer, e.g. 20 twips * 96 / 1440 = 1.33, giving 1 pixel.
+        ReturnVal = intPixels * DpiX / 1440
+        Return ReturnVal
+    End Function
+
+    '============================================================================================================
+    Public Function PixelsToTwipsX(pixles As Integer) As Integer
+        Dim ReturnVal As Integer = 0
+
+        ' Example: 1 pixel * 1440 / 96 = 15 twips.
+        ReturnVal = pixles * 1440 / DpiX
+        Return ReturnVal
+    End Function
+
+    '============================================================================================================
+    Public Function TwipsToPixelsY(intPixels As Integer) As Integer
+        Dim ReturnVal As Integer = 0
+
+        ReturnVal = intPixels * DpiY / 1440
+        Return ReturnVal
+    End Function
+
+    '============================================================================================================
+    Public Function PixelsToTwipsY(pixles As Integer) As Integer
+        Dim ReturnVal As Integer = 0
+
+        ReturnVal = pixles * 1440 / DpiY
+        Return ReturnVal
+    End Function
+
+End Module
