@@ -426,8 +426,8 @@ Module mdlCallMonitor
             ' The alarm tab is removed for every task except Alarm Call-In.
             If Asc(Mid(TempString, 1, 1)) <> 3 Then .tabData.TabPages.RemoveByKey("tabPage3")
             .lblLocation.Text = ExtractMonLocation(TempString)
-            UnitType = ExtractUnitType(RawData)
-            UnitMode = ExtractUnitMode(RawData)
+            UnitType = ExtractStatusUnitType(RawData)
+            UnitMode = ExtractStatusUnitMode(RawData)
 
             .lblModel.Text = MakeModelText(UnitType, UnitMode)
             .lblSN.Text = bralalixFormat(ExtractSerialNumber(RawData), "00000")

@@ -2,9 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Module mdlComm
-    Public Const ibufErrRxParity As Integer = 16 'Rx parity error
-    Public Const ibufErrTxFull As Integer = 32 'Tx buffer full
-    Public Const ibufErrDCB As Integer = 64 'device control
 
     Public Function MonitorPoll(ByRef CIx As Short, ByRef UIx As Short) As String
 

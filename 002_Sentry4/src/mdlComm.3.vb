@@ -1,11 +1,5 @@
 Partial Module mdlComm
 
-    ''' <summary>
-    ''' ChangePollingData uses this value as both the exact length DataString must have and the
-    ''' number of bytes it replaces.
-    ''' </summary>
-    Public Const ibufErrRxParity As Integer = 16
-
 #Region "FILE ROUTINES"
 
     '

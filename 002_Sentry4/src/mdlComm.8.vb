@@ -1,8 +1,5 @@
 Partial Module mdlComm
 
-    Public Const ibufErrRxParity As Integer = 16
-    Public Const ibufErrTxFull As Integer = 32
-    Public Const ibufErrDCB As Integer = 64
 
     'DOWNLOAD MODEMMASTER UNIT
     Public Function DownloadMM(ByRef ID As Short, Optional ByRef MsgSuppress As Object = Nothing) As Short

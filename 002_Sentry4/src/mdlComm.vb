@@ -78,6 +78,10 @@ Partial Module mdlComm
     Public Const ibufErrFrame As Integer = &H2 '    framing error
     Public Const ibufErrOverrun As Integer = &H4    'hardware receiver buffer overrun
     Public Const ibufErrRxOver As Integer = &H8 'receive buffer overflow
+    ''' <summary>
+    ''' ChangePollingData uses this value as both the exact length DataString must have and the
+    ''' number of bytes it replaces.
+    ''' </summary>
     Public Const ibufErrRxParity As Integer = &H10    'receive parity error
     Public Const ibufErrTxFull As Integer = &H20    'transmit driver buffer is full
     Public Const ibufErrDCB As Integer = &H40   'windows setup error

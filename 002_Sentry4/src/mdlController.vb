@@ -269,8 +269,8 @@ Module mdlController
         ConfigStat = ExtractConfigStat(Data)
 
         'These parameters may have the potential to change due to keypad entries
-        UnitType = ExtractUnitType(Data)
-        UnitMode = ExtractUnitMode(Data)
+        UnitType = ExtractStatusUnitType(Data)
+        UnitMode = ExtractStatusUnitMode(Data)
         InjRateSet = ExtractInjRateSet(Data, UnitMode)
         PumpDispSet = ExtractPumpDispSet(Data, UnitType)
         ChemDensitySet = ExtractChemDensitySet(Data, UnitMode)
@@ -1545,23 +1545,23 @@ Module mdlController
 
 
     'Extract the current Unit Type
-    Public Function ExtractUnitType(ByRef Data As String) As Short
+    Public Function ExtractStatusUnitType(ByRef Data As String) As Short
 
         On Error Resume Next
         Err.Clear()
 
         'System Status byte
         If (Asc(Mid(Data, 7, 1)) And &H2) <> 0 And Err.Number = 0 Then
-            ExtractUnitType = UnitType8300
+            ExtractStatusUnitType = UnitType8300
         Else
             If Err.Number <> 0 Then     'Bit not implemented on older circuit boards
                 Err.Clear()
-                ExtractUnitType = UnitType7300
+                ExtractStatusUnitType = UnitType7300
             Else
                 If (Asc(Mid(Data, 7, 1)) And &H1) <> 0 Then
-                    ExtractUnitType = UnitType7300
+                    ExtractStatusUnitType = UnitType7300
                 Else
-                    ExtractUnitType = UnitType6300
+                    ExtractStatusUnitType = UnitType6300
                 End If
             End If
         End If
@@ -1569,7 +1569,7 @@ Module mdlController
     End Function
 
     'Extract the current UnitMode
-    Public Function ExtractUnitMode(ByRef Data As String) As Short
+    Public Function ExtractStatusUnitMode(ByRef Data As String) As Short
 
         On Error Resume Next
         Err.Clear()

@@ -1761,4 +1761,19 @@ Partial Public Module mdlLogs
         Err.Clear()
         AppendToLOG = True
     End Function
+
+    ' The clean-up AppendToLOG runs inline on a failure: closes the three files and deletes the
+    ' .tlg work file, clearing each error.
+    Private Sub closeFiles(ByVal TlgFile As String, ByVal OutFile As Short, ByVal LogFile As Short, ByVal TempFile As Short)
+        On Error Resume Next
+        Err.Clear()
+        FileClose(LogFile)
+        Err.Clear()
+        FileClose(TempFile)
+        Err.Clear()
+        FileClose(OutFile)
+        Err.Clear()
+        Kill(TlgFile)
+        Err.Clear()
+    End Sub
 End Module

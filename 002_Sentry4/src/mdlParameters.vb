@@ -429,13 +429,13 @@ Module mdlParameters
         ' Assigning the Single to Integer rounds to the nearest whole count under Option Strict
         ' Off, and the 0.1 is added before that rounding.
         IValue = FValue * V + 0.1
-        InjRateString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        InjRateString = Chr(IValue \ 256) & Chr(IValue Mod 256)
 
         ' On Error Resume Next lets the function run on to this check, so any error from the
         ' scaling or from Chr$ leaves two zero characters as the result.
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            InjRateString = Chr$(0) & Chr$(0)
+            InjRateString = Chr(0) & Chr(0)
         End If
 
     End Function
@@ -539,11 +539,11 @@ Module mdlParameters
                 FValue = 0
         End Select
         IValue = FValue * V + 0.1
-        PumpDispString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        PumpDispString = Chr(IValue \ 256) & Chr(IValue Mod 256)
 
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            PumpDispString = Chr$(0) & Chr$(0)
+            PumpDispString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -663,11 +663,11 @@ Module mdlParameters
                 FValue = 0
         End Select
         IValue = FValue * V + 0.1
-        ChemDensityString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        ChemDensityString = Chr(IValue \ 256) & Chr(IValue Mod 256)
 
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            ChemDensityString = Chr$(0) & Chr$(0)
+            ChemDensityString = Chr(0) & Chr(0)
         End If
 
     End Function
@@ -859,10 +859,10 @@ Module mdlParameters
                 FValue = 0          'error
         End Select
         IValue = FValue * V + 0.1
-        MaxFlowString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        MaxFlowString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()
-            MaxFlowString = Chr$(0) & Chr$(0)
+            MaxFlowString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -921,10 +921,10 @@ Module mdlParameters
         FValue = 10
 
         IValue = FValue * V + 0.1
-        LowFlowSOString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        LowFlowSOString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            LowFlowSOString = Chr$(0) & Chr$(0)
+            LowFlowSOString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -976,10 +976,10 @@ Module mdlParameters
         FValue = 10
 
         IValue = FValue * V + 0.1
-        FlowNoSigString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        FlowNoSigString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            FlowNoSigString = Chr$(0) & Chr$(0)
+            FlowNoSigString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1037,10 +1037,10 @@ Module mdlParameters
         Err.Clear()
 
         IValue = V + 0.1
-        MaxTimeStrokeString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        MaxTimeStrokeString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            MaxTimeStrokeString = Chr$(0) & Chr$(0)
+            MaxTimeStrokeString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1144,10 +1144,10 @@ Module mdlParameters
         End Select
 
         IValue = FValue * V + 0.1
-        OdorantOutputString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        OdorantOutputString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            OdorantOutputString = Chr$(0) & Chr$(0)
+            OdorantOutputString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1201,10 +1201,10 @@ Module mdlParameters
         Err.Clear()
         FValue = 100
         IValue = FValue * V + 0.1
-        TimePerStrokeString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        TimePerStrokeString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            TimePerStrokeString = Chr$(0) & Chr$(0)
+            TimePerStrokeString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1296,10 +1296,10 @@ Module mdlParameters
         Err.Clear()
 
         IValue = V + 0.1
-        TankAlarmString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        TankAlarmString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            TankAlarmString = Chr$(0) & Chr$(0)
+            TankAlarmString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1429,10 +1429,10 @@ Module mdlParameters
         End Select
 
         IValue = FValue * V + 0.1
-        ExpTankString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        ExpTankString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            ExpTankString = Chr$(0) & Chr$(0)
+            ExpTankString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1558,10 +1558,10 @@ Module mdlParameters
                 FValue = 1000
         End Select
         IValue = FValue * V + 0.1
-        FVDiffString = Chr$(IValue \ 256) & Chr$(IValue Mod 256)
+        FVDiffString = Chr(IValue \ 256) & Chr(IValue Mod 256)
         If Err.Number Then
             Err.Clear()                'Just reset the error, do not use; using default
-            FVDiffString = Chr$(0) & Chr$(0)
+            FVDiffString = Chr(0) & Chr(0)
         End If
     End Function
 
@@ -1653,14 +1653,14 @@ Module mdlParameters
             Exit Function
         End If
         'Exit if not configured : no dial string
-        If InStr(DataString, Chr$(&HFF)) Then
+        If InStr(DataString, Chr(&HFF)) Then
             Exit Function
         End If
 
         Dim i As Short
         ' The first character is non-zero at this point, so i is 0 or at least 2; i = 2 yields an
         ' empty number.
-        i = InStr(DataString, Chr$(0))
+        i = InStr(DataString, Chr(0))
         If i Then
             ExtractDialString = Mid(DataString, 2, i - 2)
         Else
