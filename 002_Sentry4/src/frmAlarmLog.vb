@@ -33,7 +33,7 @@ Friend Class frmAlarmLog
         ' Each file family pairs a lookup with its own fill routine. N400 files share the general
         ' lookup but use their own screen fill.
         Select Case curFileType
-            Case IAlarmLog, IInitLog, IChangeLog
+            Case ftypeMod3, ftypeLog3, ftypeRpt3
                 Result = GetPrevEventPtr(FileToUse, AlarmPtr, AlarmDataString)
                 ' A result of -1 means the lookup failed. Leaving here skips the redraw, so the
                 ' previous record stays on screen.
@@ -45,7 +45,7 @@ Friend Class frmAlarmLog
                     MsgBox("Error accessing file!")
                     Exit Sub
                 End If
-            Case N400_ALARM, N400_INIT, N400_CONFIG
+            Case ftypeMod4, ftypeLog4, ftypeRpt4
                 Result = GetPrevEventPtr(FileToUse, AlarmPtr, AlarmDataString)
                 If Result = -1 Then
                     MsgBox("Error accessing file!")
@@ -55,7 +55,7 @@ Friend Class frmAlarmLog
                     MsgBox("Error accessing file!")
                     Exit Sub
                 End If
-            Case N200_ALARM, N200_INIT, N200_CONFIG
+            Case ftypeMod2, ftypeLog2, ftypeRpt2
                 Result = GetPrevN200EventPtr(FileToUse, AlarmPtr, AlarmDataString, UModeToUse)
                 If Result = -1 Then
                     MsgBox("Error accessing file!")
@@ -79,7 +79,7 @@ Friend Class frmAlarmLog
         Dim Result As Integer
 
         Select Case curFileType
-            Case IAlarmLog, IInitLog, IChangeLog
+            Case ftypeMod3, ftypeLog3, ftypeRpt3
                 Result = GetNextEventPtr(FileToUse, AlarmPtr, AlarmDataString)
                 If Result = -1 Then
                     MsgBox("Error accessing file!")
@@ -89,7 +89,7 @@ Friend Class frmAlarmLog
                     MsgBox("Error accessing file!")
                     Exit Sub
                 End If
-            Case N400_ALARM, N400_INIT, N400_CONFIG
+            Case ftypeMod4, ftypeLog4, ftypeRpt4
                 Result = GetNextEventPtr(FileToUse, AlarmPtr, AlarmDataString)
                 If Result = -1 Then
                     MsgBox("Error accessing file!")
@@ -99,7 +99,7 @@ Friend Class frmAlarmLog
                     MsgBox("Error accessing file!")
                     Exit Sub
                 End If
-            Case N200_ALARM, N200_INIT, N200_CONFIG
+            Case ftypeMod2, ftypeLog2, ftypeRpt2
                 Result = GetNextN200EventPtr(FileToUse, AlarmPtr, AlarmDataString, UModeToUse)
                 If Result = -1 Then
                     MsgBox("Error accessing file!")

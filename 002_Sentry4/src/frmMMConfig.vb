@@ -202,7 +202,7 @@ Friend Class frmMMConfig
                     ' against this unit's log; with a file open, that file's fields are compared
                     ' instead.
                     SourceFileName = FileName
-                    SourceFileType = ResourceFileType.SentryLog
+                    SourceFileType = ftypeLog3
 
                 End If
 
@@ -990,7 +990,7 @@ Friend Class frmMMConfig
             ConfigureForm(Memory_Module_Type.MM400)
 
 
-        ElseIf curFileType = ResourceFileType.MM400ParamFile Then
+        ElseIf curFileType = ftypeMod4 Then
 
             ' Set the initial form state to MM400
             ConfigureForm(Memory_Module_Type.MM400)

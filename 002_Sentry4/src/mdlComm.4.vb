@@ -275,9 +275,9 @@ Partial Module mdlComm
 		' The dialog reports through SetResult. If it never does, the unset value compares equal
 		' to False and the port is left closed.
 		If result = False Then
-			PortStat = eCommStat.Closed
+			PortStat = pstatAvail
 		Else
-			PortStat = eCommStat.PendingClose
+			PortStat = pstatNoEn
 			
 			SelectUnit = True
 		End If
@@ -333,9 +333,9 @@ Partial Module mdlComm
             st = Trim(GetConnectionName(ix))
 
             ' add connection type to name
-            If GetConnectionSerialSetup(ix) = eSerialSetup.Modem Then
+            If GetConnectionSerialSetup(ix) = prefModem Then
                 st = st & " (Modem)"
-            ElseIf GetConnectionSerialSetup(ix) = eSerialSetup.TcpIp Then
+            ElseIf GetConnectionSerialSetup(ix) = prefTcpip Then
                 st = st & " (Tcp/Ip)"
             Else
                 st = st & " (Serial)"
@@ -411,7 +411,7 @@ Partial Module mdlComm
 		
 		' TCP/IP is handled before error trapping is switched on, so its errors are not suppressed
 		' here.
-		If PortType = CommConnectionType.TcpIp Then
+		If PortType = prefTcpip Then
 			CheckPortStatus = mdltcpip.CheckPortStatus(PortType)
 			Exit Function
 		End If
@@ -421,7 +421,7 @@ Partial Module mdlComm
 		
 		' -1 marks a port type this module does not handle. Direct and modem share one PortStat.
 		CheckPortStatus = -1
-		If PortType <> CommConnectionType.Direct And PortType <> CommConnectionType.Modem Then
+		If PortType <> prefProp And PortType <> prefModem Then
 			Exit Function
 		End If
 		
@@ -431,19 +431,19 @@ Partial Module mdlComm
 	
 	' ************************
 	Public Function CheckPortEnabled(ByRef PortType As Short) As Boolean
-		If PortType = CommConnectionType.TcpIp Then
+		If PortType = prefTcpip Then
 			CheckPortEnabled = mdltcpip.CheckPortEnabled(PortType)
 		Else
 			CheckPortEnabled = False
-			If PortType <> CommConnectionType.Direct And PortType <> CommConnectionType.Modem Then
+			If PortType <> prefProp And PortType <> prefModem Then
 				Exit Function
 			End If
 
 			Select Case PortType
-				Case CommConnectionType.Direct
+				Case prefProp
                     ' A port number below 1 means no port is configured.
                     If ExtractPropCommPort() < 1 Then Exit Function
-				Case CommConnectionType.Modem
+				Case prefModem
                     If ExtractModemCommPort() < 1 Then Exit Function
 			End Select
 			

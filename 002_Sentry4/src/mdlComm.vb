@@ -30,6 +30,18 @@ Partial Module mdlComm
     Public Const DialStringLen As Short = 25
     Public Const MaxNodesPerConnection As Short = 8
     Public Const UnitNameLen As Short = 25
+    ' The Comm.cfg layout as mdlComm.3 and mdlComm.4 read it: an 8-based connection block of two
+    ' 25-byte fields, the setup byte and unit count, then 42-byte unit blocks.
+    Private Const NameLen As Short = ConnectionNameLen
+    Private Const DescriptionSize As Short = ConnectionNameLen
+    Private Const UnitCountSize As Short = 2
+    Private Const UnitBlockSize As Short = 42
+    Private Const UnitDataBlockSize As Short = UnitBlockSize
+    Private Const ConnectionDataIndexStart As Integer = 8
+    Private Const UnitIntervalTypeOffset As Short = NameLen + 9
+    Private Const UnitIncrementOffset As Short = UnitIntervalTypeOffset + 1
+    Private Const UnitTimeOffset As Short = UnitIncrementOffset + 1
+    Private Const MilTimeLen As Short = 6
 
     Public Const DefaultInitHeader As String = "'The line below can be modified as required to send an initialization string to a modem when opening the modem port."
     Public Const DefaultInitString As String = "AT&K0"

@@ -458,13 +458,13 @@ Partial Public Module mdlLogs
                 ' Each Select lists the accepted values with empty branches; any other value makes
                 ' the block invalid. A TimeStamp equal to Nothing (Date.MinValue) is also invalid.
                 Select Case _MyDataFormat
-                    Case MemoryModuleDataFormat.Version_1_0_x, MemoryModuleDataFormat.Version_1_1_0
+                    Case MemoryModuleDataFormat.Version_1_0_x, MemoryModuleDataFormat.Current_Version
                     Case Else
                         Return False
                 End Select
 
                 Select Case _MyProcessType
-                    Case Z400ProcessType.INJ, Z400ProcessType.MET
+                    Case Z400ProcessType.Gas, Z400ProcessType.Liquid
                     Case Else
                         Return False
                 End Select

@@ -77,8 +77,8 @@ Partial Public Module mdlLogs
             End Select
 
             Select Case _ModFileDataFormat
-                Case MemoryModuleDataFormat.Z400og
-                Case MemoryModuleDataFormat.Z400ng
+                Case MemoryModuleDataFormat.Version_1_0_x
+                Case MemoryModuleDataFormat.Current_Version
 
                 Case Else
                     Exit Sub

@@ -314,7 +314,7 @@ Partial Module mdlLogs
 
         If ValidSentryCfgFileExist() = False Then
             CreateDefaultSentryCfgFile()
-            ExtractDefaultMode = UserMode.Intermediate
+            ExtractDefaultMode = mdlCommon.DefaultMode
             Exit Function
         End If
 
@@ -325,11 +325,11 @@ Partial Module mdlLogs
             DefaultMode = data(BytePosEnum.SyscfgMode)
         Catch ex As Exception
             CreateDefaultSentryCfgFile()
-            ExtractDefaultMode = UserMode.Intermediate
+            ExtractDefaultMode = mdlCommon.DefaultMode
             Exit Function
         End Try
         If (DefaultMode < 1) Or (DefaultMode > 4) Then
-            DefaultMode = UserMode.Intermediate
+            DefaultMode = mdlCommon.DefaultMode
         End If
 
         ExtractDefaultMode = DefaultMode
@@ -341,7 +341,7 @@ Partial Module mdlLogs
 
         If ValidSentryCfgFileExist() = False Then
             CreateDefaultSentryCfgFile()
-            ExtractDefaultProcess = Process.Metric
+            ExtractDefaultProcess = mdlCommon.DefaultProcess
             Exit Function
         End If
 
@@ -352,11 +352,11 @@ Partial Module mdlLogs
             DefaultProcess = data(BytePosEnum.SyscfgProcess)
         Catch ex As Exception
             CreateDefaultSentryCfgFile()
-            ExtractDefaultProcess = Process.Metric
+            ExtractDefaultProcess = mdlCommon.DefaultProcess
             Exit Function
         End Try
         If (DefaultProcess < 1) Or (DefaultProcess > 3) Then
-            DefaultProcess = Process.Metric
+            DefaultProcess = mdlCommon.DefaultProcess
         End If
 
         ExtractDefaultProcess = DefaultProcess

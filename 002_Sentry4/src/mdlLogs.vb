@@ -67,6 +67,47 @@ Partial Public Module mdlLogs
     Public Const ftypeRpt3 As Short = 8
     Public Const ftypeRpt4 As Short = 12
 
+    ' The names the readers in mdlLogs.4 use for the ftype constants above.
+    Public Enum FileTypeEnum As Short
+        Mod_Any = ftypeMod
+        Log_Any = ftypeLog
+        Rpt_Any = ftypeRpt
+    End Enum
+    Public Enum LogFileType As Short
+        Mod_400_ISS_PPB_HVT = ftypeMod2
+        Log_400_ISS_CORR = ftypeMod3
+        Rpt_400_ISS_CORR = ftypeMod4
+        Log_400_CAL = ftypeLog2
+        Rpt_400_CAL = ftypeLog3
+        Mod_400_CSS = ftypeLog4
+        Log_400_TEST = ftypeRpt2
+        Rpt_400_TEST = ftypeRpt3
+        Mod_400_SER9 = ftypeRpt4
+    End Enum
+    ' The file types CreateTXTFile tells apart.
+    Public Enum FileTypes As Short
+        CatMaster = ftypeMod2
+        Expansion = ftypeMod3
+        MultiLog = ftypeLog3
+        CatLog = ftypeRpt3
+        ActiveLog = ftypeMod4
+        BackLog1 = ftypeLog4
+        BackLog4 = ftypeRpt4
+    End Enum
+    ' Byte positions in Sentry_Utility.cfg and in the first 16 bytes of a history file.
+    Public Enum BytePosEnum
+        SyscfgMode = 0
+        SyscfgProcess = 1
+        MODProdCode1st = 0
+        MODProdCode2nd = 1
+        MODSectorSize1st = 6
+        MODSectorSize2nd = 7
+        LOGProdCode1st = 0
+        LOGProdCode2nd = 1
+        LOGSectorSize1st = 6
+        LOGSectorSize2nd = 7
+    End Enum
+
     '' OU Interval settings
     Public Const ou1Hour As Short = 1
     Public Const ou1HourText As String = "1 Hour"

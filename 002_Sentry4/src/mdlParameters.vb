@@ -6,6 +6,11 @@ Option Explicit On
 ''' Type codes select model-specific scales, and the modes GE, GM, LE and LM select units.
 ''' </summary>
 Module mdlParameters
+    ' The unit modes under the names this module uses.
+    Private Const GE As Short = UnitModeGE
+    Private Const GM As Short = UnitModeGM
+    Private Const LE As Short = UnitModeLE
+    Private Const LM As Short = UnitModeLM
     ''' <summary>
     ''' Only prmscrnGenEdit is tested in ShowParamEditForm; every other value takes the unit path.
     ''' </summary>
