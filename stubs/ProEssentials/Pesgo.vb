@@ -2,8 +2,8 @@
 ' control Pesgo shows the history-file charts of Sentry4 (frmPlot, filled by mdlGraph*.vb and
 ' mdlGraphing.vb). The component cannot be had here. This plain stand-in declares only the
 ' members those callers use, keeps what they set, and in OnPaint draws each subset's points
-' (X against Y) as a line scaled to the data range, with the main title, subtitle and axis
-' titles. It does no zooming, no annotations, no printing and no exporting.
+' (X against Y) as a line scaled to the data range, with the main title, subtitle, subset labels
+' and axis titles. It does no zooming, no annotations, no printing and no exporting.
 Option Strict Off
 Option Explicit On
 
@@ -85,9 +85,162 @@ Namespace Gigasoft.ProEssentials
             End Get
         End Property
 
+        ' Line colours for subsets 0, 1, 2, … (repeated past the end).
+        Private Shared ReadOnly SubsetPalette() As Color = {Color.Blue, Color.Red, Color.Green, Color.DarkOrange, Color.Magenta, Color.Teal, Color.Brown, Color.Black}
+
+        ' Draws the titles at the top, the X title at the bottom and one band per axis between
+        ' them (axes as PeGrid.MultiAxesSubsets groups the subsets, else one axis for all), each
+        ' with its Y title on the left and its subsets as lines. X is scaled to the range of all
+        ' points, Y to the range of the points on that axis. Points never set, and Y values
+        ' equal to PeData.NullDataValue, are left out.
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
+            Dim g As Graphics = e.Graphics
+            g.Clear(BackColor)
+            If ClientSize.Width < 40 OrElse ClientSize.Height < 40 Then Exit Sub
+
+            Dim subsets As Integer = Math.Max(m_PeData.Subsets, 0)
+            Dim points As Integer = Math.Max(m_PeData.Points, 0)
+
+            ' Which axis each subset is drawn on.
+            Dim numAxes As Integer = m_PeGrid.MultiAxesCount
+            Dim subsetAxis(Math.Max(subsets - 1, 0)) As Integer
+            If numAxes > 0 Then
+                Dim s As Integer = 0
+                For a As Integer = 0 To numAxes - 1
+                    For k As Integer = 1 To m_PeGrid.MultiAxesSubsets(a)
+                        If s < subsets Then subsetAxis(s) = a
+                        s = s + 1
+                    Next k
+                Next a
+                For s2 As Integer = Math.Max(s, 0) To subsets - 1
+                    subsetAxis(s2) = numAxes - 1
+                Next s2
+            Else
+                numAxes = 1
+            End If
+
+            ' The points of each subset, and the X range and each axis' Y range.
+            Dim xs(Math.Max(subsets - 1, 0)) As List(Of Double)
+            Dim ys(Math.Max(subsets - 1, 0)) As List(Of Double)
+            Dim xMin As Double = Double.MaxValue, xMax As Double = Double.MinValue
+            Dim yMin(numAxes - 1) As Double, yMax(numAxes - 1) As Double
+            For a As Integer = 0 To numAxes - 1
+                yMin(a) = Double.MaxValue
+                yMax(a) = Double.MinValue
+            Next a
+            For s As Integer = 0 To subsets - 1
+                xs(s) = New List(Of Double)
+                ys(s) = New List(Of Double)
+                For p As Integer = 0 To points - 1
+                    Dim xv, yv As Double
+                    If Not m_PeData.TryGetPoint(s, p, xv, yv) Then Continue For
+                    If yv = m_PeData.NullDataValue OrElse Double.IsNaN(xv) OrElse Double.IsNaN(yv) Then Continue For
+                    xs(s).Add(xv)
+                    ys(s).Add(yv)
+                    xMin = Math.Min(xMin, xv)
+                    xMax = Math.Max(xMax, xv)
+                    yMin(subsetAxis(s)) = Math.Min(yMin(subsetAxis(s)), yv)
+                    yMax(subsetAxis(s)) = Math.Max(yMax(subsetAxis(s)), yv)
+                Next p
+            Next s
+            WidenRange(xMin, xMax)
+            For a As Integer = 0 To numAxes - 1
+                WidenRange(yMin(a), yMax(a))
+            Next a
+
+            Using titleFont As New Font(Font.FontFamily, Font.Size * 1.25F, FontStyle.Bold), textBrush As New SolidBrush(ForeColor), framePen As New Pen(ForeColor)
+                Dim lineHeight As Single = Font.GetHeight(g)
+                Dim top As Single = 4
+                top = DrawCentred(g, m_PeString.MainTitle, titleFont, textBrush, top)
+                top = DrawCentred(g, m_PeString.SubTitle, Font, textBrush, top)
+
+                ' The subset labels, each in its subset's colour, on one line.
+                Dim labelsWidth As Single = 0
+                For s As Integer = 0 To subsets - 1
+                    If m_PeString.SubsetLabels(s) <> "" Then labelsWidth = labelsWidth + g.MeasureString(m_PeString.SubsetLabels(s), Font).Width + lineHeight
+                Next s
+                If labelsWidth > 0 Then
+                    Dim x As Single = Math.Max((ClientSize.Width - labelsWidth) / 2, 0)
+                    For s As Integer = 0 To subsets - 1
+                        If m_PeString.SubsetLabels(s) = "" Then Continue For
+                        Using b As New SolidBrush(SubsetColour(s))
+                            g.DrawString(m_PeString.SubsetLabels(s), Font, b, x, top)
+                        End Using
+                        x = x + g.MeasureString(m_PeString.SubsetLabels(s), Font).Width + lineHeight
+                    Next s
+                    top = top + lineHeight
+                End If
+
+                Dim bottom As Single = ClientSize.Height - 4
+                If m_PeString.XAxisLabel <> "" Then
+                    bottom = bottom - lineHeight
+                    DrawCentred(g, m_PeString.XAxisLabel, Font, textBrush, bottom)
+                End If
+
+                Dim plot As New RectangleF(lineHeight + 12, top + 6, ClientSize.Width - lineHeight - 24, bottom - top - 12)
+                If plot.Width < 10 OrElse plot.Height < 10 * numAxes Then Exit Sub
+                Dim bandHeight As Single = plot.Height / numAxes
+
+                For a As Integer = 0 To numAxes - 1
+                    Dim band As New RectangleF(plot.Left, plot.Top + a * bandHeight, plot.Width, bandHeight)
+                    g.DrawRectangle(framePen, band.Left, band.Top, band.Width, band.Height)
+
+                    ' The axis title, turned to read upwards, left of the band.
+                    Dim yTitle As String = m_PeString.AxisLabel(a)
+                    If yTitle <> "" Then
+                        Dim state As Drawing2D.GraphicsState = g.Save()
+                        g.TranslateTransform(4, band.Top + band.Height / 2)
+                        g.RotateTransform(-90)
+                        Using sf As New StringFormat
+                            sf.Alignment = StringAlignment.Center
+                            g.DrawString(yTitle, Font, textBrush, 0, 0, sf)
+                        End Using
+                        g.Restore(state)
+                    End If
+
+                    For s As Integer = 0 To subsets - 1
+                        If subsetAxis(s) <> a OrElse xs(s).Count = 0 Then Continue For
+                        Dim pts(xs(s).Count - 1) As PointF
+                        For i As Integer = 0 To xs(s).Count - 1
+                            pts(i) = New PointF(CSng(band.Left + 3 + (xs(s)(i) - xMin) / (xMax - xMin) * (band.Width - 6)), CSng(band.Bottom - 3 - (ys(s)(i) - yMin(a)) / (yMax(a) - yMin(a)) * (band.Height - 6)))
+                        Next i
+                        Using pen As New Pen(SubsetColour(s), 2)
+                            If pts.Length = 1 Then
+                                g.DrawEllipse(pen, pts(0).X - 2, pts(0).Y - 2, 4, 4)
+                            Else
+                                g.DrawLines(pen, pts)
+                            End If
+                        End Using
+                    Next s
+                Next a
+            End Using
         End Sub
+
+        Private Shared Function SubsetColour(ByVal subset As Integer) As Color
+            Return SubsetPalette(subset Mod SubsetPalette.Length)
+        End Function
+
+        ' An empty range becomes 0 to 1; a single value v becomes v − 1 to v + 1.
+        Private Shared Sub WidenRange(ByRef low As Double, ByRef high As Double)
+            If low > high Then
+                low = 0
+                high = 1
+            ElseIf low = high Then
+                low = low - 1
+                high = high + 1
+            End If
+        End Sub
+
+        ' Draws text centred across the control at y and returns the y below it.
+        Private Function DrawCentred(ByVal g As Graphics, ByVal text As String, ByVal textFont As Font, ByVal brush As Brush, ByVal y As Single) As Single
+            If text = "" Then Return y
+            Using sf As New StringFormat
+                sf.Alignment = StringAlignment.Center
+                g.DrawString(text, textFont, brush, New RectangleF(0, y, ClientSize.Width, textFont.GetHeight(g) * 2), sf)
+            End Using
+            Return y + textFont.GetHeight(g)
+        End Function
     End Class
 
     ' The data: Subsets × Points values. X and Xii are the same X value kept as Single or
