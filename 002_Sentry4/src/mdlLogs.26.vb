@@ -714,9 +714,9 @@ Partial Public Module mdlLogs
             ' Get the hour for the LOUs and DOU.
             Dim Contract_Hour_As_uint16(1) As Byte
             Dim Contract_Hour_As_uint16_value As UInt32
-            ' The contract hour word at &H1A must be 0..23. Anything larger aborts with no days
+            ' The contract hour word at &H1C must be 0..23. Anything larger aborts with no days
             ' built, and Insert_OU relies on this check.
-            Array.Copy(ModfileData, &H1A, Contract_Hour_As_uint16, 0, 2)
+            Array.Copy(ModfileData, &H1C, Contract_Hour_As_uint16, 0, 2)
             Contract_Hour_As_uint16_value = GetDataValue16ULE(Contract_Hour_As_uint16)
             If Contract_Hour_As_uint16_value > 23 Then
                 Exit Sub
