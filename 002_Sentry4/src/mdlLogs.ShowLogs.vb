@@ -150,8 +150,9 @@ Partial Public Module mdlLogs
         End If
 
         RecPos = 402
-        Done = False
-        Do
+        ' A header with no record area (a log just made by CreateDefaultLogFile) is an empty log.
+        Done = (FileLength < RecPos)
+        Do Until Done
             RecType1 = ExtractText2(FileNum, RecPos, 1)
             If RecType1 = "" Then
                 Err.Clear()
@@ -459,8 +460,8 @@ Partial Public Module mdlLogs
         End If
 
         RecPos = 501
-        Done = False
-        Do
+        Done = (FileLength < RecPos)
+        Do Until Done
             Hdr = ExtractText2(FileNum, RecPos, 1)
             If Hdr = "" Then
                 Err.Clear()
