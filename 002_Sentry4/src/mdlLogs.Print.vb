@@ -91,6 +91,7 @@ Partial Public Module mdlLogs
         Dim LeftText As String = ""
         Dim RightText As String = ""
         Dim Ptr As Integer
+        Dim LinesOnPage As Integer
 
         On Error Resume Next
         Err.Clear()
@@ -129,6 +130,7 @@ Partial Public Module mdlLogs
         ' Rows start below the header's five lines and end above the footer divider.
         MiscY = MarginTop + 5 * (TextY + Gap)
         LastY = MarginBot - FooterY - (TextY + Gap)
+        LinesOnPage = 0
 
         Do While MiscY <= LastY
             If PrintHOU Then
@@ -185,6 +187,7 @@ Partial Public Module mdlLogs
                 Exit Sub
             End If
             MiscY = MiscY + TextY + Gap
+            LinesOnPage = LinesOnPage + 1
         Loop
 
         If Not BRALALIX_Print_Footer(MarginL, MarginTop, MarginBot, FooterY, PageX, Gap, TextY, Clearance, UMode, PageNum, ev) Or Err.Number <> 0 Then
@@ -195,6 +198,11 @@ Partial Public Module mdlLogs
         End If
 
         ev.HasMorePages = PrintHOU Or (i_ < frmMain.lvEventLog.Items.Count)
+        ' A font too large for even one line between header and footer would never finish.
+        If ev.HasMorePages And LinesOnPage = 0 Then
+            KeepPrinting = False
+            ev.HasMorePages = False
+        End If
 
     End Sub
 
