@@ -14,7 +14,8 @@ Partial Public Module mdlLogs
         ' Header of the image. The signature, serial number, firmware, password, model, process,
         ' contract hour and location are where ExtractSN_N400, ExtractFWVer, ExtractPassword,
         ' ExtractUnitType, ExtractUnitMode, ExtractCHour and ExtractLocation read them for type 10.
-        ' The text fields are 32 UTF-16 characters (64 bytes) each, as the location is.
+        ' The location has 64 characters, the other texts 32, one byte each, as clsMMCable's
+        ' Initialize_MM400 writes them.
         Private Const ModImageLength As Integer = &H80000       ' the diagnostics ring ends here
         Private Const HdrSerialNumber As Integer = 2
         Private Const HdrFirmwareController As Integer = 8
@@ -24,15 +25,16 @@ Partial Public Module mdlLogs
         Private Const HdrModel As Integer = 24
         Private Const HdrProcess As Integer = 26
         Private Const HdrContractHour As Integer = 28
-        Private Const HdrLocation As Integer = 32
-        Private Const HdrCompanyName As Integer = 96
-        Private Const HdrCompanyAddress As Integer = 160
-        Private Const HdrCompanyCity As Integer = 224
-        Private Const HdrCompanyState As Integer = 288
-        Private Const HdrCompanyZIP As Integer = 352
-        Private Const HdrModelText As Integer = 416
-        Private Const HdrOdorantType As Integer = 480
-        Private Const HdrTextLen As Integer = 64
+        Private Const HdrLocation As Integer = &H20
+        Private Const HdrLocationLen As Integer = 64
+        Private Const HdrCompanyName As Integer = &H60
+        Private Const HdrCompanyAddress As Integer = &H80
+        Private Const HdrCompanyCity As Integer = &HA0
+        Private Const HdrCompanyState As Integer = &HC0
+        Private Const HdrCompanyZIP As Integer = &HE0
+        Private Const HdrModelText As Integer = &H100
+        Private Const HdrOdorantType As Integer = &H120
+        Private Const HdrTextLen As Integer = 32
 
         ' Write indexes of the rings; a value past the ring size means the ring holds nothing usable.
         Private Const EventRingIndex As Integer = &H1E02
@@ -147,14 +149,14 @@ Partial Public Module mdlLogs
             Array.Copy(_ModFileData, HdrContractHour, Word, 0, 2)
             _ContractHour = GetDataValue16ULE(Word)
 
-            _Location = HeaderText(HdrLocation)
-            _CompanyName = HeaderText(HdrCompanyName)
-            _CompanyAddress = HeaderText(HdrCompanyAddress)
-            _CompanyCity = HeaderText(HdrCompanyCity)
-            _CompanyState = HeaderText(HdrCompanyState)
-            _CompanyZIP = HeaderText(HdrCompanyZIP)
-            _ModelText = HeaderText(HdrModelText)
-            _OdorantType = HeaderText(HdrOdorantType)
+            _Location = HeaderText(HdrLocation, HdrLocationLen)
+            _CompanyName = HeaderText(HdrCompanyName, HdrTextLen)
+            _CompanyAddress = HeaderText(HdrCompanyAddress, HdrTextLen)
+            _CompanyCity = HeaderText(HdrCompanyCity, HdrTextLen)
+            _CompanyState = HeaderText(HdrCompanyState, HdrTextLen)
+            _CompanyZIP = HeaderText(HdrCompanyZIP, HdrTextLen)
+            _ModelText = HeaderText(HdrModelText, HdrTextLen)
+            _OdorantType = HeaderText(HdrOdorantType, HdrTextLen)
 
             Return True
         End Function
@@ -167,17 +169,15 @@ Partial Public Module mdlLogs
         End Function
 
         ''' <summary>
-        ''' A 64-byte UTF-16 text field, up to its first NUL; erased (FFFF) characters are dropped.
+        ''' A space-padded text field of FieldLen bytes, up to its first NUL or erased (FF) byte.
         ''' </summary>
-        Private Function HeaderText(ByVal Pos As Integer) As String
-            Dim Field(HdrTextLen - 1) As Byte
-            Dim Text As String
-            Dim NulPos As Integer
+        Private Function HeaderText(ByVal Pos As Integer, ByVal FieldLen As Integer) As String
+            Dim Text As String = ""
 
-            Array.Copy(_ModFileData, Pos, Field, 0, HdrTextLen)
-            Text = GetUnicodeTextString(Field)
-            NulPos = Text.IndexOf(ChrW(0))
-            If NulPos >= 0 Then Text = Text.Substring(0, NulPos)
+            For i As Integer = Pos To Pos + FieldLen - 1
+                If _ModFileData(i) = 0 Or _ModFileData(i) = &HFF Then Exit For
+                Text = Text & Chr(_ModFileData(i))
+            Next
             Return Text.Trim
         End Function
 
