@@ -71,7 +71,7 @@ Friend Module TestSupport
         Dim seen As New List(Of String)
         OnUi(Sub()
                  Dim handled As New HashSet(Of Form)
-                 Using watch As New Timer()
+                 Using watch As New System.Windows.Forms.Timer()
                      watch.Interval = 50
                      AddHandler watch.Tick, Sub()
                                                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
