@@ -120,7 +120,7 @@ Friend Class frmGraphSel
             GenerateGraph(Index, DataMask)
         End If
 
-        Me.Dispose()
+        Me.Close()
 
 
     End Sub

@@ -94,6 +94,7 @@ Friend Class frmPrint
         Else
             cbFont.SelectedIndex = cbFont.FindStringExact(OldFont)
         End If
+        If cbFont.SelectedIndex = -1 Then cbFont.SelectedIndex = 0
         ' The name is read back from the list, so OldFont holds the list's own spelling.
         OldFont = CStr(cbFont.Items(cbFont.SelectedIndex))
 

@@ -198,6 +198,7 @@ Friend Class frmSave
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End If
 		' Reached after a successful save of any kind, and also when no option is checked.
+		Me.Enabled = True
 		Me.Close()
 		
 	End Sub

@@ -108,7 +108,7 @@ Partial Public Module mdlLogs
                     If curFileType = 10 Then
                         TapeNm = myObject.ExtractText(Filename, rp + 2, 128)
                     Else
-                        TapeNm = ExtractText(Filename, rp + 2, 128)
+                        TapeNm = ExtractText2(fileNum, rp + 2, 128)
                     End If
                     'returns "" if already at last record (end) of file
                     If TapeNm = "" Then

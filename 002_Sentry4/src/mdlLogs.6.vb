@@ -112,7 +112,6 @@ Partial Module mdlLogs
                     ' Types 2, 5 and 8 use the HOU layout and 10, 11 and 12 the N400 layout. Any
                     ' other type shows nothing.
                     If curFileType = 2 Or curFileType = 5 Or curFileType = 8 Then
-                        frmHOU.Show()
                         LogPtr = Val(Mid(TagString, 2))
                         If FillHOUScreen(TempFilename, LogPtr) = False Then
                             frmHOU.Close()
