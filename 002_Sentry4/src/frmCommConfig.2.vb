@@ -34,9 +34,8 @@ Partial Friend Class frmCommConfig
             ConnectionIndex = Val(bralalixLeft(lvSerialMonitor.Items(Bin - 1).Name, 3))
             UnitIndex = Val(bralalixRight(lvSerialMonitor.Items(Bin - 1).Name, 3))
 			
-			' The first Show raises frmPoll's Load, so it runs before the labels and initial
-			' values below are set instead of during ShowDialog.
-			frmPoll.Show()
+			' frmPoll is loaded by ShowDialog alone: Mono's ShowDialog disables every form already
+			' loaded, itself included, and a disabled dialog takes no input.
 			
 			frmPoll.lblConnection.Text = GetConnectionName(ConnectionIndex)
             frmPoll.lblUnit.Text = GetUnitName(ConnectionIndex, UnitIndex)
@@ -90,8 +89,6 @@ Partial Friend Class frmCommConfig
             ConnectionIndex = Val(bralalixLeft(lvModemMonitor.Items(Bin - 1).Name, 3))
             UnitIndex = Val(bralalixRight(lvModemMonitor.Items(Bin - 1).Name, 3))
 
-            frmPoll.Show()
-
             frmPoll.lblConnection.Text = GetConnectionName(ConnectionIndex)
             frmPoll.lblUnit.Text = GetUnitName(ConnectionIndex, UnitIndex)
 
@@ -131,8 +128,6 @@ Partial Friend Class frmCommConfig
             If Bin = -1 Then Exit Sub
             ConnectionIndex = Val(bralalixLeft(lvTCPIPMonitor.Items(Bin - 1).Name, 3))
             UnitIndex = Val(bralalixRight(lvTCPIPMonitor.Items(Bin - 1).Name, 3))
-
-            frmPoll.Show()
 
             frmPoll.lblConnection.Text = GetConnectionName(ConnectionIndex)
             frmPoll.lblUnit.Text = GetUnitName(ConnectionIndex, UnitIndex)
