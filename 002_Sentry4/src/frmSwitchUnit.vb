@@ -70,8 +70,8 @@ Friend Class frmSwitchUnit
 
 	Private Sub lvUnits_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvUnits.Enter
 
-		' FocusedItem is only read when the list has rows.
-		If lvUnits.Items.Count > 0 Then
+		' FocusedItem is only read once an item has it: Mono gives none until one is clicked.
+		If Not lvUnits.FocusedItem Is Nothing Then
 			If lvUnits.FocusedItem.Selected = True Then
 				cmdOK.Enabled = True
 			Else
