@@ -43,12 +43,14 @@ Friend Class frmSwitchUnit
 	Private Sub frmSwitchUnit_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
+		' Cleared first: Me.Close() (OK, Cancel) also closes with UserClosing, and the form closes
+		' either way, since Cancel is not handed back.
+		frmMain.CommandPopup = False
 		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
 			Beep()
 			Cancel = True
 			Exit Sub
 		End If
-		frmMain.CommandPopup = False
 		eventArgs.Cancel = Cancel
 	End Sub
 
