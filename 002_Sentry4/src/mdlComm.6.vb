@@ -317,7 +317,7 @@ Partial Module mdlComm
 
         ' Reply layout: 4 header bytes, then Count data bytes, then one BCC. The data therefore
         ' starts at position 5.
-        If ((ErrCnt < 5) And (Len(RespData) = (Count + 5)) And (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
+        If ((ErrCnt < 5) And (Len(RespData) = (Count + 5)) AndAlso (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
             ReadRAM = Mid(RespData, 5, Count)
         End If
 
@@ -363,7 +363,7 @@ Partial Module mdlComm
             Loop While Not (MsgData <> "" And MsgData <> ErrCode) And ErrCnt < 5
 
             If ((ErrCnt < 5) And (Len(MsgData) = (Count + 5)) _
-                    And (BCCcomp(Left(MsgData, Len(MsgData) - 1)) = Asc(Right(MsgData, 1)))) Then
+                    AndAlso (BCCcomp(Left(MsgData, Len(MsgData) - 1)) = Asc(Right(MsgData, 1)))) Then
                 ReadMM = Mid(MsgData, 5, Count)
             End If
         Else
@@ -448,7 +448,7 @@ Partial Module mdlComm
 
         Loop While Not (RespData <> "" And RespData <> ErrCode) And ErrCnt < 5
 
-        If ((ErrCnt < 5) And (Len(RespData) = 5) And (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
+        If ((ErrCnt < 5) And (Len(RespData) = 5) AndAlso (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
             WriteMM = True
         End If
 
