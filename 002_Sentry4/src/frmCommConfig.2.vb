@@ -343,7 +343,7 @@ Partial Friend Class frmCommConfig
     End Sub
 	
 	
-	Private Sub lvModemMonitor_BeforeLabelEdit(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LabelEditEventArgs)
+	Private Sub lvModemMonitor_BeforeLabelEdit(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LabelEditEventArgs) Handles lvModemMonitor.BeforeLabelEdit
 		Dim Cancel As Boolean = eventArgs.CancelEdit
 		
 		' Label edits are always cancelled, so list text cannot be changed in place. The indices
@@ -353,7 +353,7 @@ Partial Friend Class frmCommConfig
 	End Sub
 	
 	
-	Private Sub lvModemMonitor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lvModemMonitor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvModemMonitor.Click
 
         If lvModemMonitor.Items.Count <= 0 Then Exit Sub
 		
@@ -393,7 +393,7 @@ Partial Friend Class frmCommConfig
 	End Sub
 	
 	
-	Private Sub lvModemMonitor_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lvModemMonitor_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvModemMonitor.Enter
 		
 		If lvModemMonitor.Items.Count < 0 Then Exit Sub
 		

@@ -87,7 +87,7 @@ Partial Friend Class frmCommConfig
         Me.Close()
     End Sub
 
-    Private Sub cmdApply_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdApply_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _cmdMonApply_1.Click
         Dim Index As Short = 1
 
         Call cmdMonApply_Click(Index)
@@ -105,7 +105,7 @@ Partial Friend Class frmCommConfig
         Call cmdConfigure_Click(Index)
     End Sub
 
-    Private Sub _cmdConfigure_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _cmdConfigure_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _cmdConfigure_2.Click
         Dim Index As Short = 2
 
         Call cmdConfigure_Click(Index)

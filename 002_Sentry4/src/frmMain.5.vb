@@ -170,15 +170,15 @@ Partial Friend Class frmMain
 
 
             Case "OMSToggle"
-                ' Pressed means OMS is off. The monitor configuration dialog lets the user turn it
-                ' back on.
-                If Button.Pressed Then
+                ' CheckOnClick has already flipped Checked: pressed in opens the monitor configuration
+                ' dialog, released turns monitoring off (queue command 21).
+                If OMSToggle.Checked Then
                     'OMS is turned off
                     'Goto with the monitoring window so the user can turn it on if desired
                     frmMonitorCfg.Hide()
                     frmMonitorCfg.ShowDialog()
 
-                ElseIf Button.Pressed = False Then
+                ElseIf OMSToggle.Checked = False Then
                     ClearQueue()
                     Call AddCommandToQueue(21)
                     tbMain.Enabled = False

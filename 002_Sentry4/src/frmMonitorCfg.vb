@@ -67,6 +67,8 @@ Friend Class frmMonitorCfg
         With lvMonitorLog.Columns
             ' The shares 2.5, 2.5, 1.5 and 2.5 add up to 9, so the four columns split the list
             ' width, each 90 twips narrower.
+            ' Load runs again each time the toggle shows this dialog, so the columns start afresh.
+            Call .Clear()
             Call .Add("", "Connection", TwipsToPixelsX(CInt(PixelsToTwipsX(lvMonitorLog.Width) * (2.5 / 9) - 90)))
             Call .Add("", "Unit", TwipsToPixelsX(CInt(PixelsToTwipsX(lvMonitorLog.Width) * (2.5 / 9) - 90)))
             Call .Add("", "Task", TwipsToPixelsX(CInt(PixelsToTwipsX(lvMonitorLog.Width) * (1.5 / 9) - 90)))

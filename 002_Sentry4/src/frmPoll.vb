@@ -79,6 +79,14 @@ Friend Class frmPoll
 		Loaded = True
 	End Sub
 	
+	''' <summary>
+	''' frmCommConfig loads this form with Show before ShowDialog. Mono's ShowDialog disables every
+	''' loaded form, this one included, so it is enabled again as the dialog appears.
+	''' </summary>
+	Private Sub frmPoll_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
+		If Visible Then Enabled = True
+	End Sub
+	
 	Private Sub frmPoll_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		' Element 0 repeats the first control, so these arrays can be indexed 1 and 2 like
@@ -364,12 +372,12 @@ Friend Class frmPoll
 		End If
 	End Sub
 	
-	Private Sub _updnInterval_1_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles _updnInterval_1.Scroll
+	Private Sub _updnInterval_1_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles _updnInterval_1.Scroll, _updnInterval_1.ValueChanged
 		Dim Index As Short = 1
 		updnInterval_Change(Index, Me._updnValue_1, Me._updnInterval_1, Me._updnDate_1, Me._updnTime_1)
 	End Sub
 	
-	Private Sub _updnInterval_2_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles _updnInterval_2.Scroll
+	Private Sub _updnInterval_2_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles _updnInterval_2.Scroll, _updnInterval_2.ValueChanged
 		Dim Index As Short = 2
 		updnInterval_Change(Index, Me._updnValue_2, Me._updnInterval_2, Me._updnDate_2, Me._updnTime_2)
 	End Sub
