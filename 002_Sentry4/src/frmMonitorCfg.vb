@@ -47,6 +47,9 @@ Friend Class frmMonitorCfg
             End If
             Call mdlComm.SetMonitorPortType(MonitorPortType)
             Me.Close()
+            ' Close raises FormClosing as UserClosing, which releases the toggle; monitoring is on,
+            ' so the toggle is pressed in again and its next click turns monitoring off.
+            CType(frmMain.tbMain.Items.Item(11), System.Windows.Forms.ToolStripButton).Checked = True
         End If
 	End Sub
 	
