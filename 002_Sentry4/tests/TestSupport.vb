@@ -78,6 +78,8 @@ Friend Module TestSupport
                                                     If f.Modal AndAlso f.Visible AndAlso handled.Add(f) Then
                                                         Dim text As String = MessageText(f)
                                                         seen.Add(text)
+                                                        ' Mono keeps a form's last DialogResult into its next ShowDialog.
+                                                        f.DialogResult = DialogResult.None
                                                         If answer IsNot Nothing Then answer(f, text)
                                                         If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.OK
                                                     End If
