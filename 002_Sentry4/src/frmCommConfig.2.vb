@@ -34,8 +34,9 @@ Partial Friend Class frmCommConfig
             ConnectionIndex = Val(bralalixLeft(lvSerialMonitor.Items(Bin - 1).Name, 3))
             UnitIndex = Val(bralalixRight(lvSerialMonitor.Items(Bin - 1).Name, 3))
 			
-			' frmPoll is loaded by ShowDialog alone: Mono's ShowDialog disables every form already
-			' loaded, itself included, and a disabled dialog takes no input.
+			' The first Show raises frmPoll's Load, so it runs before the labels and initial
+			' values below are set instead of during ShowDialog.
+			frmPoll.Show()
 			
 			frmPoll.lblConnection.Text = GetConnectionName(ConnectionIndex)
             frmPoll.lblUnit.Text = GetUnitName(ConnectionIndex, UnitIndex)
@@ -89,6 +90,8 @@ Partial Friend Class frmCommConfig
             ConnectionIndex = Val(bralalixLeft(lvModemMonitor.Items(Bin - 1).Name, 3))
             UnitIndex = Val(bralalixRight(lvModemMonitor.Items(Bin - 1).Name, 3))
 
+            frmPoll.Show()
+
             frmPoll.lblConnection.Text = GetConnectionName(ConnectionIndex)
             frmPoll.lblUnit.Text = GetUnitName(ConnectionIndex, UnitIndex)
 
@@ -128,6 +131,8 @@ Partial Friend Class frmCommConfig
             If Bin = -1 Then Exit Sub
             ConnectionIndex = Val(bralalixLeft(lvTCPIPMonitor.Items(Bin - 1).Name, 3))
             UnitIndex = Val(bralalixRight(lvTCPIPMonitor.Items(Bin - 1).Name, 3))
+
+            frmPoll.Show()
 
             frmPoll.lblConnection.Text = GetConnectionName(ConnectionIndex)
             frmPoll.lblUnit.Text = GetUnitName(ConnectionIndex, UnitIndex)
