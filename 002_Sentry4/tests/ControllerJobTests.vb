@@ -46,17 +46,17 @@ Public Class ControllerJobTests
 
     <Fact>
     Public Sub CommunicationsSetupEnablesTheNetworkKeepsTcpIpConnectionsAndSavesAUnitsSchedule()
-        Dim port As Integer = FreePort()
+        Dim unitPort As Integer = FreePort()
         File.WriteAllBytes(Path.Combine(ProgramFolder, "Comm.cfg"), New Byte(19406) {})
         Dim said As New List(Of String)
         OnUi(Sub()
                  Answering(Sub() MainForm().mnuSetupCommunication_Click(Nothing, EventArgs.Empty),
-                           Sub(f) If TypeOf f Is frmCommConfig Then said = SetUp(DirectCast(f, frmCommConfig), port))
+                           Sub(f) If TypeOf f Is frmCommConfig Then said = SetUp(DirectCast(f, frmCommConfig), unitPort))
                  Dim address As String = ""
                  Assert.Equal(3, ExtractTcpIpCommPort(address))
                  Assert.Equal(1S, ConnectionCount())
                  Assert.Equal("Link A edited", Trim(GetConnectionName(1)))
-                 Assert.Equal("127.000.000.001:" & port.ToString("00000"), Trim(GetConnectionTCPIPString(1)))
+                 Assert.Equal("127.000.000.001:" & unitPort.ToString("00000"), Trim(GetConnectionTCPIPString(1)))
                  Assert.Equal({2S, 1S, 2S}, {GetUnitCount(1), GetUnitID(1, 1), GetUnitID(1, 2)})
                  Assert.Equal({1S, 2S}, {GetUnitPollIntervalType(1, 1), GetUnitPollIntervalIncrement(1, 1)})
              End Sub)
