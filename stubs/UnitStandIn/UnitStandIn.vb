@@ -292,7 +292,7 @@ Module mdlUnitStandIn
         Ram(&H163) = 0                  ' GE
         Put16(Ram, &H164, 50)           ' injection rate x100
         Put16(Ram, &H166, 100)          ' pump displacement
-        Put16(Ram, &H168, 85)           ' chemical density x100
+        Put16(Ram, &H168, 680)          ' chemical density x100
         Put16(Ram, &H16A, 1000)         ' max gas flow
         Put16(Ram, &H16C, 50)           ' low-flow shut-off % x10
         Put16(Ram, &H16E, 20)           ' flow-no-signal % x10
