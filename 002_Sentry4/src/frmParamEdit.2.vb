@@ -20,6 +20,14 @@ Partial Friend Class frmParamEdit
 
 	End Sub
 
+	''' <summary>
+	''' ShowParamEditForm shows this form before ShowDialog. Mono's ShowDialog disables every
+	''' loaded form, this one included, so it is enabled again as the dialog appears.
+	''' </summary>
+	Private Sub frmParamEdit_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
+		If Visible Then Enabled = True
+	End Sub
+
 	'--------------------------------------------------------------
 	'  FORM CLOSING
 	'--------------------------------------------------------------

@@ -26,6 +26,7 @@ Module mdlParameters
     ''' </summary>
     Function ShowParamEditForm(ByRef ScreenConfig As Short, Optional ByRef DataSet As Object = Nothing) As Boolean
 
+        frmParamEdit.Show()               'Show modeless: user can move focus outside form
         If ScreenConfig = prmscrnGenEdit Then
             ' Defaults start from unit type code 1 and the mode ExtractDefaultMode gives; the user
             ' can change both afterwards.
@@ -45,14 +46,12 @@ Module mdlParameters
                 .ClearClearCommPopupFlag()
                 Call ShowRange(False)
                 ' ShowDialog raises InvalidOperationException on a form that is already visible,
-                ' so it is hidden first. It is not shown before: Mono's ShowDialog disables every
-                ' open form, a shown one too, and the editor would take no input.
+                ' so the Show above has to be undone before it.
                 .Visible = False
                 .ShowDialog()                       'True modal form
             End With
         Else
             'Other Mode - PE
-            frmParamEdit.Show()               'Show modeless: user can move focus outside form
             With frmParamEdit
                 .SetClearCommPopupFlag()
                 .ClearFileOpen()
