@@ -43,12 +43,14 @@ Friend Class frmSwitchUnit
 	Private Sub frmSwitchUnit_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
+		' Cleared first: Me.Close() (OK, Cancel) also closes with UserClosing, and the form closes
+		' either way, since Cancel is not handed back.
+		frmMain.CommandPopup = False
 		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
 			Beep()
 			Cancel = True
 			Exit Sub
 		End If
-		frmMain.CommandPopup = False
 		eventArgs.Cancel = Cancel
 	End Sub
 
@@ -70,8 +72,8 @@ Friend Class frmSwitchUnit
 
 	Private Sub lvUnits_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvUnits.Enter
 
-		' FocusedItem is only read when the list has rows.
-		If lvUnits.Items.Count > 0 Then
+		' FocusedItem is only read once an item has it: Mono gives none until one is clicked.
+		If Not lvUnits.FocusedItem Is Nothing Then
 			If lvUnits.FocusedItem.Selected = True Then
 				cmdOK.Enabled = True
 			Else
