@@ -134,6 +134,14 @@ Public Class HistoryJobTests
         Press(all.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open"))
     End Sub
 
+    ''' <summary>True when the dialog closed itself; a dialog left open is closed so the job can end.</summary>
+    Private Shared Function ClosedItself(ByVal f As Form) As Boolean
+        If Not f.Visible Then Return True
+        f.Enabled = True
+        f.Close()
+        Return False
+    End Function
+
     ''' <summary>
     ''' Mono's X11 driver drops the input of every window under the top of its modal-window stack,
     ''' so a dialog left on it makes the main window deaf.
@@ -367,6 +375,7 @@ Public Class HistoryJobTests
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim douTxt As String = Put("txt", "dou.txt", {})
         Dim houTxt As String = Put("txt", "hou.txt", {})
+        Dim closed As Boolean
         For Each pass As String In {douTxt, houTxt}
             File.Delete(pass)
             Dim target As String = pass
@@ -377,9 +386,10 @@ Public Class HistoryJobTests
                                    s.optHOU.Checked = (target = houTxt)
                                    s.optDOU.Checked = (target = douTxt)
                                    Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, target, s.cdiagFilesSave))
-                                   Assert.False(s.Visible)
+                                   closed = ClosedItself(s)
                                End Sub)
             Assert.Equal({"frmSave"}, msgs)
+            Assert.True(closed)
         Next
         Dim dou() As String = File.ReadAllLines(douTxt)
         Dim hou() As String = File.ReadAllLines(houTxt)
@@ -393,6 +403,7 @@ Public Class HistoryJobTests
     Public Sub J13_CreatesAReportFromAnOpenLogThatOpensAgain()
         Open(MakeLog(), FileTypeEnum.Log_Any)
         Dim rpt As String = Put("rpt", "04321.rpt", {})
+        Dim closed As Boolean
         File.Delete(rpt)
         Dim msgs = Dialogs(Sub() MainForm().Save.PerformClick(),
                            Sub(f, t)
@@ -400,8 +411,10 @@ Public Class HistoryJobTests
                                Assert.Equal({"03/01/2024", "03/03/2024"}, {s.txtFrom.Text, s.txtTo.Text})
                                s.optReport.Checked = True
                                Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, rpt, s.cdiagFilesSave))
+                               closed = ClosedItself(s)
                            End Sub)
         Assert.Equal({"frmSave"}, msgs)
+        Assert.True(closed)
         Assert.True(File.Exists(rpt))
         Dim logRows As List(Of String) = Rows()
         Assert.Empty(Open(rpt, FileTypeEnum.Rpt_Any))
@@ -415,14 +428,17 @@ Public Class HistoryJobTests
         File.Delete(Path.ChangeExtension(log, ".bak"))
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim inner As New List(Of String)
+        Dim closed As Boolean
         Dim msgs = Dialogs(Sub() MainForm().Save.PerformClick(),
                            Sub(f, t)
                                Dim s As frmSave = f
                                Assert.True(s.optAppend.Enabled And s.optAppend.Checked)
                                inner = Nested(Sub() Press(s.cmdSave))
+                               closed = ClosedItself(s)
                            End Sub)
         Assert.Equal({"frmSave"}, msgs)
         Assert.Empty(inner)
+        Assert.True(closed)
         Assert.Equal(N300Log(SN, DefaultPassword, Location, LogRecords()), File.ReadAllBytes(Path.ChangeExtension(log, ".bak")))
         Open(log, FileTypeEnum.Log_Any)
         Dim rows As List(Of String) = Me.Rows()
