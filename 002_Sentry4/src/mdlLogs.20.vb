@@ -163,8 +163,8 @@ Partial Public Module mdlLogs
         End If
 
         ' HOU details come from the file name and the raw records, which are not used for a
-        ' CatMaster file.
-        If (ShowHOU = True) And (curFileType <> FileTypes.CatMaster) Then
+        ' CatMaster file, nor for an N400 module, whose lines ModFileData writes.
+        If (ShowHOU = True) And (curFileType <> FileTypes.CatMaster) And (curFileType <> FileTypes.ActiveLog) Then
 
             ' PICK UP THE UNIT TYPE FROM THE FILE NAME
             If (curFileType = FileTypes.ActiveLog) Or (curFileType = FileTypes.Expansion) Then Popup = curTempFilename _

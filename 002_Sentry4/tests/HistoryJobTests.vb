@@ -397,6 +397,22 @@ Public Class HistoryJobTests
         Assert.DoesNotContain(dou, Function(l) l.StartsWith(" HOU"))
         Assert.Equal(48, hou.Count(Function(l) l.StartsWith(" HOU - ")))
         Assert.Equal(hou.Length - 48, dou.Length)
+
+        ' An N400 module with its HOUs, which ModFileData writes.
+        Open(MakeN400(), FileTypeEnum.Mod_Any)
+        Dim n400Txt As String = Put("txt", "n400.txt", {})
+        File.Delete(n400Txt)
+        Dim inner As New List(Of String)
+        Dialogs(Sub() MainForm().Save.PerformClick(),
+                Sub(f, t)
+                    Dim s As frmSave = f
+                    s.optHOU.Checked = True
+                    inner = Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, n400Txt, s.cdiagFilesSave))
+                    closed = ClosedItself(s)
+                End Sub)
+        Assert.Equal({""}, inner)
+        Assert.True(closed)
+        Assert.True(File.ReadAllLines(n400Txt).Count(Function(l) l.Contains("HOU")) >= 48)
     End Sub
 
     <Fact>
