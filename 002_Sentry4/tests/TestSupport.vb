@@ -5,6 +5,15 @@ Imports System.Windows.Forms
 
 ' The jobs share the program's module state and its one main form, so the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+' The job classes leave module state behind that some others stall on; they run in this order.
+<Assembly: TestCollectionOrderer("Sentry4.Tests.JobClassOrder", "Sentry4.Tests")>
+
+Public Class JobClassOrder : Implements Xunit.ITestCollectionOrderer
+    Public Function OrderTestCollections(ByVal collections As IEnumerable(Of Xunit.Abstractions.ITestCollection)) As IEnumerable(Of Xunit.Abstractions.ITestCollection) Implements Xunit.ITestCollectionOrderer.OrderTestCollections
+        Dim order As String() = {".MonitoringJobTests", ".ControllerJobTests", ".ShellJobTests", ".HistoryJobTests", ".ModuleCableJobTests", ".StartTests"}
+        Return collections.OrderBy(Function(c) Array.FindIndex(order, Function(n) c.DisplayName.EndsWith(n)))
+    End Function
+End Class
 
 ''' <summary>
 ''' What the job tests share: one UI thread that owns the program's forms, the folder the program
