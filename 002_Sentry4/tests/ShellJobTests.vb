@@ -45,7 +45,8 @@ Public Class ShellJobTests
     ' boxes' texts.
     Private Shared Function Steps(ByVal run As Action, ByVal answer As Action(Of Form)) As List(Of String)
         Dim texts As New List(Of String)
-        Dim handled As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        ' Dialogs used before stay loaded, hidden, and are answered when they show again.
+        Dim handled As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible))
         Using watch As New Timer()
             watch.Interval = 50
             AddHandler watch.Tick, Sub()
@@ -194,6 +195,8 @@ Public Class ShellJobTests
             Assert.Equal("2.50", File.ReadAllLines(prm)(2))
             Assert.Equal({"Value is outside the valid range!"}, messages)
         Finally
+            ' A fresh editor for the next job, with its own file dialogs, as a new start has.
+            OnUi(Sub() Sentry4.My.MyProject.Forms.frmParamEdit = Nothing)
             File.Delete(prm)
         End Try
     End Sub
