@@ -85,6 +85,9 @@ Partial Public Module mdlLogs
         logFilename = My.Application.Info.DirectoryPath & "\log\" & bralalixFormat(sn, "00000") & ".log"
         logCTFilename = My.Application.Info.DirectoryPath & "\log\" & bralalixFormat(sn, "00000") & ".tlg"
         logtmpFilename = curTempFilename
+        ' The temp log's header is read before FileOpen below locks the file against ExtractText.
+        brdtype = ExtractUnitType(logtmpFilename, 5)
+        protype = ExtractFWVer(logtmpFilename, 5)
 
         ' ivlnum sets how many interval slots are merged later; -1 ends with False.
         ivlnum = ExtractHOUIvl(curFilename, curFileType)
@@ -333,8 +336,6 @@ Partial Public Module mdlLogs
 
         '--All of the log header information stays the same just copy
         '     and paste it in the temp log.
-        brdtype = ExtractUnitType(logtmpFilename, 5)
-        protype = ExtractFWVer(logtmpFilename, 5)
 
         '  Copy the first two lines from the old log
         '  to the new log.  These lines are the same
@@ -668,7 +669,8 @@ Partial Public Module mdlLogs
             ' A log record matches the temp candidate in three cases. The bytes can be identical.
             ' The candidate can be an &H8 status record whose bytes between the two tags equal the
             ' log record's, so an &H10 copy of the same status still matches. Or the candidate can
-            ' be an interval record with the same tag and timestamp (the first 8 bytes).
+            ' have the same tag and timestamp (the first 8 bytes): an interval record, or a status
+            ' record that an earlier append stored as one record per change.
             found = False
             If tmpStr = tmpLine Then
                 found = True
@@ -679,7 +681,7 @@ Partial Public Module mdlLogs
                 End If
             End If
             If Not found And Len(tmpStr) > 8 And Len(tmpLine) > 8 Then
-                If Asc(comp_currString) = 32 And Left(tmpStr, 8) = Left(tmpLine, 8) Then
+                If Left(tmpStr, 8) = Left(tmpLine, 8) Then
                     found = True
                 End If
             End If

@@ -500,7 +500,7 @@ Partial Public Module mdlLogs
                     Exit Function
                 End If
             Next p
-            tStr = ""
+            tStr = Chr(0) & Chr(recLogStart) & Chr(recLogStart) & Chr(recLogEnd) 'Pad byte, then the empty record area the readers take from 402: start and end of log
             Print(fnum, tStr)
             If Err.Number <> 0 Then
                 Call Err.Clear()

@@ -234,7 +234,8 @@ Partial Public Module mdlLogs
         Do While Not EOF(Pt)
             FileGet(Pt, Data)
             If Err.Number <> 0 Then Call Err.Clear() : FileClose(Pt) : Call Err.Clear() : FileClose(TempPt) : Call Err.Clear() : Exit Function
-            If Not EOF(Pt) Then Print(TempPt, Chr(Data))
+            ' EOF turns True as the last byte is read, so every byte read is copied (the end byte too).
+            Print(TempPt, Chr(Data))
             If Err.Number <> 0 Then Call Err.Clear() : FileClose(Pt) : Call Err.Clear() : FileClose(TempPt) : Call Err.Clear() : Exit Function
         Loop
         ' The old log must be closed before it can be deleted below.

@@ -156,7 +156,7 @@ Partial Public Module mdlLogs
         Next
 
         ' The rest comes from the unit's log when there is one for this serial number; otherwise
-        ' the text fields and limits are blank and the package type is 2, as a new log has them.
+        ' the text fields are blank, the limits the mode's defaults and the package type is 2.
         LogFilename = My.Application.Info.DirectoryPath & "\log\" & bralalixFormat(SN, "00000") & ".log"
         If ValidLogFileExist(LogFilename) Then
             If ExtractSN(LogFilename, ftypeLog3) = SN Then
@@ -172,6 +172,10 @@ Partial Public Module mdlLogs
         Else
             For i = LogN300CompanyStart To lptrMMType - 2
                 Header(i) = 32
+            Next
+            For i = 0 To 4
+                Header(lptrLoLimit - 1 + i) = CByte(Asc(Mid(bralalixFormat(LoLimitDef(UnitMode), "0.000"), i + 1, 1)))
+                Header(lptrHiLimit - 1 + i) = CByte(Asc(Mid(bralalixFormat(HiLimitDef(UnitMode), "0.000"), i + 1, 1)))
             Next
             Header(lptrMMType - 1) = 2
         End If

@@ -267,6 +267,23 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
+    Public Sub J07_AModuleWithoutItsUnitsLogHasUsageDetailsAgainstTheDefaultLimits()
+        File.Delete(Path.Combine(ProgramFolder, "log", "05555.log"))
+        Open(Put("mod", "05555.mod", N300Mod(5555, DefaultPassword, Location, ModRecords())), FileTypeEnum.Mod_Any)
+        Dim hou As String = ""
+        Dim tag As String = RowTag("DOU - 12.0000")
+        Dim msgs = Dialogs(Sub() ShowDetails(tag),
+                           Sub(f, t)
+                               Dim h As frmHOU = TryCast(f, frmHOU)
+                               If h Is Nothing Then Exit Sub
+                               hou = h.lvHOU.Items.Count & " " & h.lvHOU.Items(0).Text & " " & h.lblLoInjRate.Text
+                               Press(h.cmdClose)
+                           End Sub)
+        Assert.Equal({"frmHOU"}, msgs)
+        Assert.Equal("24 HOU  -  0.5000 Lbs. @ 0.500 lbs/MMCF 0.500 lbs/MMCF", hou)
+    End Sub
+
+    <Fact>
     Public Sub J07_N400RowsShowTheirDetails()
         Open(MakeN400(), FileTypeEnum.Mod_Any)
         Dim seen As New List(Of String)

@@ -210,6 +210,61 @@ Public Class ModuleCableJobTests
         Assert.True(ReadsEmpty(clsMMCable.YZMM_Type.N400))
     End Sub
 
+    <Fact>
+    Public Sub AModulesDownloadsAppendToTheLogSetupMadeEachRecordOnce()
+        Dim image As String = Plug(New Byte(&H1FFFF) {})
+        Dim log As String = Beside("log", "31006.log")
+        Beside("log", "31006.bak")
+        Dim modFile As String = Beside("mod", "31006.mod")
+        Assert.Equal({Done}, Setup(Sub(cfg)
+                                       cfg.optN300.Checked = True
+                                       cfg.updnSerialNumber.Value = 31006
+                                       cfg.cbOUInterval.SelectedIndex = 0
+                                       cfg.txtUnitLocation.Text = "North Gate"
+                                   End Sub))
+
+        ' The unit logs to the module: power up and start, parameters, an alarm on, a DOU.
+        Dim day1 As New Date(2024, 3, 4)
+        Dim records As New List(Of Byte())({LogStart(), Status(&H8, day1.AddHours(8), &H84, 0, 0, 0), Parm(day1.AddHours(8), 50),
+                                            Status(&H10, day1.AddHours(14), &H80, &H80, 0, 0), DOU(day1.AddDays(1).AddHours(6), 10000, 5000)})
+        Dim logged As Func(Of String) =
+            Function()
+                Dim mm() As Byte = File.ReadAllBytes(image)
+                mm(8) = 1 : mm(9) = Asc("1") : mm(10) = Asc("0") : mm(14) = &HAA : mm(15) = &H55
+                Dim all() As Byte = records.SelectMany(Function(r) r).Concat({CByte(2)}).ToArray()
+                all.CopyTo(mm, &H4000)
+                File.WriteAllBytes(image, mm)
+                Download()
+                Return String.Join(vbLf, Rows())
+            End Function
+
+        Dim modRows As String = logged()
+        Assert.Empty(Append())
+        Assert.Equal(modRows, LogRows(log))
+
+        ' The same download again adds nothing.
+        Dim once() As Byte = File.ReadAllBytes(log)
+        OnUi(Sub() LoadFile(modFile, FileTypeEnum.Mod_Any))
+        Append()
+        Assert.Equal(once, File.ReadAllBytes(log))
+
+        ' A later download holds the earlier records too; only the new ones are added.
+        records.AddRange({Status(&H10, day1.AddDays(1).AddHours(9), &H80, 0, 0, 0), DOU(day1.AddDays(2).AddHours(6), 10000, 6000)})
+        modRows = logged()
+        Assert.Empty(Append())
+        Assert.Equal(modRows, LogRows(log))
+
+        ' Setting the module up again revises the log's header and keeps its records.
+        Assert.Equal({Done}, Setup(Sub(cfg)
+                                       cfg.optN300.Checked = True
+                                       cfg.updnSerialNumber.Value = 31006
+                                       cfg.cbOUInterval.SelectedIndex = 0
+                                       cfg.txtUnitLocation.Text = "North Gate"
+                                       cfg.txtCompanyName.Text = "Acme Gas"
+                                   End Sub))
+        Assert.Equal(modRows, LogRows(log))
+    End Sub
+
     ' --- The jobs, as the menus start them -------------------------------------------------------
 
     ' Module ▸ Setup: fill sets the form's fields, then Init Module is pressed; returns the messages.
@@ -223,6 +278,36 @@ Public Class ModuleCableJobTests
                     said.AddRange(Answered(Sub() cfg.cmdInit.PerformClick()))
                 End Sub)
         Return said.ToArray()
+    End Function
+
+    ' File ▸ Save as with "Append to the LOG file", which must be offered; returns the messages.
+    Private Function Append() As String()
+        Dim said As New List(Of String)
+        Dialogs(Sub() MainForm().Save.PerformClick(),
+                Sub(f, text)
+                    Dim s As frmSave = TryCast(f, frmSave)
+                    If s Is Nothing Then Exit Sub
+                    Assert.True(s.optAppend.Enabled)
+                    s.optAppend.Checked = True
+                    said.AddRange(Answered(Sub() s.cmdSave.PerformClick()))
+                End Sub)
+        Return said.ToArray()
+    End Function
+
+    ' The rows of the open file's list, one a line: event, time, date.
+    Private Function Rows() As List(Of String)
+        Dim list As New List(Of String)
+        OnUi(Sub()
+                 For Each item As ListViewItem In MainForm().lvEventLog.Items
+                     list.Add(item.Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text)
+                 Next
+             End Sub)
+        Return list
+    End Function
+
+    Private Function LogRows(ByVal log As String) As String
+        Assert.Empty(Dialogs(Sub() LoadFile(log, FileTypeEnum.Log_Any)))
+        Return String.Join(vbLf, Rows())
     End Function
 
     Private Function Download() As String()
@@ -252,7 +337,7 @@ Public Class ModuleCableJobTests
             watch.Interval = 50
             AddHandler watch.Tick, Sub()
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                           If f.Modal AndAlso f.Visible AndAlso TypeOf f IsNot frmMMConfig AndAlso f.DialogResult = DialogResult.None Then
+                                           If f.Modal AndAlso f.Visible AndAlso TypeOf f IsNot frmMMConfig AndAlso TypeOf f IsNot frmSave AndAlso f.DialogResult = DialogResult.None Then
                                                seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                                f.DialogResult = DialogResult.OK
                                            End If
