@@ -33,8 +33,8 @@ Module mdlBRALALIX
     '============================================================================================================
     Public Function bralalixFormat(source As Object, Optional formatStr As String = "") As String
 
-        '''''' Fix for IsDate() issue 
-        If MM_N400.DateFix.IsDate_US(source) Then
+        ' A number is formatted as a number, though text such as "7.1" also reads as a date.
+        If Not IsNumeric(source) AndAlso MM_N400.DateFix.IsDate_US(source) Then
             Dim dateObj As Date = MM_N400.DateFix.CDate_US(source)
             bralalixFormat = Format(dateObj, formatStr).ToString
         ElseIf IsNumeric(source) Then

@@ -161,42 +161,75 @@ Public Class ShellJobTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ParameterFileEditorStartsWithDefaultsSavesReopensAndRefusesAnOutOfRangeValue()
-        Dim prm As String = Path.Combine(Folder("prm"), "shelljobs.prm")
-        File.Delete(prm)
-        Dim shown As New List(Of String)
+    ' Setup ▸ Parameter Files: runs the user's steps in the editor, each file dialog picking prm, and
+    ' returns the message boxes' texts. A fresh editor follows, with its own file dialogs, as a new
+    ' start has.
+    Private Shared Function InParamEditor(ByVal prm As String, ByVal run As Action(Of Sentry4.frmParamEdit)) As List(Of String)
         Dim messages As List(Of String) = Nothing
         Try
             Dialogs(Sub() Sentry4.mdlParameters.ShowParamEditForm(Sentry4.mdlParameters.prmscrnGenEdit),
                     Sub(f, text)
                         Dim editor As Sentry4.frmParamEdit = Sentry4.My.MyProject.Forms.frmParamEdit
                         If f IsNot editor Then Exit Sub
-                        ' What the user sees: an editor that takes input, with the defaults.
-                        shown.Add(editor.Enabled & " " & editor.txtInjRate.Text)
-                        messages = Steps(Sub()
-                                             editor.txtInjRate.Text = "2.50"
-                                             editor.cmdSave.PerformClick()
-                                             editor.cmdClear.PerformClick()
-                                             shown.Add(editor.txtInjRate.Text)
-                                             editor.cmdOpen.PerformClick()
-                                             shown.Add(editor.txtInjRate.Text)
-                                             editor.txtInjRate.Text = "999"
-                                             editor.cmdSave.PerformClick()
-                                             editor.cmdClose.PerformClick()
-                                         End Sub,
+                        messages = Steps(Sub() run(editor),
                                          Sub(dialog)
                                              ' A file dialog: the name the user picks.
                                              editor.cdiagFilesSave.FileName = prm
                                              editor.cdiagFilesOpen.FileName = prm
                                          End Sub)
                     End Sub)
+        Finally
+            OnUi(Sub() Sentry4.My.MyProject.Forms.frmParamEdit = Nothing)
+        End Try
+        Return messages
+    End Function
+
+    <Fact>
+    Public Sub ParameterFileEditorStartsWithDefaultsSavesReopensAndRefusesAnOutOfRangeValue()
+        Dim prm As String = Path.Combine(Folder("prm"), "shelljobs.prm")
+        File.Delete(prm)
+        Dim shown As New List(Of String)
+        Try
+            Dim messages As List(Of String) = InParamEditor(prm, Sub(editor)
+                                                                     ' What the user sees: an editor that takes input, with the defaults.
+                                                                     shown.Add(editor.Enabled & " " & editor.txtInjRate.Text)
+                                                                     editor.txtInjRate.Text = "2.50"
+                                                                     editor.cmdSave.PerformClick()
+                                                                     editor.cmdClear.PerformClick()
+                                                                     shown.Add(editor.txtInjRate.Text)
+                                                                     editor.cmdOpen.PerformClick()
+                                                                     shown.Add(editor.txtInjRate.Text)
+                                                                     editor.txtInjRate.Text = "999"
+                                                                     editor.cmdSave.PerformClick()
+                                                                     editor.cmdClose.PerformClick()
+                                                                 End Sub)
             Assert.Equal({"True 1.00", "1.00", "2.50"}, shown)
             Assert.Equal("2.50", File.ReadAllLines(prm)(2))
             Assert.Equal({"Value is outside the valid range!"}, messages)
         Finally
-            ' A fresh editor for the next job, with its own file dialogs, as a new start has.
-            OnUi(Sub() Sentry4.My.MyProject.Forms.frmParamEdit = Nothing)
+            File.Delete(prm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParameterEditorKeepsADecimalThatAlsoReadsAsADateWhenTheFieldIsLeftAndSavesIt()
+        Dim prm As String = Path.Combine(Folder("prm"), "shelljobs.prm")
+        File.Delete(prm)
+        Dim shown As String = Nothing
+        Try
+            Dim messages As List(Of String) = InParamEditor(prm, Sub(editor)
+                                                                     ' "7.15" parses as 15 July too; the user types it and moves on.
+                                                                     editor.txtChemDensity.Select()
+                                                                     editor.txtChemDensity.Text = "7.15"
+                                                                     editor.txtInjRate.Select()
+                                                                     shown = editor.txtChemDensity.Text
+                                                                     editor.cmdSave.PerformClick()
+                                                                     editor.cmdClose.PerformClick()
+                                                                 End Sub)
+            Assert.Equal("7.15", shown)
+            Assert.Equal("7.15", File.ReadAllLines(prm)(5))
+            Assert.Empty(messages)
+        Finally
             File.Delete(prm)
         End Try
     End Sub
