@@ -809,7 +809,51 @@ Friend Class frmMMConfig
 
     Public Function VerifyCriticalLogFileData() As Integer
 
-        Beep()
+        ' PURPOSE : Called to verify that the fields which cannot be modified
+        '           match those in the source .log file.
+        ' PARAMS  : ** None **
+        ' RETURNS : verOK         - All data verified
+        '           otherwise the sum of the flags of the fields that differ
+        '           (verLoc, verSN, verMode, verModule, verPassword, verCHour,
+        '           verHOUIvl)
+        ' --- Code -------------------------------------------------
+
+        VerifyCriticalLogFileData = 0
+
+        ' Verify Unit Location
+        If Trim(mdlLogs.ExtractLocation(SourceFileName, 5)) <> Trim(txtUnitLocation.Text) Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verLoc
+        End If
+
+        ' Verify Serial Number
+        If mdlLogs.ExtractSN(SourceFileName, 5) <> updnSerialNumber.Value Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verSN
+        End If
+
+        ' Verify System Mode
+        If mdlLogs.ExtractUnitMode(SourceFileName, 5) <> cbMode.SelectedIndex + 1 Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verMode
+        End If
+
+        ' Verify Module Type (the package type cmdInit_Click gives the N300 log)
+        If mdlLogs.ExtractMMType(SourceFileName, 5) <> 2 Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verModule
+        End If
+
+        ' Verify System Password
+        If Trim(mdlLogs.ExtractPassword(SourceFileName, 5)) <> Trim(lblPswd.Text) Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verPassword
+        End If
+
+        ' Verify Contract Hour
+        If mdlLogs.ExtractCHour(SourceFileName, 5) <> Val(cbContractHour.Text) Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verCHour
+        End If
+
+        ' Verify HOU Interval
+        If mdlLogs.ExtractHOUIvl(SourceFileName, 5) <> cbOUInterval.SelectedIndex + 1 Then
+            VerifyCriticalLogFileData = VerifyCriticalLogFileData + verHOUIvl
+        End If
 
     End Function
 

@@ -76,6 +76,24 @@ Public Class ModuleCableJobTests
     End Sub
 
     <Fact>
+    Public Sub SetupMM300RefusesAUnitLocationOtherThanTheUnitLogsAndLeavesLogAndModule()
+        Dim image As String = Plug(New Byte(&H1FFFF) {})
+        Dim log As String = Beside("log", "31006.log")
+        Dim fill As Action(Of frmMMConfig) = N300Setup(31006, "North Gate")
+        Assert.Equal({Done}, Setup(fill))
+
+        Assert.Equal({"The Unit Location does not match - This field cannot be modified!"},
+                     Setup(Sub(cfg)
+                               fill(cfg)
+                               cfg.txtUnitLocation.Text = "South Gate"
+                           End Sub))
+        OnUi(Sub()
+                 Assert.Equal("North Gate", Trim(ExtractLocation(log, ftypeLog3)))
+                 Assert.Equal("North Gate", Trim(ExtractLocation(image, ftypeMod3)))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SetupMM400WritesTheN400HeaderThatTheDownloadedModPreFillsTheFormWith()
         Plug(New Byte(&H7FFFF) {})
         Assert.Equal({Done}, Setup(Sub(cfg)
@@ -161,12 +179,7 @@ Public Class ModuleCableJobTests
     Public Sub SetupRefusesInvalidEntriesAndAMissingModuleBeforeTouchingTheLog()
         Dim image As String = Plug(New Byte(&H1FFFF) {})
         Dim log As String = Beside("log", "31004.log")
-        Dim fill As Action(Of frmMMConfig) =
-            Sub(cfg)
-                cfg.optN300.Checked = True
-                cfg.updnSerialNumber.Value = 31004
-                cfg.txtUnitLocation.Text = "West Gate"
-            End Sub
+        Dim fill As Action(Of frmMMConfig) = N300Setup(31004, "West Gate")
 
         Assert.Equal({"'Unit Location' field cannot be left blank!"},
                      Setup(Sub(cfg)
@@ -223,6 +236,15 @@ Public Class ModuleCableJobTests
                     said.AddRange(Answered(Sub() cfg.cmdInit.PerformClick()))
                 End Sub)
         Return said.ToArray()
+    End Function
+
+    ' The least an N300 setup takes: the module type, a serial number and a unit location.
+    Private Shared Function N300Setup(ByVal serial As Integer, ByVal location As String) As Action(Of frmMMConfig)
+        Return Sub(cfg)
+                   cfg.optN300.Checked = True
+                   cfg.updnSerialNumber.Value = serial
+                   cfg.txtUnitLocation.Text = location
+               End Sub
     End Function
 
     Private Function Download() As String()
