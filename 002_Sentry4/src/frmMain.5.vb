@@ -17,6 +17,7 @@ Partial Friend Class frmMain
         If TaskIsRunning Then
             Beep()
             If Button.Name = "OMSToggle" Then
+                OMSToggle.Checked = Not OMSToggle.Checked ' CheckOnClick flipped it; put it back
             End If
             Exit Sub
         End If
@@ -24,6 +25,7 @@ Partial Friend Class frmMain
         If CommandPopup Then 'Only process the on/off button if the button a message box is present
             Beep()
             If Button.Name = "OMSToggle" Then
+                OMSToggle.Checked = Not OMSToggle.Checked ' CheckOnClick flipped it; put it back
             End If
             Exit Sub
         End If
