@@ -177,6 +177,7 @@ Partial Friend Class frmMain
                 If OMSToggle.Checked Then
                     'OMS is turned off
                     'Goto with the monitoring window so the user can turn it on if desired
+                    OpenRetries = 0 ' a new session gets its own 11 port opens
                     frmMonitorCfg.Hide()
                     frmMonitorCfg.ShowDialog()
 
