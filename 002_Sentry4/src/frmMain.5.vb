@@ -17,6 +17,7 @@ Partial Friend Class frmMain
         If TaskIsRunning Then
             Beep()
             If Button.Name = "OMSToggle" Then
+                OMSToggle.Checked = Not OMSToggle.Checked ' CheckOnClick flipped it; put it back
             End If
             Exit Sub
         End If
@@ -24,6 +25,7 @@ Partial Friend Class frmMain
         If CommandPopup Then 'Only process the on/off button if the button a message box is present
             Beep()
             If Button.Name = "OMSToggle" Then
+                OMSToggle.Checked = Not OMSToggle.Checked ' CheckOnClick flipped it; put it back
             End If
             Exit Sub
         End If
@@ -175,6 +177,7 @@ Partial Friend Class frmMain
                 If OMSToggle.Checked Then
                     'OMS is turned off
                     'Goto with the monitoring window so the user can turn it on if desired
+                    OpenRetries = 0 ' a new session gets its own 11 port opens
                     frmMonitorCfg.Hide()
                     frmMonitorCfg.ShowDialog()
 

@@ -76,6 +76,24 @@ Public Class ModuleCableJobTests
     End Sub
 
     <Fact>
+    Public Sub SetupMM300RefusesAUnitLocationOtherThanTheUnitLogsAndLeavesLogAndModule()
+        Dim image As String = Plug(New Byte(&H1FFFF) {})
+        Dim log As String = Beside("log", "31006.log")
+        Dim fill As Action(Of frmMMConfig) = N300Setup(31006, "North Gate")
+        Assert.Equal({Done}, Setup(fill))
+
+        Assert.Equal({"The Unit Location does not match - This field cannot be modified!"},
+                     Setup(Sub(cfg)
+                               fill(cfg)
+                               cfg.txtUnitLocation.Text = "South Gate"
+                           End Sub))
+        OnUi(Sub()
+                 Assert.Equal("North Gate", Trim(ExtractLocation(log, ftypeLog3)))
+                 Assert.Equal("North Gate", Trim(ExtractLocation(image, ftypeMod3)))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SetupMM400WritesTheN400HeaderThatTheDownloadedModPreFillsTheFormWith()
         Plug(New Byte(&H7FFFF) {})
         Assert.Equal({Done}, Setup(Sub(cfg)
@@ -161,12 +179,7 @@ Public Class ModuleCableJobTests
     Public Sub SetupRefusesInvalidEntriesAndAMissingModuleBeforeTouchingTheLog()
         Dim image As String = Plug(New Byte(&H1FFFF) {})
         Dim log As String = Beside("log", "31004.log")
-        Dim fill As Action(Of frmMMConfig) =
-            Sub(cfg)
-                cfg.optN300.Checked = True
-                cfg.updnSerialNumber.Value = 31004
-                cfg.txtUnitLocation.Text = "West Gate"
-            End Sub
+        Dim fill As Action(Of frmMMConfig) = N300Setup(31004, "West Gate")
 
         Assert.Equal({"'Unit Location' field cannot be left blank!"},
                      Setup(Sub(cfg)
@@ -213,15 +226,14 @@ Public Class ModuleCableJobTests
     <Fact>
     Public Sub AModulesDownloadsAppendToTheLogSetupMadeEachRecordOnce()
         Dim image As String = Plug(New Byte(&H1FFFF) {})
-        Dim log As String = Beside("log", "31006.log")
-        Beside("log", "31006.bak")
-        Dim modFile As String = Beside("mod", "31006.mod")
-        Assert.Equal({Done}, Setup(Sub(cfg)
-                                       cfg.optN300.Checked = True
-                                       cfg.updnSerialNumber.Value = 31006
-                                       cfg.cbOUInterval.SelectedIndex = 0
-                                       cfg.txtUnitLocation.Text = "North Gate"
-                                   End Sub))
+        Dim log As String = Beside("log", "31007.log")
+        Beside("log", "31007.bak")
+        Dim modFile As String = Beside("mod", "31007.mod")
+        Dim fill As Action(Of frmMMConfig) = Sub(cfg)
+                                                 N300Setup(31007, "North Gate")(cfg)
+                                                 cfg.cbOUInterval.SelectedIndex = 0
+                                             End Sub
+        Assert.Equal({Done}, Setup(fill))
 
         ' The unit logs to the module: power up and start, parameters, an alarm on, a DOU.
         Dim day1 As New Date(2024, 3, 4)
@@ -256,10 +268,7 @@ Public Class ModuleCableJobTests
 
         ' Setting the module up again revises the log's header and keeps its records.
         Assert.Equal({Done}, Setup(Sub(cfg)
-                                       cfg.optN300.Checked = True
-                                       cfg.updnSerialNumber.Value = 31006
-                                       cfg.cbOUInterval.SelectedIndex = 0
-                                       cfg.txtUnitLocation.Text = "North Gate"
+                                       fill(cfg)
                                        cfg.txtCompanyName.Text = "Acme Gas"
                                    End Sub))
         Assert.Equal(modRows, LogRows(log))
@@ -294,20 +303,18 @@ Public Class ModuleCableJobTests
         Return said.ToArray()
     End Function
 
-    ' The rows of the open file's list, one a line: event, time, date.
-    Private Function Rows() As List(Of String)
-        Dim list As New List(Of String)
-        OnUi(Sub()
-                 For Each item As ListViewItem In MainForm().lvEventLog.Items
-                     list.Add(item.Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text)
-                 Next
-             End Sub)
-        Return list
-    End Function
-
     Private Function LogRows(ByVal log As String) As String
         Assert.Empty(Dialogs(Sub() LoadFile(log, FileTypeEnum.Log_Any)))
         Return String.Join(vbLf, Rows())
+    End Function
+
+    ' The least an N300 setup takes: the module type, a serial number and a unit location.
+    Private Shared Function N300Setup(ByVal serial As Integer, ByVal location As String) As Action(Of frmMMConfig)
+        Return Sub(cfg)
+                   cfg.optN300.Checked = True
+                   cfg.updnSerialNumber.Value = serial
+                   cfg.txtUnitLocation.Text = location
+               End Sub
     End Function
 
     Private Function Download() As String()
