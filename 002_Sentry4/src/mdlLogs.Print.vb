@@ -96,10 +96,13 @@ Partial Public Module mdlLogs
         On Error Resume Next
         Err.Clear()
 
-        MarginL = ev.MarginBounds.Left
-        MarginTop = ev.MarginBounds.Top
-        MarginBot = ev.MarginBounds.Bottom
-        PageX = ev.MarginBounds.Width
+        ' The margins are in hundredths of an inch. Mono's printer draws in points whatever the
+        ' page unit, so the page is drawn in points everywhere.
+        ev.Graphics.PageUnit = System.Drawing.GraphicsUnit.Point
+        MarginL = ev.MarginBounds.Left * 72 / 100
+        MarginTop = ev.MarginBounds.Top * 72 / 100
+        MarginBot = ev.MarginBounds.Bottom * 72 / 100
+        PageX = ev.MarginBounds.Width * 72 / 100
         TextY = CInt(printFont.GetHeight(ev.Graphics))
         Gap = 2
         Clearance = CInt(ev.Graphics.MeasureString("    ", printFont).Width)

@@ -510,6 +510,48 @@ Public Class HistoryJobTests
         Assert.Empty(inner)
     End Sub
 
+    ''' <summary>
+    ''' Prints the open file with DOU's + HOU's and reads the pages back from the PDF printer's
+    ''' output in ~/PDF (README) with pdftotext: the text lines of the new PDF whose header names
+    ''' the file, spaces collapsed and the "ff" ligature spelt out.
+    ''' </summary>
+    Private Shared Function PrintedLines(ByVal modFile As String) As String()
+        Dim outDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before() As String = If(Directory.Exists(outDir), Directory.GetFiles(outDir), {})
+        Dialogs(Sub() MainForm().mnuFilePrint_Click(Nothing, EventArgs.Empty),
+                Sub(f, t)
+                    CType(f, frmPrint).optHOU.Checked = True
+                    Assert.Empty(Nested(Sub() Press(CType(f, frmPrint).cmdPrint)))
+                End Sub)
+        For tries As Integer = 1 To 120
+            Threading.Thread.Sleep(500)
+            If Not Directory.Exists(outDir) Then Continue For
+            For Each pdf As String In Directory.GetFiles(outDir).Except(before)
+                If Not File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF") Then Continue For
+                Dim reader As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim lines() As String = reader.StandardOutput.ReadToEnd().Split({vbCr, vbLf, vbFormFeed}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) String.Join(" ", l.Replace(ChrW(&HFB00), "ff").Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToArray()
+                If lines.Any(Function(l) l.StartsWith("File: " & Left(modFile, 30))) Then Return lines
+            Next
+        Next
+        Return {}
+    End Function
+
+    <Fact>
+    Public Sub J16_PrintedPagesHoldEveryColumnTheFooterAndEachHOULineOnce()
+        MakeLog()
+        Dim modFile As String = MakeMod()
+        Open(modFile, FileTypeEnum.Mod_Any)
+        Dim pages() As String = PrintedLines(modFile)
+        For Each row As String In Rows()
+            Assert.Contains(String.Join(" ", row.Split({"|"c, " "c}, StringSplitOptions.RemoveEmptyEntries)), pages)
+        Next
+        ' Two DOUs of 24 hours across the page break, each hour once; a footer on both pages.
+        Assert.Equal(48, pages.Where(Function(l) l.StartsWith("HOU - ")).Distinct().Count())
+        Assert.Equal(48, pages.Count(Function(l) l.StartsWith("HOU - ")))
+        Assert.Equal(2, pages.Count(Function(l) l.StartsWith("Alarm Count: ")))
+        Assert.Contains("Page 2", pages)
+    End Sub
+
     <Fact>
     Public Sub J17_EachOfferedGraphIsShownAndTheProgramGoesOn()
         MakeLog()
