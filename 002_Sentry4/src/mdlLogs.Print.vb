@@ -136,7 +136,18 @@ Partial Public Module mdlLogs
         LinesOnPage = 0
 
         Do While MiscY <= LastY
-            If PrintHOU Then
+            If PrintHOU AndAlso Left(CStr(frmMain.lvEventLog.Items(i_).Tag), 1) = "Z" Then
+                ' An N400 HOU line is the next line of the text export's, its period the last
+                ' characters.
+                LeftText = Split(Print_DOUData, vbCrLf)(0)
+                Print_DOUData = Mid(Print_DOUData, Len(LeftText) + 3)
+                RightText = Right(LeftText, Len("HH:mm - HH:mm  (MM/dd)"))
+                LeftText = RTrim(Left(LeftText, Len(LeftText) - Len(RightText)))
+                If Print_DOUData = "" Then
+                    PrintHOU = False
+                    i_ = i_ + 1
+                End If
+            ElseIf PrintHOU Then
                 LeftText = BRALALIX_Print_HOULine(Print_DOUData, Print_HOUCnt, UType, UMode, CHour, Kfl, Kod, OUCnt, LoLimit, HiLimit, RightText)
                 Print_HOUCnt = Print_HOUCnt + 1
                 ' N300 slots count up from 0 to OUCnt, N200 slots from -24 to 0.
@@ -160,6 +171,8 @@ Partial Public Module mdlLogs
                             Print_DOUData = ExtractText(FName, Ptr + 1, 136)
                     End Select
                 End If
+                ' N400 rows take their HOU lines from the text export, after the row's own line.
+                If ShowHOU_ And Left(TagText, 1) = "Z" And Not MyModFile Is Nothing Then Print_DOUData = Mid(MyModFile.Get_TXT_File_Data_Item(Item, True), Len(MyModFile.Get_TXT_File_Data_Item(Item, False)) + 3)
                 If Print_DOUData <> "" Then
                     If Left(TagText, 1) = "d" Then
                         ' "d" records carry no slot count; they always hold 24 hours.

@@ -553,6 +553,15 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
+    Public Sub J16_PrintsTheHOULinesOfAnN400Module()
+        Dim modFile As String = MakeN400()
+        Open(modFile, FileTypeEnum.Mod_Any)
+        Dim pages() As String = PrintedLines(modFile)
+        ' The 48 hourly records under their three DOUs, each once with its period, across the page break.
+        Assert.Equal(48, pages.Count(Function(l) Text.RegularExpressions.Regex.IsMatch(l, "^HOU - .* \d\d:\d\d - \d\d:\d\d \(\d\d/\d\d\)$")))
+    End Sub
+
+    <Fact>
     Public Sub J17_EachOfferedGraphIsShownAndTheProgramGoesOn()
         MakeLog()
         Dim titles As New List(Of String)
