@@ -534,6 +534,7 @@ Partial Module mdlLogs
 
         Select Case FileType
             Case FileTypeEnum.Mod_Any
+                If FileData(BytePosEnum.MODProdCode1st) = &H55 And FileData(BytePosEnum.MODProdCode2nd) = &HAA Then IntFileType = LogFileType.Mod_400_ISS_PPB_HVT
                 If FileData(BytePosEnum.MODProdCode1st) = &HAA And FileData(BytePosEnum.MODProdCode2nd) = &H55 And FileData(BytePosEnum.MODSectorSize1st) = &H55 And FileData(BytePosEnum.MODSectorSize2nd) = &HAA Then
                     IntFileType = LogFileType.Rpt_400_ISS_CORR
                 End If
@@ -541,6 +542,7 @@ Partial Module mdlLogs
                     IntFileType = LogFileType.Log_400_ISS_CORR
                 End If
             Case FileTypeEnum.Log_Any
+                If FileData(BytePosEnum.LOGProdCode1st) = &H55 And FileData(BytePosEnum.LOGProdCode2nd) = &HAA Then IntFileType = LogFileType.Log_400_CAL
                 If FileData(BytePosEnum.LOGProdCode1st) = &H3C And FileData(BytePosEnum.LOGProdCode2nd) = &HC3 And FileData(BytePosEnum.LOGSectorSize1st) = &H96 And FileData(BytePosEnum.LOGSectorSize2nd) = &H69 Then
                     IntFileType = LogFileType.Mod_400_CSS
                 End If
@@ -548,6 +550,7 @@ Partial Module mdlLogs
                     IntFileType = LogFileType.Rpt_400_CAL
                 End If
             Case FileTypeEnum.Rpt_Any
+                If FileData(BytePosEnum.LOGProdCode1st) = &H55 And FileData(BytePosEnum.LOGProdCode2nd) = &HAA Then IntFileType = LogFileType.Log_400_TEST
                 If FileData(BytePosEnum.LOGProdCode1st) = &H3C And FileData(BytePosEnum.LOGProdCode2nd) = &HC3 And FileData(BytePosEnum.LOGSectorSize1st) = &H96 And FileData(BytePosEnum.LOGSectorSize2nd) = &H69 Then
                     IntFileType = LogFileType.Mod_400_SER9
                 End If

@@ -200,8 +200,7 @@ Public Class HistoryJobTests
         Assert.Equal(CShort(10), GetFileType(n400, FileTypeEnum.Mod_Any))
         Assert.Equal(CShort(5), GetFileType(log, FileTypeEnum.Log_Any))
         Assert.Equal(CShort(8), GetFileType(log, FileTypeEnum.Rpt_Any))
-        ' The 55 AA header of an N200 file has no branch here (first-commit behaviour).
-        Assert.Equal(CShort(-1), GetFileType(n200Mod, FileTypeEnum.Mod_Any))
+        Assert.Equal(CShort(1), GetFileType(n200Mod, FileTypeEnum.Mod_Any))
         Assert.Equal(CShort(-1), GetFileType(junk, FileTypeEnum.Mod_Any))
         Assert.Equal(CShort(-1), GetFileType(n300, FileTypeEnum.Log_Any))
         Assert.Equal(CShort(-1), GetFileType(log, FileTypeEnum.Mod_Any))
