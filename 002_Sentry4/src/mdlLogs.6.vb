@@ -143,7 +143,6 @@ Partial Module mdlLogs
                     Else
                         TempFilename = curFilename
                     End If
-                    frmParamLog.Show()
                     LogPtr = Val(Mid(TagString, 2))
                     If FillN200ParamLogScreen(TempFilename, LogPtr, curLogEnd) = False Then
                         frmParamLog.Close()
@@ -158,7 +157,6 @@ Partial Module mdlLogs
                     Else
                         TempFilename = curFilename
                     End If
-                    frmAlarmLog.Show()
                     LogPtr = Val(Mid(TagString, 2))
                     If FillN200AlarmLogScreen(TempFilename, LogPtr, curLogEnd) = False Then
                         frmAlarmLog.Close()
@@ -173,7 +171,6 @@ Partial Module mdlLogs
                     Else
                         TempFilename = curFilename
                     End If
-                    frmHOU.Show()
                     LogPtr = Val(Mid(TagString, 2))
                     If FillN200HOUScreen(TempFilename, LogPtr) = False Then
                         frmHOU.Close()
