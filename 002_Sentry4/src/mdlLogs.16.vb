@@ -157,7 +157,7 @@ Partial Public Module mdlLogs
             End If
 
             Item = frmHOU.lvHOU.Items.Add("")
-            RmtText = "HOU - " & bralalixFormat(Data, GetOUFormat(CurrUnit, CurrMode)) & " " & GetOUUnits(CurrUnit, CurrMode)
+            Tmp = "HOU - " & bralalixFormat(Data, GetOUFormat(CurrUnit, CurrMode)) & " " & GetOUUnits(CurrUnit, CurrMode)
             If FlowRate > 0 Then
                 If CurrMode = 2 Then
                     ' Mode 2 uses the same factor as the average rate below, so change both
@@ -172,7 +172,7 @@ Partial Public Module mdlLogs
                     Exit Function
                 End If
 
-                RmtText = RmtText & " @ " & bralalixFormat(IRUnits, "0.000") & " " & bralalixFormat(InjRateUnits(CurrUnit, CurrMode), "")
+                Tmp = Tmp & " @ " & bralalixFormat(IRUnits, "0.000") & " " & bralalixFormat(InjRateUnits(CurrUnit, CurrMode), "")
                 If (Asc(Mid(RmtText, 17 + InjCount * 5 + 2, 1)) And &H80) = 0 Then 'Not Forced?
                     ' Forced hours (flag &H80) are left out of the lowest and highest rates. A
                     ' value of -1 means no hour qualified yet.
@@ -183,33 +183,33 @@ Partial Public Module mdlLogs
 
             'Is it a forced event, with an injection rate stored for the hour
             If (Asc(Mid(RmtText, 17 + InjCount * 5 + 2, 1)) And &H80) <> 0 And FlowRate > 0 Then
-                RmtText = RmtText & " *" 'then mark it as such
+                Tmp = Tmp & " *" 'then mark it as such
             End If
 
             If FlowRate > 0 Then
                 ' The limit checks run only for hours with a computed rate, and they also flag
                 ' forced hours.
                 If IRUnits < LoLimit Then
-                    RmtText = RmtText & " <Low Injection Rate>"
+                    Tmp = Tmp & " <Low Injection Rate>"
                 End If
                 If IRUnits > HiLimit Then
-                    RmtText = RmtText & " <High Injection Rate>"
+                    Tmp = Tmp & " <High Injection Rate>"
                 End If
             End If
 
-            Item.Text = RmtText
+            Item.Text = Tmp
 
-            RmtText = bralalixFormat(TmpTimeStamp, "HH:mm") & " - "
+            Tmp = bralalixFormat(TmpTimeStamp, "HH:mm") & " - "
             TmpTimeStamp = System.DateTime.FromOADate(TmpTimeStamp.ToOADate + (1 / 24))
             ' One second is subtracted so the end time reads, for example, 13:59 rather than the
             ' next row's 14:00.
-            RmtText = RmtText & bralalixFormat(System.DateTime.FromOADate(TmpTimeStamp.ToOADate - 1 / (24 * 60 * 60)), "HH:mm (MM/dd)")
+            Tmp = Tmp & bralalixFormat(System.DateTime.FromOADate(TmpTimeStamp.ToOADate - 1 / (24 * 60 * 60)), "HH:mm (MM/dd)")
 
             ' A new item has only its text subitem, so the time range is normally inserted.
             If Item.SubItems.Count > 1 Then
-                Item.SubItems(1).Text = RmtText
+                Item.SubItems(1).Text = Tmp
             Else
-                Item.SubItems.Insert(1, New System.Windows.Forms.ListViewItem.ListViewSubItem(Nothing, RmtText))
+                Item.SubItems.Insert(1, New System.Windows.Forms.ListViewItem.ListViewSubItem(Nothing, Tmp))
             End If
             InjCount = InjCount + 1
         Loop
