@@ -2,7 +2,8 @@
 ''' Builds history files in the layouts the program's readers take: an N300 module image (what
 ''' DownloadMM writes: header, records from &amp;H4000), the unit's N300 .log (the 400-byte header
 ''' CreateDefaultLogFile writes, records from byte 402) and an N400 module image (header, rings and
-''' records where ModFileData and the LogFileItems_* parsers read them).
+''' records where ModFileData and the LogFileItems_* parsers read them). An N200 module, .log
+''' and .rpt share one layout (N200File).
 ''' </summary>
 Friend Module HistoryFiles
 
@@ -223,6 +224,71 @@ Friend Module HistoryFiles
         Next
         PutLE16(mm, &H1E1A, 2)
         Return mm
+    End Function
+
+    ' N200 records (ShowN200LogRecords, FillN200*, CreateN200RPTFile): a type byte, then the
+    ' day, month, year, hour and minute in BCD and the body.
+    Private Function N200Record(ByVal type As Byte, ByVal t As Date, ByVal length As Integer, ByVal body() As Byte) As Byte()
+        Dim r(length - 1) As Byte
+        r(0) = type
+        Array.Copy({Bcd(t.Day), Bcd(t.Month), Bcd(t.Year Mod 100), Bcd(t.Hour), Bcd(t.Minute)}, 0, r, 1, 5)
+        Array.Copy(body, 0, r, 6, body.Length)
+        Return r
+    End Function
+
+    ''' <summary>A 49-byte N200 parameter record: config, enable bits, seconds, injection rate x100, pump displacement, density, max gas flow.</summary>
+    Friend Function N200Parm(ByVal t As Date, ByVal injRate As Integer) As Byte()
+        Return N200Record(3, t, 49, {&H10, 0, Bcd(t.Second), CByte(injRate \ 256), CByte(injRate Mod 256), 0, 100, 0, 85, 3, &HE8})
+    End Function
+
+    ''' <summary>A 9-byte N200 alarm record: standby and alarm switch (top bits), pump and flow, battery/tank/verometer.</summary>
+    Friend Function N200Alarm(ByVal t As Date, ByVal b1 As Byte, ByVal b2 As Byte, ByVal b3 As Byte) As Byte()
+        Return N200Record(2, t, 9, {b1, b2, b3})
+    End Function
+
+    ''' <summary>
+    ''' A 137-byte N200 DOU (modes GE and GM), stamped at the contract hour of its day: the day's
+    ''' odorant, odorant with flow and flow (3 bytes each from body byte 8), then 24 hours of
+    ''' odorant, a flag byte and flow.
+    ''' </summary>
+    Friend Function N200DOU(ByVal t As Date, ByVal hourFlow As Integer, ByVal hourOdorant As Integer) As Byte()
+        Dim body As New List(Of Byte)({0, 0})
+        For Each v As Integer In {hourOdorant * 24, hourOdorant * 24, hourFlow * 24}
+            body.AddRange(BE32(v).Skip(1))
+        Next
+        For h As Integer = 0 To 23
+            body.AddRange({CByte(hourOdorant \ 256), CByte(hourOdorant Mod 256), 0, CByte(hourFlow \ 256), CByte(hourFlow Mod 256)})
+        Next
+        Return N200Record(4, t, 137, body.ToArray())
+    End Function
+
+    ''' <summary>
+    ''' An N200 module, .log or .rpt (one layout): the 500-byte header (55 AA, serial (BE), mode
+    ''' GE, unit type code 2 (8200), firmware "12", password at 33, AA 55 at 39, contract hour 6
+    ''' at 71, location at 76, the company fields and limits at 101-285), a log start at 501,
+    ''' the records, each type byte carrying the type before it in its high nibble, and the end.
+    ''' </summary>
+    Friend Function N200File(ByVal sn As Integer, ByVal password As String, ByVal location As String, ByVal ParamArray records()() As Byte) As Byte()
+        Dim hdr(499) As Byte
+        hdr(0) = &H55 : hdr(1) = &HAA
+        hdr(2) = CByte(sn \ 256) : hdr(3) = CByte(sn Mod 256)
+        hdr(5) = 2
+        hdr(6) = AscW("1"c) : hdr(7) = AscW("2"c)
+        PutText(hdr, 32, password, 6)
+        hdr(38) = &HAA : hdr(39) = &H55
+        hdr(70) = 6
+        PutText(hdr, 75, location, 25)
+        PutText(hdr, 100, "Test Gas Co", 175)
+        PutText(hdr, 275, "0.100", 5)
+        PutText(hdr, 280, "2.000", 5)
+        Dim all As New List(Of Byte)(hdr)
+        Dim prev As Byte = 0
+        For Each r As Byte() In {New Byte() {0}}.Concat(records).Concat({New Byte() {15}})
+            all.Add(CByte(prev * 16 + r(0)))
+            all.AddRange(r.Skip(1))
+            prev = r(0)
+        Next
+        Return all.ToArray()
     End Function
 
 End Module

@@ -538,4 +538,119 @@ Public Class HistoryJobTests
                       "Odorant Usage (DOU):4", "Running Status:3", "Tank Status:3", "Pump Status:3"}, titles)
     End Sub
 
+    ''' <summary>An N200 unit's module: parameters, pump failure on, a DOU, pump failure off, a parameter change, a DOU.</summary>
+    Private Shared Function MakeN200Mod() As String
+        Return Put("mod", "02468.mod", N200File(2468, DefaultPassword, Location,
+                   N200Parm(Day1.AddHours(8), 50), N200Alarm(Day1.AddHours(14), 0, &H80, 0), N200DOU(Day1.AddDays(1), 1000, 500),
+                   N200Alarm(Day1.AddDays(1).AddHours(9), 0, 0, 0), N200Parm(Day1.AddDays(1).AddHours(10), 75), N200DOU(Day1.AddDays(2), 1000, 600)))
+    End Function
+
+    ''' <summary>The unit's N200 .log: a day three days before the module's, odorant tank low on.</summary>
+    Private Shared Function MakeN200Log() As String
+        Dim d0 As Date = Day1.AddDays(-3)
+        Return Put("log", "02468.log", N200File(2468, DefaultPassword, Location, N200Parm(d0.AddHours(8), 50), N200Alarm(d0.AddHours(12), 0, 0, &H40), N200DOU(d0.AddDays(1), 1000, 500)))
+    End Function
+
+    <Fact>
+    Public Sub N200_ModuleOpensWithItsDetailsItsAlarmAndParameterLogsAndAsText()
+        Assert.Empty(Open(MakeN200Mod(), FileTypeEnum.Mod_Any))
+        Assert.Equal(CShort(1), curFileType)
+        Assert.Equal({"----- Parameters Logged -----|08:00:00|03/04/2024",
+                      "Pump Failure Alarm On|14:00:00|03/04/2024",
+                      "DOU - 12.000 Lbs. @ 0.500 lbs/MMCF|06:00:00|03/05/2024",
+                      "Pump Failure Alarm Off|09:00:00|03/05/2024",
+                      "----- Parameter Change -----|10:00:00|03/05/2024",
+                      "DOU - 14.400 Lbs. @ 0.600 lbs/MMCF|06:00:00|03/06/2024"}, Rows())
+        OnUi(Sub() Assert.Equal({"02468", "1", "26.400 Lbs."}, {MainForm().lblSerNum.Text, MainForm().lblAlarmCt.Text, MainForm().lblTotalOdorant.Text}))
+
+        ' J07: each kind of row, in a detail form that takes input.
+        Dim seen As New List(Of String)
+        Dim tags() As String = {RowTag("----- Parameter Change"), RowTag("Pump Failure Alarm On"), RowTag("DOU - 12.000")}
+        Dim msgs = Dialogs(Sub() Array.ForEach(tags, Sub(tag) ShowDetails(tag)),
+                           Sub(f, t)
+                               If TypeOf f Is frmParamLog Then seen.Add(CType(f, frmParamLog).lblFrom.Text & " " & CType(f, frmParamLog).lblInjRate.Text)
+                               If TypeOf f Is frmAlarmLog Then seen.Add(CType(f, frmAlarmLog).lblTo.Text & " pump fail on=" & CType(f, frmAlarmLog).ckPumpFailureY.Checked)
+                               If TypeOf f Is frmHOU Then seen.Add(CType(f, frmHOU).lvHOU.Items.Count & " " & CType(f, frmHOU).lvHOU.Items(23).Text & " " & CType(f, frmHOU).lvHOU.Items(23).SubItems(1).Text)
+                               seen(seen.Count - 1) &= " enabled=" & f.Enabled
+                           End Sub)
+        Assert.Equal({"frmParamLog", "frmAlarmLog", "frmHOU"}, msgs)
+        Assert.Equal({"03/05/2024 (10:00:00) * 0.75 lbs/MMCF * enabled=True",
+                      "03/05/2024 (08:59) pump fail on=True enabled=True",
+                      "24 HOU - 0.500 Lbs. @ 0.500 lbs/MMCF 05:00 - 05:59 (03/05) enabled=True"}, seen)
+
+        ' J09, J10 and J11: the alarm and parameter logs step with Next and Back; a logged N200 set is not saved.
+        seen.Clear()
+        For Each button As String In {"Alarms", "Parameters"}
+            Dialogs(Sub() MainForm().tbMain.Items(button).PerformClick(),
+                    Sub(f, t)
+                        Dim log As Object = f
+                        seen.Add(log.lblFrom.Text & " back=" & log.cmdBack.Enabled & " next=" & log.cmdNext.Enabled)
+                        Nested(Sub() Press(log.cmdNext))
+                        seen.Add(log.lblFrom.Text & " back=" & log.cmdBack.Enabled & " next=" & log.cmdNext.Enabled)
+                        Nested(Sub() Press(log.cmdBack))
+                        seen.Add(log.lblFrom.Text & If(TypeOf f Is frmParamLog, " save=" & log.cmdSave.Enabled, ""))
+                    End Sub)
+        Next
+        Assert.Equal({"03/04/2024 (14:00) back=False next=True", "03/05/2024 (09:00) back=True next=False", "03/04/2024 (14:00)",
+                      "03/04/2024 (08:00:00) back=False next=True", "03/05/2024 (10:00:00) back=True next=False", "03/04/2024 (08:00:00) save=False"}, seen)
+
+        ' J12: the list as text.
+        Dim txt As String = Put("txt", "02468.txt", {})
+        File.Delete(txt)
+        Dialogs(Sub() MainForm().Save.PerformClick(),
+                Sub(f, t)
+                    Dim s As frmSave = f
+                    s.optText.Checked = True
+                    s.optDOU.Checked = True
+                    Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, txt, s.cdiagFilesSave))
+                    ClosedItself(s)
+                End Sub)
+        Assert.Contains(File.ReadAllLines(txt), Function(l) l.StartsWith("DOU - 14.400 Lbs. @ 0.600 lbs/MMCF") And l.EndsWith("06:00:00  03/06/2024"))
+    End Sub
+
+    <Fact>
+    Public Sub N200_ModuleAppendsToItsUnitsLogWhoseReportOpensAgain()
+        Dim log As String = MakeN200Log()
+        Dim before() As Byte = File.ReadAllBytes(log)
+        File.Delete(Path.ChangeExtension(log, ".bak"))
+        Open(MakeN200Mod(), FileTypeEnum.Mod_Any)
+        Dim inner As New List(Of String)
+        Dialogs(Sub() MainForm().Save.PerformClick(),
+                Sub(f, t)
+                    Dim s As frmSave = f
+                    Assert.True(s.optAppend.Enabled And s.optAppend.Checked)
+                    inner = Nested(Sub() Press(s.cmdSave))
+                    Assert.True(ClosedItself(s))
+                End Sub)
+        Assert.Empty(inner)
+        Assert.Equal(before, File.ReadAllBytes(Path.ChangeExtension(log, ".bak")))
+        Assert.Empty(Open(log, FileTypeEnum.Log_Any))
+        Assert.Equal(CShort(4), curFileType)
+        Dim logRows As List(Of String) = Rows()
+        Assert.Equal({"----- Parameters Logged -----|08:00:00|03/01/2024",
+                      "Odorant Tank Low Alarm On|12:00:00|03/01/2024",
+                      "DOU - 12.000 Lbs. @ 0.500 lbs/MMCF|06:00:00|03/02/2024",
+                      "Pump Failure Alarm On|14:00:00|03/04/2024",
+                      "Odorant Tank Low Alarm Off|14:00:00|03/04/2024",
+                      "DOU - 12.000 Lbs. @ 0.500 lbs/MMCF|06:00:00|03/05/2024",
+                      "Pump Failure Alarm Off|09:00:00|03/05/2024",
+                      "----- Parameter Change -----|10:00:00|03/05/2024",
+                      "DOU - 14.400 Lbs. @ 0.600 lbs/MMCF|06:00:00|03/06/2024"}, logRows)
+
+        ' J13: a report of the whole log, which opens as an N200 report with the same rows.
+        Dim rpt As String = Put("rpt", "02468.rpt", {})
+        File.Delete(rpt)
+        Dialogs(Sub() MainForm().Save.PerformClick(),
+                Sub(f, t)
+                    Dim s As frmSave = f
+                    Assert.Equal({"03/01/2024", "03/06/2024"}, {s.txtFrom.Text, s.txtTo.Text})
+                    s.optReport.Checked = True
+                    Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, rpt, s.cdiagFilesSave))
+                    Assert.True(ClosedItself(s))
+                End Sub)
+        Assert.Empty(Open(rpt, FileTypeEnum.Rpt_Any))
+        Assert.Equal(CShort(7), curFileType)
+        Assert.Equal(logRows, Rows())
+    End Sub
+
 End Class
