@@ -65,17 +65,6 @@ Public Class HistoryJobTests
         Return Dialogs(Sub() LoadFile(f, kind))
     End Function
 
-    ''' <summary>The list rows as the user reads them: event|time|date.</summary>
-    Private Shared Function Rows() As List(Of String)
-        Dim list As New List(Of String)
-        OnUi(Sub()
-                 For Each item As ListViewItem In MainForm().lvEventLog.Items
-                     list.Add(item.Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text)
-                 Next
-             End Sub)
-        Return list
-    End Function
-
     Private Shared Function RowTag(ByVal text As String) As String
         Dim tag As String = Nothing
         OnUi(Sub()
@@ -473,7 +462,7 @@ Public Class HistoryJobTests
         Assert.True(closed)
         Assert.Equal(N300Log(SN, DefaultPassword, Location, LogRecords()), File.ReadAllBytes(Path.ChangeExtension(log, ".bak")))
         Open(log, FileTypeEnum.Log_Any)
-        Dim rows As List(Of String) = Me.Rows()
+        Dim rows As List(Of String) = TestSupport.Rows()
         Assert.Equal("----- Parameters Logged -----|08:00:00|03/01/2024", rows.First())
         Assert.Equal("DOU - 14.4000 Lbs. @ 0.600 lbs/MMCF|06:00:00|03/06/2024", rows.Last())
         Assert.Contains("Pump Failure Alarm Off|09:00:00|03/05/2024", rows)
@@ -505,7 +494,7 @@ Public Class HistoryJobTests
                            End Sub)
         Assert.Equal({"Date field has invalid date value."}, msgs)
         Assert.True(curFileOpen)
-        Dim rows As List(Of String) = Me.Rows()
+        Dim rows As List(Of String) = TestSupport.Rows()
         Assert.Equal("DOU - 10.8000 Lbs. @ 0.450 lbs/MMCF|06:00:00|03/03/2024", rows.First())
         Assert.DoesNotContain(rows, Function(r) r.EndsWith("03/01/2024") Or r.EndsWith("03/02/2024"))
         Assert.True(File.ReadAllBytes(log).Length < N300Log(SN, DefaultPassword, Location, LogRecords()).Length)

@@ -71,6 +71,17 @@ Friend Module TestSupport
         Return f
     End Function
 
+    ''' <summary>The main list's rows as the user reads them: event|time|date.</summary>
+    Friend Function Rows() As List(Of String)
+        Dim list As New List(Of String)
+        OnUi(Sub()
+                 For Each item As ListViewItem In MainForm().lvEventLog.Items
+                     list.Add(item.Text & "|" & item.SubItems(1).Text & "|" & item.SubItems(2).Text)
+                 Next
+             End Sub)
+        Return list
+    End Function
+
     ''' <summary>
     ''' Runs a job on the UI thread and answers each modal dialog it opens: Answer gets the form
     ''' and its message (a message box's text, or the form's name) and may act on it; a dialog it
