@@ -150,7 +150,7 @@ Partial Public Module mdlLogs
         End If
 
         RecPos = 402
-        ' A header with no record area (a log just made by CreateDefaultLogFile) is an empty log.
+        ' A header with no record area is an empty log.
         Done = (FileLength < RecPos)
         Do Until Done
             RecType1 = ExtractText2(FileNum, RecPos, 1)
