@@ -192,6 +192,14 @@ Partial Public Module mdlLogs
                 OUCnt = 4
         End Select
         'Determine resolution of volume sum totals-
+        GetLogScaleFactors(UType, UMode, Kod, Kfl)
+        Return True
+    End Function
+    ''' <summary>
+    ''' The odorant (Kod) and flow (Kfl) resolutions by unit type and mode, for the print and the
+    ''' list (the graphs keep a copy of their own). An unlisted type leaves both as they were.
+    ''' </summary>
+    Private Sub GetLogScaleFactors(ByVal UType As Short, ByVal UMode As Short, ByRef Kod As Double, ByRef Kfl As Double)
         Select Case UType
             Case 1, 5, 8
                 Kod = 0.00001
@@ -222,8 +230,7 @@ Partial Public Module mdlLogs
                     If UMode = 2 Then Kfl = 0.01 Else Kfl = 0.001
                 End If
         End Select
-        Return True
-    End Function
+    End Sub
     ''' <summary>
     ''' Prints a footer layout on the page
     ''' </summary>

@@ -109,6 +109,7 @@ Partial Public Module mdlLogs
         Dim CHour As Short
         Dim HOUIvl As Short
         Dim LogFilename As String
+        Dim Limits As String
         Dim Records As New List(Of Byte)
         Dim Pos As Integer
         Dim RecLen As Integer
@@ -173,9 +174,9 @@ Partial Public Module mdlLogs
             For i = LogN300CompanyStart To lptrMMType - 2
                 Header(i) = 32
             Next
-            For i = 0 To 4
-                Header(lptrLoLimit - 1 + i) = CByte(Asc(Mid(bralalixFormat(LoLimitDef(UnitMode), "0.000"), i + 1, 1)))
-                Header(lptrHiLimit - 1 + i) = CByte(Asc(Mid(bralalixFormat(HiLimitDef(UnitMode), "0.000"), i + 1, 1)))
+            Limits = Left(bralalixFormat(LoLimitDef(UnitMode), "0.000"), 5) & Left(bralalixFormat(HiLimitDef(UnitMode), "0.000"), 5)
+            For i = 0 To 9
+                Header(lptrLoLimit - 1 + i) = CByte(Asc(Mid(Limits, i + 1, 1)))
             Next
             Header(lptrMMType - 1) = 2
         End If

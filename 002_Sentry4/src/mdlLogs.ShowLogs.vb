@@ -96,7 +96,6 @@ Partial Public Module mdlLogs
         Dim UType As Short
         Dim UMode As Short
         Dim Ivl As Short
-        Dim Scratch As String
         Dim HaveLimits As Boolean
         Dim LoLimit As Double
         Dim HiLimit As Double
@@ -122,32 +121,9 @@ Partial Public Module mdlLogs
         If GetDOUBlkLen(Ivl) = -1 Then Exit Function
         curDOULen = GetDOUBlkLen(Ivl)
 
-        HaveLimits = False
-        Scratch = ExtractLoLimit(Filename, 5)
-        If Scratch <> "" Then
-            LoLimit = Val(Scratch)
-            Scratch = ExtractHiLimit(Filename, 5)
-            If Scratch <> "" Then
-                HiLimit = Val(Scratch)
-                HaveLimits = True
-            End If
-        End If
+        HaveLimits = ReadLogLimits(Filename, 5, LoLimit, HiLimit)
         GetLogScaleFactors(UType, UMode, Kod, Kfl)
-
-        FileLength = FileLen(Filename)
-        If Err.Number <> 0 Then
-            Err.Clear()
-            Exit Function
-        End If
-
-        FileNum = FreeFile()
-        FileOpen(FileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
-        If Err.Number <> 0 Then
-            Err.Clear()
-            FileClose(FileNum)
-            Err.Clear()
-            Exit Function
-        End If
+        If Not OpenLogRecords(Filename, FileLength, FileNum) Then Exit Function
 
         RecPos = 402
         ' A header with no record area is an empty log.
@@ -388,6 +364,46 @@ Partial Public Module mdlLogs
     End Sub
 
     ''' <summary>
+    ''' The injection rate limits of a log's header read as LogType; False when either is missing.
+    ''' </summary>
+    Private Function ReadLogLimits(ByVal Filename As String, ByVal LogType As Short, ByRef LoLimit As Double, ByRef HiLimit As Double) As Boolean
+        Dim Scratch As String
+
+        Scratch = ExtractLoLimit(Filename, LogType)
+        If Scratch = "" Then Return False
+        LoLimit = Val(Scratch)
+        Scratch = ExtractHiLimit(Filename, LogType)
+        If Scratch = "" Then Return False
+        HiLimit = Val(Scratch)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The length of a log and a file number it is open under, shared, for reading its records;
+    ''' False when it cannot be read.
+    ''' </summary>
+    Private Function OpenLogRecords(ByVal Filename As String, ByRef FileLength As Integer, ByRef FileNum As Short) As Boolean
+        On Error Resume Next
+        Err.Clear()
+
+        FileLength = FileLen(Filename)
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Return False
+        End If
+
+        FileNum = FreeFile()
+        FileOpen(FileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        If Err.Number <> 0 Then
+            Err.Clear()
+            FileClose(FileNum)
+            Err.Clear()
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Walks the N200 records the way FirstN200ParamPtr, CreateN200RPTFile and
     ''' DeleteN200LOGRecords do: a one-byte header from byte 501 whose low nibble is the type, 0
     ''' one byte, 1 and 2 nine, 3 forty-nine, 4 137 (modes 1 and 2) or 17 bytes, 15 the end. A
@@ -409,7 +425,6 @@ Partial Public Module mdlLogs
         Dim UType As Short
         Dim UMode As Short
         Dim CHour As Short
-        Dim Scratch As String
         Dim HaveLimits As Boolean
         Dim LoLimit As Double
         Dim HiLimit As Double
@@ -432,32 +447,9 @@ Partial Public Module mdlLogs
         CHour = ExtractCHour(Filename, 4)
         If CHour = -1 Then Exit Function
 
-        HaveLimits = False
-        Scratch = ExtractLoLimit(Filename, 4)
-        If Scratch <> "" Then
-            LoLimit = Val(Scratch)
-            Scratch = ExtractHiLimit(Filename, 4)
-            If Scratch <> "" Then
-                HiLimit = Val(Scratch)
-                HaveLimits = True
-            End If
-        End If
+        HaveLimits = ReadLogLimits(Filename, 4, LoLimit, HiLimit)
         GetLogScaleFactors(UType, UMode, Kod, Kfl)
-
-        FileLength = FileLen(Filename)
-        If Err.Number <> 0 Then
-            Err.Clear()
-            Exit Function
-        End If
-
-        FileNum = FreeFile()
-        FileOpen(FileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
-        If Err.Number <> 0 Then
-            Err.Clear()
-            FileClose(FileNum)
-            Err.Clear()
-            Exit Function
-        End If
+        If Not OpenLogRecords(Filename, FileLength, FileNum) Then Exit Function
 
         RecPos = 501
         Done = (FileLength < RecPos)
@@ -745,44 +737,6 @@ Partial Public Module mdlLogs
                 LogInjectionRate = Odorant / Flow
         End Select
     End Function
-
-    ''' <summary>
-    ''' The odorant (Kod) and flow (Kfl) resolutions by unit type and mode, the table
-    ''' BRALALIX_Print_HOUSettings and the graphs use. An unlisted type leaves both at 0.
-    ''' </summary>
-    Private Sub GetLogScaleFactors(ByVal UType As Short, ByVal UMode As Short, ByRef Kod As Double, ByRef Kfl As Double)
-        Kod = 0
-        Kfl = 0
-        Select Case UType
-            Case 1, 5, 8
-                Kod = 0.00001
-                If (UType = 1 Or UType = 8) Then
-                    If UMode = 1 Then Kfl = 0.00001
-                    If UMode = 2 Then Kfl = 0.0001
-                    If UMode = 3 Or UMode = 4 Then Kfl = 0.01
-                Else
-                    Kfl = 0.00001
-                End If
-            Case 2, 6, 9
-                Kod = 0.0001
-                If (UType = 2 Or UType = 9) Then
-                    If UMode = 1 Then Kfl = 0.0001
-                    If UMode = 2 Then Kfl = 0.001
-                    If UMode = 3 Or UMode = 4 Then Kfl = 0.1
-                Else
-                    Kfl = 0.0001
-                End If
-            Case 3, 4, 7, 10, 11
-                Kod = 0.001
-                If (UType = 3 Or UType = 10 Or UType = 11) Then
-                    If UMode = 1 Then Kfl = 0.001
-                    If UMode = 2 Then Kfl = 0.01
-                    If UMode = 3 Or UMode = 4 Then Kfl = 1.0#
-                Else
-                    If UMode = 2 Then Kfl = 0.01 Else Kfl = 0.001
-                End If
-        End Select
-    End Sub
 
     ''' <summary>
     ''' Unsigned big-endian value of Count bytes starting at Pos (1-based) of Data.
