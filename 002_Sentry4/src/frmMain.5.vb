@@ -89,6 +89,7 @@ Partial Friend Class frmMain
                         Exit Sub
                     End If
                     frmParamLog.ShowDialog()
+                    frmParamLog.Dispose()
                     Exit Sub
                 End If
                 If curFileType = 10 Or curFileType = 12 Or curFileType = 11 Then
@@ -115,6 +116,7 @@ Partial Friend Class frmMain
                     Exit Sub
                 End If
                 frmParamLog.ShowDialog()
+                frmParamLog.Dispose()
 
             Case "Alarms"
                 If curFileType = 1 Or curFileType = 7 Or curFileType = 4 Then
@@ -135,6 +137,7 @@ Partial Friend Class frmMain
                         Exit Sub
                     End If
                     frmAlarmLog.ShowDialog()
+                    frmAlarmLog.Dispose()
                     Exit Sub
                 End If
                 If curFileType = 10 Or curFileType = 12 Or curFileType = 11 Then
@@ -159,6 +162,7 @@ Partial Friend Class frmMain
                     Exit Sub
                 End If
                 frmAlarmLog.ShowDialog()
+                frmAlarmLog.Dispose()
 
             Case "Graph"
                 ' Set before the graph dialog opens, so toolbar clicks beep and return for as long

@@ -84,10 +84,9 @@ Partial Public Module mdlLogs
 
             'Extract whole band pattern
             With frmAlarmLog
-                ' This function hides the form and never shows it, so showing it on a True result
-                ' is left to the caller. Any exit after this point returns False with the form
-                ' hidden and only partly updated.
-                .Hide()
+                ' The form is filled where it stands (Back, Next, Home and End refill it while it
+                ' is shown); showing it on a True result is left to the caller. Any exit after this
+                ' point returns False with the form only partly updated.
                 ' need to store global varialbes again, may need to equate to temp variables
                 .AlarmPtr = FPtr
                 ' The form receives the shortened three-byte string, not the eight-byte record.

@@ -163,40 +163,43 @@ Partial Public Module mdlLogs
         End If
 
         ' HOU details come from the file name and the raw records, which are not used for a
-        ' CatMaster file, nor for an N400 module, whose lines ModFileData writes.
-        If (ShowHOU = True) And (curFileType <> FileTypes.CatMaster) And (curFileType <> FileTypes.ActiveLog) Then
+        ' CatMaster file.
+        If (ShowHOU = True) And (curFileType <> FileTypes.CatMaster) Then
 
             ' PICK UP THE UNIT TYPE FROM THE FILE NAME
             If (curFileType = FileTypes.ActiveLog) Or (curFileType = FileTypes.Expansion) Then Popup = curTempFilename _
             Else Popup = curFilename
 
             Dim [Char] As Short
-            ' The position 5 or 11 passed to each extractor depends only on curFileType, so every
+            ' The position 5 or 4 passed to each extractor depends only on curFileType, so every
             ' recomputation gives the same value.
-            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 11
+            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 4
 
             ' READ the UnitType from the file name
             UnitType = ExtractUnitType(Popup, [Char])
             If UnitType = 0 Then '  File name format unknown
+                FileClose(intFile) : Kill(TLGFName)
                 Exit Function
             End If
 
-            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 11
+            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 4
             ModeFound = ExtractUnitMode(Popup, [Char])
             If ModeFound = 0 Then '  File name format unknown
+                FileClose(intFile) : Kill(TLGFName)
                 Exit Function
             End If
 
-            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 11
+            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 4
             Scratch = ExtractLoLimit(Popup, [Char])
             If Scratch = "" Then
+                FileClose(intFile) : Kill(TLGFName)
                 Exit Function
             End If
 
             If (curFileType = FileTypes.BackLog1) Or (curFileType = FileTypes.BackLog4) Or (curFileType = FileTypes.ActiveLog) Then
                 CHour = ExtractCHour(Popup, curFileType)
                 ' CHour is only read for these file types and is used to stamp "d" records.
-                If CHour = -1 Then Return CreateTXTFile
+                If CHour = -1 Then FileClose(intFile) : Kill(TLGFName) : Return CreateTXTFile
             End If
 
             LoLimit = Val(Scratch)
@@ -209,10 +212,11 @@ Partial Public Module mdlLogs
                 Exit Function
             End If
 
-            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 11
+            If (curFileType = FileTypes.Expansion) Or (curFileType = FileTypes.MultiLog) Or (curFileType = FileTypes.CatLog) Then [Char] = 5 Else [Char] = 4
 
             Scratch = ExtractHiLimit(Popup, [Char])
             If Scratch = "" Then
+                FileClose(intFile) : Kill(TLGFName)
                 Exit Function
             End If
             HiLimit = Val(Scratch)

@@ -79,6 +79,7 @@ Partial Module mdlLogs
                             Return
                         End If
                         frmParamLog.ShowDialog()
+                        frmParamLog.Dispose()
                     End If
                 Case "E"
                     If curFileType = 2 Or curFileType = 10 Then
@@ -101,6 +102,7 @@ Partial Module mdlLogs
                             Return
                         End If
                         frmAlarmLog.ShowDialog()
+                        frmAlarmLog.Dispose()
                     End If
 
                 Case "D"
@@ -151,6 +153,7 @@ Partial Module mdlLogs
                     End If
                     frmParamLog.Visible = False
                     frmParamLog.ShowDialog()
+                    frmParamLog.Dispose()
                 Case "e"
                     If curFileType = 1 Then
                         TempFilename = curTempFilename
@@ -165,6 +168,7 @@ Partial Module mdlLogs
                     End If
                     frmAlarmLog.Visible = False
                     frmAlarmLog.ShowDialog()
+                    frmAlarmLog.Dispose()
                 Case "d"
                     If curFileType = 1 Then
                         TempFilename = curTempFilename

@@ -77,11 +77,9 @@ Partial Public Module mdlLogs
 
         'Copy data from file to param form
         With frmParamLog
-            'Hide form until all data is filled in
-            .Hide()
-            ' The form stays hidden on every path through this routine, so the caller must show
-            ' it. An exit at the next-record time check returns False with the form hidden and
-            ' earlier labels already updated.
+            ' The form is filled where it stands: hidden before its caller shows it, or shown
+            ' when Back, Next, Home or End refill it. An exit at the next-record time check
+            ' returns False with earlier labels already updated.
             .Pointer = FPtr
 
             'Copy entire Record into form

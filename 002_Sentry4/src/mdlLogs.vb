@@ -84,15 +84,15 @@ Partial Public Module mdlLogs
         Rpt_400_TEST = ftypeRpt3
         Mod_400_SER9 = ftypeRpt4
     End Enum
-    ' The file types CreateTXTFile tells apart.
+    ' The file types CreateTXTFile tells apart: the N400 module, the N300 family and the N200 family.
     Public Enum FileTypes As Short
-        CatMaster = ftypeMod2
+        CatMaster = ftypeMod4
         Expansion = ftypeMod3
         MultiLog = ftypeLog3
         CatLog = ftypeRpt3
-        ActiveLog = ftypeMod4
-        BackLog1 = ftypeLog4
-        BackLog4 = ftypeRpt4
+        ActiveLog = ftypeMod2
+        BackLog1 = ftypeLog2
+        BackLog4 = ftypeRpt2
     End Enum
     ' Byte positions in Sentry_Utility.cfg and in the first 16 bytes of a history file.
     Public Enum BytePosEnum

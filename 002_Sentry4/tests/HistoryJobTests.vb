@@ -136,8 +136,17 @@ Public Class HistoryJobTests
     ''' so a dialog left on it makes the main window deaf.
     ''' </summary>
     Private Shared Function MainWindowTakesInput() As Boolean
+        Return ModalWindows().Count = 0
+    End Function
+
+    Private Shared Function ModalWindows() As Collections.Stack
         Dim x11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
-        Return CType(x11.GetField("ModalWindows", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Collections.Stack).Count = 0
+        Return CType(x11.GetField("ModalWindows", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Collections.Stack)
+    End Function
+
+    ''' <summary>The dialog is shown, enabled and on top of that stack, so it takes the user's input.</summary>
+    Private Shared Function TakesInput(ByVal f As Form) As Boolean
+        Return f.Visible AndAlso f.Enabled AndAlso ModalWindows().Count > 0 AndAlso CType(ModalWindows().Peek(), IntPtr) = f.Handle
     End Function
 
     <Fact>
@@ -352,6 +361,9 @@ Public Class HistoryJobTests
 
     <Fact>
     Public Sub J10_J11_ParameterLogStepsAndSavesASetAsPrm()
+        ' After an N200 parameter log, whose set cannot be saved.
+        Open(MakeN200Mod(), FileTypeEnum.Mod_Any)
+        Dialogs(Sub() MainForm().Parameters.PerformClick(), Sub(f, t) Press(CType(f, frmParamLog).cmdClose))
         MakeLog()
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim prm As String = Put("prm", "change75.prm", {})
@@ -364,12 +376,12 @@ Public Class HistoryJobTests
                                Dim p As frmParamLog = f
                                seen.Add(p.lblInjRate.Text)
                                Nested(Sub() Press(p.cmdNext))
-                               seen.Add(p.lblInjRate.Text)
+                               seen.Add(p.lblInjRate.Text & " save=" & p.cmdSave.Enabled)
                                inner = Nested(Sub() Press(p.cmdSave), Sub(d) AnswerFileDialog(d, prm, p.cdiagFilesSave))
                                Press(p.cmdClose)
                            End Sub)
         Assert.Equal({"frmParamLog"}, msgs)
-        Assert.Equal({"0.50 lbs/MMCF", "* 0.75 lbs/MMCF *"}, seen)
+        Assert.Equal({"0.50 lbs/MMCF", "* 0.75 lbs/MMCF * save=True"}, seen)
         Assert.Single(inner)
         Assert.Equal({" 2", " 1", "0.75", "1.000"}, File.ReadAllText(prm).Split(ChrW(10)).Take(4))
     End Sub
@@ -622,12 +634,14 @@ Public Class HistoryJobTests
 
         ' J07: each kind of row, in a detail form that takes input.
         Dim seen As New List(Of String)
+        Dim houLines As New List(Of String)
         Dim tags() As String = {RowTag("----- Parameter Change"), RowTag("Pump Failure Alarm On"), RowTag("DOU - 12.000")}
         Dim msgs = Dialogs(Sub() Array.ForEach(tags, Sub(tag) ShowDetails(tag)),
                            Sub(f, t)
                                If TypeOf f Is frmParamLog Then seen.Add(CType(f, frmParamLog).lblFrom.Text & " " & CType(f, frmParamLog).lblInjRate.Text)
                                If TypeOf f Is frmAlarmLog Then seen.Add(CType(f, frmAlarmLog).lblTo.Text & " pump fail on=" & CType(f, frmAlarmLog).ckPumpFailureY.Checked)
                                If TypeOf f Is frmHOU Then seen.Add(CType(f, frmHOU).lvHOU.Items.Count & " " & CType(f, frmHOU).lvHOU.Items(23).Text & " " & CType(f, frmHOU).lvHOU.Items(23).SubItems(1).Text)
+                               If TypeOf f Is frmHOU Then houLines = CType(f, frmHOU).lvHOU.Items.Cast(Of ListViewItem)().Select(Function(i) Words(i.Text & " " & i.SubItems(1).Text)).ToList()
                                seen(seen.Count - 1) &= " enabled=" & f.Enabled
                            End Sub)
         Assert.Equal({"frmParamLog", "frmAlarmLog", "frmHOU"}, msgs)
@@ -643,27 +657,41 @@ Public Class HistoryJobTests
                         Dim log As Object = f
                         seen.Add(log.lblFrom.Text & " back=" & log.cmdBack.Enabled & " next=" & log.cmdNext.Enabled)
                         Nested(Sub() Press(log.cmdNext))
-                        seen.Add(log.lblFrom.Text & " back=" & log.cmdBack.Enabled & " next=" & log.cmdNext.Enabled)
+                        seen.Add(log.lblFrom.Text & " back=" & log.cmdBack.Enabled & " next=" & log.cmdNext.Enabled & " input=" & TakesInput(f))
                         Nested(Sub() Press(log.cmdBack))
-                        seen.Add(log.lblFrom.Text & If(TypeOf f Is frmParamLog, " save=" & log.cmdSave.Enabled, ""))
+                        seen.Add(log.lblFrom.Text & " input=" & TakesInput(f) & If(TypeOf f Is frmParamLog, " save=" & log.cmdSave.Enabled, ""))
+                    End Sub)
+            Assert.True(MainWindowTakesInput())
+        Next
+        Assert.Equal({"03/04/2024 (14:00) back=False next=True", "03/05/2024 (09:00) back=True next=False input=True", "03/04/2024 (14:00) input=True",
+                      "03/04/2024 (08:00:00) back=False next=True", "03/05/2024 (10:00:00) back=True next=False input=True", "03/04/2024 (08:00:00) input=True save=False"}, seen)
+
+        ' J12: the list as text, with DOU's only and with DOU's + HOU's: the HOU lines under a DOU are those its details show.
+        Dim txt As String = Put("txt", "02468.txt", {})
+        Dim houTxt As String = Put("txt", "02468hou.txt", {})
+        For Each target As String In {txt, houTxt}
+            File.Delete(target)
+            Dialogs(Sub() MainForm().Save.PerformClick(),
+                    Sub(f, t)
+                        Dim s As frmSave = f
+                        s.optText.Checked = True
+                        s.optHOU.Checked = (target = houTxt)
+                        s.optDOU.Checked = (target = txt)
+                        Assert.Empty(Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, target, s.cdiagFilesSave)).Skip(1))
+                        ClosedItself(s)
                     End Sub)
         Next
-        Assert.Equal({"03/04/2024 (14:00) back=False next=True", "03/05/2024 (09:00) back=True next=False", "03/04/2024 (14:00)",
-                      "03/04/2024 (08:00:00) back=False next=True", "03/05/2024 (10:00:00) back=True next=False", "03/04/2024 (08:00:00) save=False"}, seen)
-
-        ' J12: the list as text.
-        Dim txt As String = Put("txt", "02468.txt", {})
-        File.Delete(txt)
-        Dialogs(Sub() MainForm().Save.PerformClick(),
-                Sub(f, t)
-                    Dim s As frmSave = f
-                    s.optText.Checked = True
-                    s.optDOU.Checked = True
-                    Nested(Sub() Press(s.cmdSave), Sub(d) AnswerFileDialog(d, txt, s.cdiagFilesSave))
-                    ClosedItself(s)
-                End Sub)
         Assert.Contains(File.ReadAllLines(txt), Function(l) l.StartsWith("DOU - 14.400 Lbs. @ 0.600 lbs/MMCF") And l.EndsWith("06:00:00  03/06/2024"))
+        Dim lines() As String = File.ReadAllLines(houTxt)
+        Dim dou As Integer = Array.FindIndex(lines, Function(l) l.StartsWith("DOU - 12.000"))
+        Assert.Equal(houLines, lines.Skip(dou + 1).Take(24).Select(Function(l) Words(l)))
+        Assert.Equal(48, lines.Count(Function(l) l.StartsWith(" HOU - ")))
+        Assert.False(File.Exists(Path.ChangeExtension(houTxt, ".tlg")))
     End Sub
+
+    Private Shared Function Words(ByVal line As String) As String
+        Return String.Join(" ", line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))
+    End Function
 
     <Fact>
     Public Sub N200_ModuleAppendsToItsUnitsLogWhoseReportOpensAgain()
