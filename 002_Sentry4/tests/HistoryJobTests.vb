@@ -546,7 +546,7 @@ Public Class HistoryJobTests
             For Each pdf As String In Directory.GetFiles(outDir).Except(before)
                 If Not File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF") Then Continue For
                 Dim reader As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim lines() As String = reader.StandardOutput.ReadToEnd().Split({vbCr, vbLf, vbFormFeed}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) String.Join(" ", l.Replace(ChrW(&HFB00), "ff").Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToArray()
+                Dim lines() As String = reader.StandardOutput.ReadToEnd().Split({vbCr, vbLf, vbFormFeed}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) Words(l.Replace(ChrW(&HFB00), "ff"))).ToArray()
                 If lines.Any(Function(l) l.StartsWith("File: " & Left(modFile, 30))) Then Return lines
             Next
         Next
