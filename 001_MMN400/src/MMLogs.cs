@@ -239,9 +239,9 @@ namespace MM_N400
         {
             Int16 r = ftypeInvalid;
 
-            // FileMode.Open with default sharing locks the file for the read, so opening it while
-            // another program writes it fails.
-            using (BinaryReader br = new BinaryReader(File.Open(fname, FileMode.Open)))
+            // The file is opened read-only and shared, so another program may keep it open while
+            // it is read.
+            using (BinaryReader br = new BinaryReader(File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
             {
                 byte first_byte = br.ReadByte();          //Read the first two bytes of the file
                 byte second_byte = br.ReadByte();
@@ -333,7 +333,7 @@ namespace MM_N400
         {
             String r;
 
-            using (BinaryReader br = new BinaryReader((Stream)File.Open(fname, FileMode.Open)))
+            using (BinaryReader br = new BinaryReader((Stream)File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
             {
                 br.BaseStream.Position = ptr;
                 byte[] b = br.ReadBytes(count);
@@ -349,7 +349,7 @@ namespace MM_N400
         {
             int i;
 
-            using (BinaryReader br = new BinaryReader((Stream)System.IO.File.Open(fname, FileMode.Open)))
+            using (BinaryReader br = new BinaryReader((Stream)System.IO.File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
             {
                 br.BaseStream.Position = 2;
                 i = BitConverter.ToInt32(br.ReadBytes(4), 0);

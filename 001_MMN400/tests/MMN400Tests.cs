@@ -61,6 +61,14 @@ public class MMLogsTests : IDisposable
 
         Assert.Equal(123456, logs.ExtractSN(f));
         Assert.Equal("SECRET", logs.ExtractText(f, 16, 6));
+
+        // Another program holding the file open for reading stops none of the readers.
+        using (new FileStream(f, FileMode.Open, FileAccess.Read, FileShare.Read))
+        {
+            Assert.Equal(MMLogs.ftypeMod4, logs.GetFileType(f, MMLogs.ftypeMod));
+            Assert.Equal(123456, logs.ExtractSN(f));
+            Assert.Equal("SECRET", logs.ExtractText(f, 16, 6));
+        }
     }
 
     [Fact]
