@@ -239,7 +239,7 @@ Partial Module mdlGraph
                     FileNum = FreeFile()
                     ' Opened once in binary mode and read by position for every listed record.
                     ' Each exit path below closes it.
-                    FileOpen(FileNum, LogFilename, OpenMode.Binary, OpenAccess.Default)
+                    FileOpen(FileNum, LogFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
                     If (Err.Number <> 0) Then
                         Err.Clear()
                         FileClose(FileNum)
@@ -1260,7 +1260,7 @@ Partial Module mdlGraph
 
                     FileNum = FreeFile()
 
-                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Default)
+                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
                     ' File open error show msg and exit
                     If Err.Number <> 0 Then
@@ -1576,7 +1576,7 @@ Partial Module mdlGraph
 
                     FileNum = FreeFile()
 
-                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Default)
+                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
                     ' File open error show msg and exit
                     If Err.Number <> 0 Then
@@ -1875,7 +1875,7 @@ Partial Module mdlGraph
 
                     FileNum = FreeFile()
 
-                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Default)
+                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
                     ' File open error show msg and exit
                     If Err.Number <> 0 Then
@@ -2180,7 +2180,7 @@ Partial Module mdlGraph
 
                     FileNum = FreeFile()
 
-                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Default)
+                    FileOpen(FileNum, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
                     ' File open error show msg and exit
                     If Err.Number <> 0 Then

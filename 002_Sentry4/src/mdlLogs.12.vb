@@ -29,7 +29,7 @@ Partial Public Module mdlLogs
         fileNum = FreeFile()
 
         ' A shared open lets the log be read while another handle has it open.
-        FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(fileNum)
@@ -298,7 +298,7 @@ Partial Public Module mdlLogs
         ' name. Any error from the FileClose calls on the unused number is suppressed by On Error
         ' Resume Next.
         If curFileType <> 10 Then
-            FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+            FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         End If
         If Err.Number <> 0 Then
             Err.Clear()
@@ -434,7 +434,7 @@ Partial Public Module mdlLogs
         Err.Clear()
         fileNum = FreeFile()
 
-        FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(fileNum)
@@ -640,7 +640,7 @@ Partial Public Module mdlLogs
 
         fileNum = FreeFile()
 
-        FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(fileNum, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(fileNum)

@@ -52,7 +52,7 @@ Partial Public Module mdlLogs
     ' calls on OpenTest then run under Resume Next.
     If curFileType = 10 Then
     Else
-      VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+      VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
     End If
     If Err.Number <> 0 Then
       Err.Clear()
@@ -195,7 +195,7 @@ Partial Public Module mdlLogs
     Dim OpenTest As Short = VB.FreeFile()
     If curFileType = 10 Then
     Else
-      VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+      VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
     End If
     If Err.Number <> 0 Then
       'the file is not available, or doesn't exist
@@ -318,7 +318,7 @@ Partial Public Module mdlLogs
     Else
       ' The handle may have been closed during the first pass, so the file is opened again before
       ' the second walk.
-      VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+      VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
     End If
     Err.Clear()
     If curFileType = 10 Then
@@ -436,7 +436,7 @@ Partial Public Module mdlLogs
     End If
 
     OpenTest = VB.FreeFile()
-    VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+    VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
     If Err.Number <> 0 Then
       'the file is not available, or doesn't exist
       Err.Clear()
@@ -546,7 +546,7 @@ Partial Public Module mdlLogs
     '----------------------------------------------------------------------------
 
     Dim OpenTest As Short = VB.FreeFile()
-    VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+    VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
     If Err.Number <> 0 Then
       'the file is not available, or doesn't exist
       Err.Clear()
@@ -730,7 +730,7 @@ Partial Public Module mdlLogs
     '----------------------------------------------------------------------------
 
     Dim OpenTest As Short = VB.FreeFile()
-    VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+    VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
     If Err.Number <> 0 Then
       'the file is not available, or doesn't exist
       Err.Clear()

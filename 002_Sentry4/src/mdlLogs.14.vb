@@ -33,7 +33,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -135,7 +135,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -246,7 +246,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -365,7 +365,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -459,7 +459,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -563,7 +563,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -673,7 +673,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)
@@ -778,7 +778,7 @@ Partial Public Module mdlLogs
         intTmp = FreeFile
     
         'Now that we have a log full path open it to retrieve some info
-        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(intTmp, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(intTmp)

@@ -52,7 +52,7 @@ Partial Public Module mdlLogs
 
         Dim Afilen As Short
         Afilen = FreeFile()
-        FileOpen(Afilen, curFilename, OpenMode.Binary)
+        FileOpen(Afilen, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(PrnFile)

@@ -77,7 +77,7 @@ Partial Public Module mdlLogs
             Exit Function
         End If
         ptrDB = FreeFile()
-        FileOpen(ptrDB, CurFilename, OpenMode.Binary)
+        FileOpen(ptrDB, CurFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(ptrTmp2)

@@ -610,7 +610,7 @@ Partial Module mdlLogs
             Err.Clear()
             Exit Function
         End If
-        FileOpen(FileNumber, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(FileNumber, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(FileNumber)

@@ -45,7 +45,7 @@ Partial Public Module mdlLogs
                 Exit Function
             End If
 
-            FileOpen(FN, Filename, OpenMode.Binary)
+            FileOpen(FN, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
             If Err.Number Then
                 Err.Clear()
@@ -145,7 +145,7 @@ Partial Public Module mdlLogs
             Err.Clear() : FileClose(FN) : Err.Clear() : Exit Function
         End If
 
-        FileOpen(FN, Filename, OpenMode.Binary)
+        FileOpen(FN, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
         If Err.Number Then
             Err.Clear() : FileClose(FN) : Err.Clear() : Exit Function
@@ -187,7 +187,7 @@ Partial Public Module mdlLogs
             Err.Clear() : FileClose(FN) : Err.Clear() : Exit Function
         End If
 
-        FileOpen(FN, Filename, OpenMode.Binary)
+        FileOpen(FN, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
 
         If Err.Number Then
             j = Err.Number : Err.Clear() : FileClose(FN) : Err.Clear() : Exit Function

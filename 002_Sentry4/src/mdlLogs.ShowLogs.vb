@@ -393,7 +393,7 @@ Partial Public Module mdlLogs
         End If
 
         FileNum = FreeFile()
-        FileOpen(FileNum, Filename, OpenMode.Binary, OpenAccess.Default, OpenShare.Shared)
+        FileOpen(FileNum, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(FileNum)

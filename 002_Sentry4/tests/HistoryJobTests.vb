@@ -183,6 +183,14 @@ Public Class HistoryJobTests
         Assert.Contains("Pump Capacity Low Alarm On|08:00:00|03/04/2024", Rows())
         Assert.Equal("DOU - 60.001 Lb @ 0.50 Lb/MMCF|06:00:00|03/04/2024", Rows().First(Function(r) r.StartsWith("DOU")))
         OnUi(Sub() Assert.Equal("123456", MainForm().lblSerNum.Text))
+
+        ' A module and a log that another program holds open for reading open all the same.
+        For Each held In {(Path:=MakeMod(), Kind:=FileTypeEnum.Mod_Any, Count:=8), (Path:=MakeLog(), Kind:=FileTypeEnum.Log_Any, Count:=6)}
+            Using reader As New IO.FileStream(held.Path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                Assert.Empty(Open(held.Path, held.Kind))
+                Assert.Equal(held.Count, Rows().Count)
+            End Using
+        Next
     End Sub
 
     <Fact>
