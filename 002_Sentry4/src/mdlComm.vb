@@ -30,8 +30,9 @@ Partial Module mdlComm
     Public Const DialStringLen As Short = 25
     Public Const MaxNodesPerConnection As Short = 8
     Public Const UnitNameLen As Short = 25
-    ' The Comm.cfg layout as mdlComm.3 and mdlComm.4 read it: an 8-based connection block of two
-    ' 25-byte fields, the setup byte and unit count, then 42-byte unit blocks.
+    ' The Comm.cfg layout as mdlComm.ConnectionAndUnitEntries and mdlComm.SelectUnitAndPortStatus
+    ' read it: an 8-based connection block of two 25-byte fields, the setup byte and unit count,
+    ' then 42-byte unit blocks.
     Private Const NameLen As Short = ConnectionNameLen
     Private Const DescriptionSize As Short = ConnectionNameLen
     Private Const UnitCountSize As Short = 2

@@ -67,7 +67,7 @@ Partial Public Module mdlLogs
     Public Const ftypeRpt3 As Short = 8
     Public Const ftypeRpt4 As Short = 12
 
-    ' The names the readers in mdlLogs.4 use for the ftype constants above.
+    ' The names the readers in mdlLogs.LoadFileAndPasswords use for the ftype constants above.
     Public Enum FileTypeEnum As Short
         Mod_Any = ftypeMod
         Log_Any = ftypeLog
