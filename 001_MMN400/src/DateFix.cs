@@ -19,21 +19,15 @@ namespace MM_N400
             DateTime a;
 
             if (date_obj is DateTime)
-            {
-                a = (DateTime)date_obj;
-                return a;
-            }
+                return (DateTime)date_obj;
 
             if (date_obj is string)
                 if (DateTime.TryParse(date_obj as string, cinfo, DateTimeStyles.None, out a))
                     return a;
 
-            {
-                // FromOADate(0) is 30 Dec 1899, so callers can test for that value to spot a
-                // failed parse.
-                a = DateTime.FromOADate(0);
-                return a;
-            }
+            // FromOADate(0) is 30 Dec 1899, so callers can test for that value to spot a
+            // failed parse.
+            return DateTime.FromOADate(0);
         }
 
         /// <summary>
@@ -50,10 +44,9 @@ namespace MM_N400
             String temp_string = Expression as String;
             if (temp_string != null)
             {
-                DateTime temp_date = new DateTime();
                 // Uses the same culture as CDate_US, so "03/04/2020" is 4 March here and in
                 // CDate_US.
-                return DateTime.TryParse(temp_string, cinfo, DateTimeStyles.None, out temp_date);
+                return DateTime.TryParse(temp_string, cinfo, DateTimeStyles.None, out _);
             }
 
             return false;    // neither can be dated

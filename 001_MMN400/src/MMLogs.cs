@@ -226,11 +226,9 @@ namespace MM_N400
         public bool ValidToLoad(String fname, short ftype)
         {
             // Always returns false; the detected type from GetFileType is discarded.
-            bool v = false;
-
             GetFileType(fname, ftype);
 
-            return v;
+            return false;
         }
 
         ////////////////////////////////////////////////
@@ -333,7 +331,7 @@ namespace MM_N400
         {
             String r;
 
-            using (BinaryReader br = new BinaryReader((Stream)File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
+            using (BinaryReader br = new BinaryReader(File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
             {
                 br.BaseStream.Position = ptr;
                 byte[] b = br.ReadBytes(count);
@@ -349,7 +347,7 @@ namespace MM_N400
         {
             int i;
 
-            using (BinaryReader br = new BinaryReader((Stream)System.IO.File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
+            using (BinaryReader br = new BinaryReader(File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)))
             {
                 br.BaseStream.Position = 2;
                 i = BitConverter.ToInt32(br.ReadBytes(4), 0);

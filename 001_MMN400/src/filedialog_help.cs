@@ -18,15 +18,12 @@ namespace MM_N400
         public static bool open_file_location()
         {
             {//explorer /select,"c:\temp\myfile.txt"
-                String explorer_arg;
-
                 // A stale or moved path fails this check and opens the fallback folder instead of
                 // an Explorer error.
                 if (File.Exists(last_saved_file_name))
                 {
                     // The path is quoted so names with spaces stay one argument to /select.
-                    explorer_arg = String.Format("/e, /select, \"{0}\"", last_saved_file_name);
-                    Process.Start(new ProcessStartInfo { FileName = "explorer", Arguments = explorer_arg });
+                    Process.Start(new ProcessStartInfo { FileName = "explorer", Arguments = String.Format("/e, /select, \"{0}\"", last_saved_file_name) });
                     return true;
                 }
                 else
@@ -37,8 +34,7 @@ namespace MM_N400
                     exe_path = Path.GetDirectoryName(exe_path);
                     exe_path = Path.Combine(exe_path, "mod");
 
-                    explorer_arg = String.Format("/e, \"{0}\"", exe_path);
-                    Process.Start(new ProcessStartInfo { FileName = "explorer", Arguments = explorer_arg });
+                    Process.Start(new ProcessStartInfo { FileName = "explorer", Arguments = String.Format("/e, \"{0}\"", exe_path) });
                     // False tells the caller that the saved file was not found, although a folder
                     // window still opens.
                     return false;
