@@ -7,7 +7,7 @@ Imports System.Windows.Forms
 Imports Sentry4
 
 ''' <summary>
-''' J19-J32, the jobs on a controller over the program's TCP/IP link. Each test starts the unit
+''' The jobs on a controller over the program's TCP/IP link. Each test starts the unit
 ''' stand-in (stubs/UnitStandIn) on a free loopback port, from a RAM and a module image made by
 ''' its --make-images and patched here, and stops it when done. The jobs run as the program joins
 ''' them: the buttons and dialogs queue a command, and the timer's ProcessQueue sends it, then
@@ -419,7 +419,7 @@ Public Class ControllerJobTests
                                End Sub))
     End Sub
 
-    ' J19 on the open Communications Setup: network link on (Apply); connections "Link A" (units 1
+    ' On the open Communications Setup: network link on (Apply); connections "Link A" (units 1
     ' and 2) and "Link B" added; A renamed by Edit; B removed; unit 1's poll set to every 2 hours.
     Private Shared Function SetUp(ByVal cfg As frmCommConfig, ByVal port As Integer) As List(Of String)
         Dim said As New List(Of String)

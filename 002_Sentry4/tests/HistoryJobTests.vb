@@ -4,7 +4,7 @@ Imports Sentry4
 Imports Sentry4.mdlLogs
 
 ''' <summary>
-''' The history-file jobs (J05-J17) through the program's own code, on files HistoryFiles builds
+''' The history-file jobs through the program's own code, on files HistoryFiles builds
 ''' in the program's mod, log and rpt folders.
 ''' </summary>
 Public Class HistoryJobTests
@@ -150,7 +150,7 @@ Public Class HistoryJobTests
     End Function
 
     <Fact>
-    Public Sub J05_OpensAModuleALogAndAReportWithTheirEventsAndSummary()
+    Public Sub OpensAModuleALogAndAReportWithTheirEventsAndSummary()
         MakeLog()
         Assert.Empty(Open(MakeMod(), FileTypeEnum.Mod_Any))
         Assert.Equal(CShort(2), curFileType)
@@ -194,7 +194,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J05_EachFileFamilyHasItsType()
+    Public Sub EachFileFamilyHasItsType()
         Dim n300 As String = MakeMod()
         Dim n400 As String = MakeN400()
         Dim log As String = MakeLog()
@@ -213,7 +213,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J05_RefusesAModuleWithAnotherPasswordAndAFileOfNoKnownType()
+    Public Sub RefusesAModuleWithAnotherPasswordAndAFileOfNoKnownType()
         Dim locked As String = Put("mod", "05555.mod", N300Mod(5555, "123456", "Locked Unit", ModRecords()))
         Dim msgs As List(Of String) = Open(locked, FileTypeEnum.Mod_Any)
         Assert.Equal({"Module password does not match system password!" & vbCr & vbCr & "File cannot be loaded."}, msgs)
@@ -226,7 +226,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J06_CloseEmptiesTheViewAndDropsTheDecodedCopy()
+    Public Sub CloseEmptiesTheViewAndDropsTheDecodedCopy()
         MakeLog()
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim temp As String = curTempFilename
@@ -239,7 +239,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J07_EachKindOfN300RowShowsItsDetails()
+    Public Sub EachKindOfN300RowShowsItsDetails()
         MakeLog()
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim seen As New List(Of String)
@@ -272,7 +272,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J07_AModuleWithoutItsUnitsLogHasUsageDetailsAgainstTheDefaultLimits()
+    Public Sub AModuleWithoutItsUnitsLogHasUsageDetailsAgainstTheDefaultLimits()
         File.Delete(Path.Combine(ProgramFolder, "log", "05555.log"))
         Open(Put("mod", "05555.mod", N300Mod(5555, DefaultPassword, Location, ModRecords())), FileTypeEnum.Mod_Any)
         Dim hou As String = ""
@@ -289,7 +289,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J07_N400RowsShowTheirDetails()
+    Public Sub N400RowsShowTheirDetails()
         Open(MakeN400(), FileTypeEnum.Mod_Any)
         Dim seen As New List(Of String)
         Dim tags() As String = {RowTag("----- Parameter Change"), RowTag("Pump Capacity Low Alarm On"), RowTag("DOU - 240")}
@@ -316,7 +316,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J08_FiltersByKindAndDateAndRefusesABadDate()
+    Public Sub FiltersByKindAndDateAndRefusesABadDate()
         Open(MakeLog(), FileTypeEnum.Log_Any)
         Dim msgs = Dialogs(Sub()
                                Sentry4.My.MyProject.Forms.frmFilter.txtFrom.Text = "13/45/2024"
@@ -333,7 +333,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J08_DateRangeTakesWholeDaysAndRefusesAReversedRange()
+    Public Sub DateRangeTakesWholeDaysAndRefusesAReversedRange()
         Open(MakeLog(), FileTypeEnum.Log_Any)
         ' From and To the same day keep that day's records, the first and the last day included.
         OnUi(Sub() ShowLogs(curFilename, 5, 44, "03/01/2024", "03/01/2024"))
@@ -349,7 +349,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J09_AlarmLogStepsWithBackAndNext()
+    Public Sub AlarmLogStepsWithBackAndNext()
         MakeLog()
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim seen As New List(Of String)
@@ -368,7 +368,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J10_J11_ParameterLogStepsAndSavesASetAsPrm()
+    Public Sub ParameterLogStepsAndSavesASetAsPrm()
         ' After an N200 parameter log, whose set cannot be saved.
         Open(MakeN200Mod(), FileTypeEnum.Mod_Any)
         Dialogs(Sub() MainForm().Parameters.PerformClick(), Sub(f, t) Press(CType(f, frmParamLog).cmdClose))
@@ -395,7 +395,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J12_SavesTheListAsTextWithAndWithoutHOUs()
+    Public Sub SavesTheListAsTextWithAndWithoutHOUs()
         MakeLog()
         Open(MakeMod(), FileTypeEnum.Mod_Any)
         Dim douTxt As String = Put("txt", "dou.txt", {})
@@ -441,7 +441,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J13_CreatesAReportFromAnOpenLogThatOpensAgain()
+    Public Sub CreatesAReportFromAnOpenLogThatOpensAgain()
         Open(MakeLog(), FileTypeEnum.Log_Any)
         Dim rpt As String = Put("rpt", "04321.rpt", {})
         Dim closed As Boolean
@@ -464,7 +464,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J14_AppendsAModuleToItsUnitsLog()
+    Public Sub AppendsAModuleToItsUnitsLog()
         Dim log As String = MakeLog()
         File.Delete(Path.ChangeExtension(log, ".bak"))
         Open(MakeMod(), FileTypeEnum.Mod_Any)
@@ -489,7 +489,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J14_AppendIsNotOfferedForAModuleOfAnotherUnit()
+    Public Sub AppendIsNotOfferedForAModuleOfAnotherUnit()
         ' A log under this serial number whose header is another unit's (another location).
         Put("log", "06666.log", N300Log(6666, DefaultPassword, "West Yard", LogRecords()))
         Open(Put("mod", "06666.mod", N300Mod(6666, DefaultPassword, "East Yard", ModRecords())), FileTypeEnum.Mod_Any)
@@ -503,7 +503,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J15_DeletesTheRecordsUpToADateFromALog()
+    Public Sub DeletesTheRecordsUpToADateFromALog()
         Dim log As String = MakeLog()
         Open(log, FileTypeEnum.Log_Any)
         Dim msgs = Dialogs(Sub()
@@ -521,7 +521,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J16_PrintsTheOpenLog()
+    Public Sub PrintsTheOpenLog()
         Open(MakeLog(), FileTypeEnum.Log_Any)
         Dim inner As New List(Of String)
         Dim msgs = Dialogs(Sub() MainForm().mnuFilePrint_Click(Nothing, EventArgs.Empty),
@@ -562,7 +562,7 @@ Public Class HistoryJobTests
     End Function
 
     <Fact>
-    Public Sub J16_PrintedPagesHoldEveryColumnTheFooterAndEachHOULineOnce()
+    Public Sub PrintedPagesHoldEveryColumnTheFooterAndEachHOULineOnce()
         MakeLog()
         Dim modFile As String = MakeMod()
         Open(modFile, FileTypeEnum.Mod_Any)
@@ -578,7 +578,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J16_PrintsTheHOULinesOfAnN400Module()
+    Public Sub PrintsTheHOULinesOfAnN400Module()
         Dim modFile As String = MakeN400()
         Open(modFile, FileTypeEnum.Mod_Any)
         Dim pages() As String = PrintedLines(modFile)
@@ -587,7 +587,7 @@ Public Class HistoryJobTests
     End Sub
 
     <Fact>
-    Public Sub J17_EachOfferedGraphIsShownAndTheProgramGoesOn()
+    Public Sub EachOfferedGraphIsShownAndTheProgramGoesOn()
         MakeLog()
         Dim titles As New List(Of String)
         For Each modFile As String In {MakeMod(), MakeN400()}
@@ -640,7 +640,7 @@ Public Class HistoryJobTests
                       "DOU - 14.400 Lbs. @ 0.600 lbs/MMCF|06:00:00|03/06/2024"}, Rows())
         OnUi(Sub() Assert.Equal({"02468", "1", "26.400 Lbs."}, {MainForm().lblSerNum.Text, MainForm().lblAlarmCt.Text, MainForm().lblTotalOdorant.Text}))
 
-        ' J07: each kind of row, in a detail form that takes input.
+        ' Each kind of row, in a detail form that takes input.
         Dim seen As New List(Of String)
         Dim houLines As New List(Of String)
         Dim tags() As String = {RowTag("----- Parameter Change"), RowTag("Pump Failure Alarm On"), RowTag("DOU - 12.000")}
@@ -657,7 +657,7 @@ Public Class HistoryJobTests
                       "03/05/2024 (08:59) pump fail on=True enabled=True",
                       "24 HOU - 0.500 Lbs. @ 0.500 lbs/MMCF 05:00 - 05:59 (03/05) enabled=True"}, seen)
 
-        ' J09, J10 and J11: the alarm and parameter logs step with Next and Back; a logged N200 set is not saved.
+        ' The alarm and parameter logs step with Next and Back; a logged N200 set is not saved.
         seen.Clear()
         For Each button As String In {"Alarms", "Parameters"}
             Dialogs(Sub() MainForm().tbMain.Items(button).PerformClick(),
@@ -674,7 +674,7 @@ Public Class HistoryJobTests
         Assert.Equal({"03/04/2024 (14:00) back=False next=True", "03/05/2024 (09:00) back=True next=False input=True", "03/04/2024 (14:00) input=True",
                       "03/04/2024 (08:00:00) back=False next=True", "03/05/2024 (10:00:00) back=True next=False input=True", "03/04/2024 (08:00:00) input=True save=False"}, seen)
 
-        ' J12: the list as text, with DOU's only and with DOU's + HOU's: the HOU lines under a DOU are those its details show.
+        ' The list as text, with DOU's only and with DOU's + HOU's: the HOU lines under a DOU are those its details show.
         Dim txt As String = Put("txt", "02468.txt", {})
         Dim houTxt As String = Put("txt", "02468hou.txt", {})
         For Each target As String In {txt, houTxt}
@@ -730,7 +730,7 @@ Public Class HistoryJobTests
                       "----- Parameter Change -----|10:00:00|03/05/2024",
                       "DOU - 14.400 Lbs. @ 0.600 lbs/MMCF|06:00:00|03/06/2024"}, logRows)
 
-        ' J13: a report of the whole log, which opens as an N200 report with the same rows.
+        ' A report of the whole log, which opens as an N200 report with the same rows.
         Dim rpt As String = Put("rpt", "02468.rpt", {})
         File.Delete(rpt)
         Dialogs(Sub() MainForm().Save.PerformClick(),

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Sentry4
 
 ''' <summary>
-''' J36-J38, the memory module on the USB download cable: Module ▸ Setup (frmMMConfig), Module ▸
+''' The memory module on the USB download cable: Module ▸ Setup (frmMMConfig), Module ▸
 ''' USB Download and Module ▸ Clear. The cable stand-in answers from the module image file that
 ''' SENTRY_MM_IMAGE names, and reports no cable when it is unset.
 ''' </summary>

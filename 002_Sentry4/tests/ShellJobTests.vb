@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The shell jobs (J01-J04, J18, J39, J40): closing, the operating manual, the views, the file
+''' The shell jobs: closing, the operating manual, the views, the file
 ''' location, the parameter file editor, the remote download and the system password.
 ''' </summary>
 Public Class ShellJobTests
