@@ -127,10 +127,10 @@ Partial Public Module mdlLogs
         dBLK = 501 'logver2  block 2 (normal seq for log2 data)
 
 
-        Const MAXHEAD4 As Integer = 17
-        Const StartHeadHdbasic2 As Integer = 9
-        Const SbevxDateReg As Integer = 49
-        Const SbevxMem As Integer = 137
+        Const OURecLen As Integer = 17
+        Const EventRecLen As Integer = 9
+        Const ParamRecLen As Integer = 49
+        Const HourlyOURecLen As Integer = 137
 
         Dim OldTextBlk As String = ""
         Dim OldDateBlk As String = ""
@@ -166,14 +166,14 @@ Partial Public Module mdlLogs
                 Case 0, 15
                     BytesRead = 1
                 Case 1, 2
-                    BytesRead = StartHeadHdbasic2
+                    BytesRead = EventRecLen
                 Case 3
-                    BytesRead = SbevxDateReg
+                    BytesRead = ParamRecLen
                 Case 4
                     If (UnitMode = 1) Or (UnitMode = 2) Then
-                        BytesRead = SbevxMem
+                        BytesRead = HourlyOURecLen
                     Else
-                        BytesRead = MAXHEAD4
+                        BytesRead = OURecLen
                     End If
                 Case Else
                     Err.Clear()
@@ -204,7 +204,7 @@ Partial Public Module mdlLogs
                 TStmp = Chr(Asc(Mid(LOGBLK2, 2, 1)) And 63) & Mid(LOGBLK2, 3, 1)
                 sStr3 = Mid(LOGBLK2, 4, 1)
                 If ConvBcd2Long(sStr3) > 78 Then TStmp = TStmp & Chr(25) Else TStmp = TStmp & " "
-                If BytesRead = SbevxMem Then
+                If BytesRead = HourlyOURecLen Then
                     ' 137-byte compact records take the hour from the file name, converted to BCD,
                     ' instead of from byte 5.
                     TStmp = TStmp & Mid(LOGBLK2, 4, 1) & Chr(ConvByte2BCD(CByte(CurHour))) & Mid(LOGBLK2, 6, 1) & Chr(0)
@@ -307,7 +307,7 @@ Partial Public Module mdlLogs
                             OldTextBlk = Mid(LOGBLK2, 7, 2) & Mid(LOGBLK2, 10, 38)
                         End If
 
-                        dBLK = dBLK + SbevxDateReg
+                        dBLK = dBLK + ParamRecLen
                     End If
 
                 Case 4 'compact    
@@ -317,9 +317,9 @@ Partial Public Module mdlLogs
                     End If
                     If bData Then
                         If (UnitMode = 1) Or (UnitMode = 2) Then
-                            dBLK = dBLK + SbevxMem
+                            dBLK = dBLK + HourlyOURecLen
                         Else
-                            dBLK = dBLK + MAXHEAD4
+                            dBLK = dBLK + OURecLen
                         End If
                     End If
 
@@ -358,14 +358,14 @@ Partial Public Module mdlLogs
                 Case 0, 15
                     BytesRead = 1
                 Case 1, 2
-                    BytesRead = StartHeadHdbasic2
+                    BytesRead = EventRecLen
                 Case 3
-                    BytesRead = SbevxDateReg
+                    BytesRead = ParamRecLen
                 Case 4
                     If (UnitMode = 1) Or (UnitMode = 2) Then
-                        BytesRead = SbevxMem
+                        BytesRead = HourlyOURecLen
                     Else
-                        BytesRead = MAXHEAD4
+                        BytesRead = OURecLen
                     End If
                 Case Else
                     Err.Clear()
@@ -392,7 +392,7 @@ Partial Public Module mdlLogs
                 TStmp = Chr(Asc(Mid(LOGBLK2, 2, 1)) And 63) & Mid(LOGBLK2, 3, 1)
                 sStr3 = Mid(LOGBLK2, 4, 1)
                 If ConvBcd2Long(sStr3) > 78 Then TStmp = TStmp & Chr(25) Else TStmp = TStmp & " "
-                If BytesRead = SbevxMem Then
+                If BytesRead = HourlyOURecLen Then
                     TStmp = TStmp & Mid(LOGBLK2, 4, 1) & Chr(ConvByte2BCD(CByte(CurHour))) & Mid(LOGBLK2, 6, 1) & Chr(0)
                 Else
                     TStmp = TStmp & Mid(LOGBLK2, 4, 1) & Chr(Asc(Mid(LOGBLK2, 5, 1)) And 63) & Mid(LOGBLK2, 6, 1) & Chr(0)
@@ -568,7 +568,7 @@ Partial Public Module mdlLogs
                     If OldTextBlk <> (Mid(LOGBLK2, 7, 2) & Mid(LOGBLK2, 10, 38)) Then
                         OldTextBlk = Mid(LOGBLK2, 7, 2) & Mid(LOGBLK2, 10, 38)
                         ' The type byte plus bytes 2-49 keeps the written text record at 49 bytes.
-                        OutDataBlk = Chr(PrevBlkType * 16 + 3) & Mid(LOGBLK2, 2, SbevxDateReg - 1)
+                        OutDataBlk = Chr(PrevBlkType * 16 + 3) & Mid(LOGBLK2, 2, ParamRecLen - 1)
                         PrevBlkType = 3
                         Print(LOGFILEID, OutDataBlk)
                         If Err.Number Then
@@ -591,7 +591,7 @@ Partial Public Module mdlLogs
                         End If
 
                     End If
-                    dBLK = dBLK + SbevxDateReg
+                    dBLK = dBLK + ParamRecLen
 
                 Case 4 'compact        
                     If (UnitMode = 1) Or (UnitMode = 2) Then
@@ -618,7 +618,7 @@ Partial Public Module mdlLogs
                         If (DTEND.ToOADate = 0.0) Or (DTEND.ToOADate < dBLKDATE.ToOADate) Then
                             DTEND = dBLKDATE
                         End If
-                        dBLK = dBLK + SbevxMem
+                        dBLK = dBLK + HourlyOURecLen
                     End If
                     If (UnitMode = 3) Or (UnitMode = 4) Then
                         OutDataBlk = Chr(16 * PrevBlkType + 4) & Mid(LOGBLK2, 2)
@@ -642,7 +642,7 @@ Partial Public Module mdlLogs
                         If (DTEND.ToOADate = 0.0) Or (DTEND.ToOADate < dBLKDATE.ToOADate) Then
                             DTEND = dBLKDATE
                         End If
-                        dBLK = dBLK + MAXHEAD4
+                        dBLK = dBLK + OURecLen
                     End If
 
                 Case Else
