@@ -14,7 +14,7 @@ Partial Public Module mdlLogs
         Dim ind As Integer, Text As String, fTimeStr As String
         Dim pText As String
         Dim ES As Date, recT As Integer, recLen As Integer
-        Dim Alogs As Boolean, prvData As String, oldData As String, allData As String
+        Dim moreRecords As Boolean, prvData As String, oldData As String, allData As String
         Dim TLGName As String, mTLGIsDlg As Boolean
         Dim recType As String, flagData As String, tsText As String
         Dim ADVmask As Integer, lngADVmask As Byte
@@ -50,14 +50,14 @@ Partial Public Module mdlLogs
 
         End If
 
-        Dim Afilen As Short
-        Afilen = FreeFile()
-        FileOpen(Afilen, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+        Dim logFileNum As Short
+        logFileNum = FreeFile()
+        FileOpen(logFileNum, curFilename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
         If Err.Number <> 0 Then
             Err.Clear()
             FileClose(PrnFile)
             Err.Clear()
-            FileClose(Afilen)
+            FileClose(logFileNum)
             Err.Clear()
 
             Exit Function
@@ -65,14 +65,14 @@ Partial Public Module mdlLogs
         End If
 
         'Get Header Rec info
-        Text = ExtractText2(Afilen, 1, 401)
+        Text = ExtractText2(logFileNum, 1, 401)
 
         ' The first 401 bytes are the header and are copied without date filtering. Records start
         ' at byte 402.
         If Text = "" Then
 
             Err.Clear()
-            FileClose(Afilen)
+            FileClose(logFileNum)
             Err.Clear()
             FileClose(PrnFile)
             Err.Clear()
@@ -86,14 +86,14 @@ Partial Public Module mdlLogs
             Err.Clear()
             FileClose(PrnFile)
             Err.Clear()
-            FileClose(Afilen)
+            FileClose(logFileNum)
             Err.Clear()
 
             Exit Function
 
         End If
 
-        Alogs = True
+        moreRecords = True
         ' recT is a 1-based byte position. Each branch advances it by its record length so it
         ' lands on the next type byte.
         recT = 402
@@ -104,14 +104,14 @@ Partial Public Module mdlLogs
         Do 'THE whole file
 
             'Get Next loop
-            recType = ExtractText2(Afilen, recT, 1)
+            recType = ExtractText2(logFileNum, recT, 1)
 
             If recType = "" Then
 
                 Err.Clear()
                 FileClose(PrnFile)
                 Err.Clear()
-                FileClose(Afilen)
+                FileClose(logFileNum)
                 Err.Clear()
 
                 Exit Function
@@ -151,21 +151,21 @@ Partial Public Module mdlLogs
                     Err.Clear()
                     FileClose(PrnFile)
                     Err.Clear()
-                    FileClose(Afilen)
+                    FileClose(logFileNum)
                     Err.Clear()
 
                     Exit Function
 
             End Select
 
-            Text = ExtractText2(Afilen, recT, recLen)
+            Text = ExtractText2(logFileNum, recT, recLen)
 
             If Text = "" Then
 
                 Err.Clear()
                 FileClose(PrnFile)
                 Err.Clear()
-                FileClose(Afilen)
+                FileClose(logFileNum)
                 Err.Clear()
 
                 Exit Function
@@ -183,7 +183,7 @@ Partial Public Module mdlLogs
                     Err.Clear()
                     FileClose(PrnFile)
                     Err.Clear()
-                    FileClose(Afilen)
+                    FileClose(logFileNum)
                     Err.Clear()
 
                     Exit Function
@@ -208,7 +208,7 @@ Partial Public Module mdlLogs
                         Err.Clear()
                         FileClose(PrnFile)
                         Err.Clear()
-                        FileClose(Afilen)
+                        FileClose(logFileNum)
                         Err.Clear()
 
                         Exit Function
@@ -222,14 +222,14 @@ Partial Public Module mdlLogs
                         Err.Clear()
                         FileClose(PrnFile)
                         Err.Clear()
-                        FileClose(Afilen)
+                        FileClose(logFileNum)
                         Err.Clear()
 
                         Exit Function
 
                     End If
 
-                    Alogs = False
+                    moreRecords = False
 
                 Case 8, 16 'Sample
                     ' Only the 4 status bytes (9-12) decide whether a sample is reported. prvData
@@ -392,7 +392,7 @@ Partial Public Module mdlLogs
                                 Err.Clear()
                                 FileClose(PrnFile)
                                 Err.Clear()
-                                FileClose(Afilen)
+                                FileClose(logFileNum)
                                 Err.Clear()
 
                                 Exit Function
@@ -417,7 +417,7 @@ Partial Public Module mdlLogs
                                 Err.Clear()
                                 FileClose(PrnFile)
                                 Err.Clear()
-                                FileClose(Afilen)
+                                FileClose(logFileNum)
                                 Err.Clear()
 
                                 Exit Function
@@ -439,7 +439,7 @@ Partial Public Module mdlLogs
                             Err.Clear()
                             FileClose(PrnFile)
                             Err.Clear()
-                            FileClose(Afilen)
+                            FileClose(logFileNum)
                             Err.Clear()
 
                             Exit Function
@@ -459,7 +459,7 @@ Partial Public Module mdlLogs
                             Err.Clear()
                             FileClose(PrnFile)
                             Err.Clear()
-                            FileClose(Afilen)
+                            FileClose(logFileNum)
                             Err.Clear()
 
                             Exit Function
@@ -474,31 +474,31 @@ Partial Public Module mdlLogs
                     Err.Clear()
                     FileClose(PrnFile)
                     Err.Clear()
-                    FileClose(Afilen)
+                    FileClose(logFileNum)
                     Err.Clear()
 
                     Exit Function
 
             End Select
 
-        Loop While Alogs
+        Loop While moreRecords
         FileClose(PrnFile)
         If Err.Number Then
 
             Err.Clear()
             FileClose(PrnFile)
             Err.Clear()
-            FileClose(Afilen)
+            FileClose(logFileNum)
             Err.Clear()
 
             Exit Function
 
         End If
 
-        FileClose(Afilen)
+        FileClose(logFileNum)
         If Err.Number Then
             Err.Clear()
-            FileClose(Afilen)
+            FileClose(logFileNum)
             Err.Clear()
 
             Exit Function
