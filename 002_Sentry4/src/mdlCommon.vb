@@ -22,12 +22,12 @@ Module mdlCommon
     End Sub
 
     Public Function Str2Val_2Ch_Int(ByRef S As String) As Integer
-        Const FIVETWELVE As Integer = 256
+        Const HighByteWeight As Integer = 256
         Str2Val_2Ch_Int = 0
         If (S.Length <> 2) Then Exit Function
         ' The first character is the low byte, e.g. Chr(1)&Chr(2) gives 2*256+1 = 513. Any length
         ' other than 2 returns 0.
-        Str2Val_2Ch_Int = (FIVETWELVE * Asc(S.Chars(1))) + Asc(S.Chars(0))
+        Str2Val_2Ch_Int = (HighByteWeight * Asc(S.Chars(1))) + Asc(S.Chars(0))
     End Function
 
 
