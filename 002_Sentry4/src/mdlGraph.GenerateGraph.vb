@@ -12,7 +12,7 @@ Partial Module mdlGraph
     ''' nothing filled in.
     ''' </summary>
     Public Sub GenerateGraph(ByRef GType As Short, ByRef gDataSets As Short)
-        Dim InjRate, InjUnits As Double
+        Dim InjRate, FlowAmt As Double
         Dim AFType As Short
         Dim Factor1, Factor2 As Double
         Dim Inc As Short
@@ -28,7 +28,7 @@ Partial Module mdlGraph
         Dim tempsng As Single
         Dim ItemCnt, AFMode, ECount As Short
         Dim LogFilename As String
-        Dim DefaultColor As Double
+        Dim OdorantAmt As Double
         Dim VL1 As Double
         Dim IsNew, BufFull As Boolean
         Dim TempStamp As DateTime
@@ -303,10 +303,10 @@ Partial Module mdlGraph
                                 AFile = 0
                                 ' Three 32-bit unsigned big-endian fields. Flow is at bytes 8 to
                                 ' 11, scaled by Factor2. Odorant is at bytes 12 to 15 (VL1) and 16
-                                ' to 19 (DefaultColor), scaled by Factor1. Example: bytes 00 00 01
+                                ' to 19 (OdorantAmt), scaled by Factor1. Example: bytes 00 00 01
                                 ' F4 are 500, and with Factor2 0.001 that gives 0.5.
-                                InjUnits = (Asc(Mid(tempstring, 11, 1)) * Factor2) + (Asc(Mid(tempstring, 10, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 9, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 8, 1)) * (Factor2 * 256.0 * 256.0 * 256.0))
-                                DefaultColor = Asc(Mid(tempstring, 19, 1)) * Factor1 + (Asc(Mid(tempstring, 18, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 17, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 16, 1)) * (Factor1 * 256.0 * 256.0 * 256.0))
+                                FlowAmt = (Asc(Mid(tempstring, 11, 1)) * Factor2) + (Asc(Mid(tempstring, 10, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 9, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 8, 1)) * (Factor2 * 256.0 * 256.0 * 256.0))
+                                OdorantAmt = Asc(Mid(tempstring, 19, 1)) * Factor1 + (Asc(Mid(tempstring, 18, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 17, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 16, 1)) * (Factor1 * 256.0 * 256.0 * 256.0))
                                 VL1 = (Asc(Mid(tempstring, 15, 1)) * Factor1) + (Asc(Mid(tempstring, 14, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 13, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 12, 1)) * (Factor1 * 256.0 * 256.0 * 256.0))
 
                                 IsNew = False
@@ -315,29 +315,29 @@ Partial Module mdlGraph
                                 If (gDataSets And 1) Then
                                     ' Zero flow gives no injection-rate point, which also keeps
                                     ' the division below from dividing by zero.
-                                    If InjUnits > 0 Then
+                                    If FlowAmt > 0 Then
                                         ' File types 10, 11 and 12 turn the odorant-to-flow ratio
                                         ' into display units with one multiplier per mode.
-                                        ' Example: DefaultColor 2 over InjUnits 4 in mode 1 gives
+                                        ' Example: OdorantAmt 2 over FlowAmt 4 in mode 1 gives
                                         ' 0.5 × 2.20462262 ≈ 1.102.
                                         If (curFileType = 10) Or (curFileType = 11) Or (curFileType = 12) Then
                                             If AFMode = 1 Then
-                                                InjRate = (DefaultColor / InjUnits) * 2.20462262
+                                                InjRate = (OdorantAmt / FlowAmt) * 2.20462262
                                             ElseIf AFMode = 2 Then
-                                                InjRate = (DefaultColor / InjUnits) * 35.31466672
+                                                InjRate = (OdorantAmt / FlowAmt) * 35.31466672
                                             ElseIf AFMode = 3 Then
-                                                InjRate = (DefaultColor / InjUnits) * 0.00294715
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.00294715
                                             Else
-                                                InjRate = (DefaultColor / InjUnits) * 0.03531467
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.03531467
                                             End If
                                         Else
                                             ' Other file types apply 277.777…, which is 1000 /
-                                            ' 3.6, only in mode 2. Example: DefaultColor 0.9 and
-                                            ' InjUnits 1000 give 0.25.
+                                            ' 3.6, only in mode 2. Example: OdorantAmt 0.9 and
+                                            ' FlowAmt 1000 give 0.25.
                                             If AFMode = 2 Then
-                                                InjRate = (DefaultColor * 277.77777777777777) / InjUnits
+                                                InjRate = (OdorantAmt * 277.77777777777777) / FlowAmt
                                             Else
-                                                InjRate = DefaultColor / InjUnits
+                                                InjRate = OdorantAmt / FlowAmt
                                             End If
                                         End If
 
@@ -366,9 +366,9 @@ Partial Module mdlGraph
                                     ' plotted only for records with nonzero flow. This keeps every
                                     ' series at the same PCount. Without injection rate, they are
                                     ' plotted even at zero flow.
-                                    If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                    If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                         .PeData.Xii(AFile, PCount) = CHours
-                                        .PeData.Yii(AFile, PCount) = InjUnits
+                                        .PeData.Yii(AFile, PCount) = FlowAmt
 
                                         AFile = AFile + 1
                                         IsNew = True
@@ -376,7 +376,7 @@ Partial Module mdlGraph
                                 End If
 
                                 If (gDataSets And 4) Then
-                                    If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                    If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                         .PeData.Xii(AFile, PCount) = CHours
                                         .PeData.Yii(AFile, PCount) = VL1
                                         AFile = AFile + 1
@@ -428,7 +428,7 @@ Partial Module mdlGraph
                                         Exit Sub
                                     End If
 
-                                    InjUnits = Asc(Mid(tempstring, 20 + (ECount * 9) + 3, 1)) * Factor2 + (Asc(Mid(tempstring, 20 + (ECount * 9) + 2, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 20 + (ECount * 9) + 1, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 20 + (ECount * 9), 1)) * (Factor2 * 256.0 * 256.0 * 256.0))
+                                    FlowAmt = Asc(Mid(tempstring, 20 + (ECount * 9) + 3, 1)) * Factor2 + (Asc(Mid(tempstring, 20 + (ECount * 9) + 2, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 20 + (ECount * 9) + 1, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 20 + (ECount * 9), 1)) * (Factor2 * 256.0 * 256.0 * 256.0))
 
                                     If Err.Number <> 0 Then
                                         Err.Clear()
@@ -439,22 +439,22 @@ Partial Module mdlGraph
                                         Exit Sub
                                     End If
 
-                                    If InjUnits > 0 Then
+                                    If FlowAmt > 0 Then
                                         If (curFileType = 10) Or (curFileType = 11) Or (curFileType = 12) Then
                                             If AFMode = 1 Then
-                                                InjRate = (VL1 / InjUnits) * 2.20462262
+                                                InjRate = (VL1 / FlowAmt) * 2.20462262
                                             ElseIf AFMode = 2 Then
-                                                InjRate = (VL1 / InjUnits) * 35.31466672
+                                                InjRate = (VL1 / FlowAmt) * 35.31466672
                                             ElseIf AFMode = 3 Then
-                                                InjRate = (VL1 / InjUnits) * 0.00294715
+                                                InjRate = (VL1 / FlowAmt) * 0.00294715
                                             Else
-                                                InjRate = (VL1 / InjUnits) * 0.03531467
+                                                InjRate = (VL1 / FlowAmt) * 0.03531467
                                             End If
                                         Else
                                             If AFMode = 2 Then
-                                                InjRate = (VL1 * 277.77777777777777) / InjUnits
+                                                InjRate = (VL1 * 277.77777777777777) / FlowAmt
                                             Else
-                                                InjRate = VL1 / InjUnits
+                                                InjRate = VL1 / FlowAmt
                                             End If
                                         End If
                                     Else
@@ -495,7 +495,7 @@ Partial Module mdlGraph
                                     AFile = 0
                                     ' new method for estimating injection rate
                                     If (gDataSets And 1) Then
-                                        If (InjUnits > 0) Then
+                                        If (FlowAmt > 0) Then
                                             .PeData.Xii(AFile, PCount) = TempStamp.ToOADate
                                             .PeData.Yii(AFile, PCount) = InjRate
                                             If PCount = 0 Then
@@ -512,9 +512,9 @@ Partial Module mdlGraph
                                     End If
 
                                     If (gDataSets And 2) Then ' accum. flow
-                                        If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                        If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                             .PeData.Xii(AFile, PCount) = TempStamp.ToOADate
-                                            .PeData.Yii(AFile, PCount) = InjUnits
+                                            .PeData.Yii(AFile, PCount) = FlowAmt
                                             If Not (IsNew) Then .PeData.Points = .PeData.Points + 1
                                             IsNew = True
                                             AFile = AFile + 1
@@ -522,7 +522,7 @@ Partial Module mdlGraph
                                     End If
 
                                     If (gDataSets And 4) Then
-                                        If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                        If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                             .PeData.Xii(AFile, PCount) = TempStamp.ToOADate
                                             .PeData.Yii(AFile, PCount) = VL1
                                             If Not (IsNew) Then .PeData.Points = .PeData.Points + 1
@@ -577,31 +577,31 @@ Partial Module mdlGraph
                                 AFile = 0
 
                                 ' Daily totals are 24-bit big-endian. Flow is at bytes 14 to 16
-                                ' (Factor2). DefaultColor is at 11 to 13 and VL1 at 8 to 10 (both
+                                ' (Factor2). OdorantAmt is at 11 to 13 and VL1 at 8 to 10 (both
                                 ' Factor1). Example: bytes 00 01 00 are 256.
-                                InjUnits = (Asc(Mid(tempstring, 16, 1)) * Factor2) + (Asc(Mid(tempstring, 15, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 14, 1)) * (Factor2 * 256.0 * 256.0))
-                                DefaultColor = Asc(Mid(tempstring, 13, 1)) * Factor1 + (Asc(Mid(tempstring, 12, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 11, 1)) * (Factor1 * 256.0 * 256.0))
+                                FlowAmt = (Asc(Mid(tempstring, 16, 1)) * Factor2) + (Asc(Mid(tempstring, 15, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 14, 1)) * (Factor2 * 256.0 * 256.0))
+                                OdorantAmt = Asc(Mid(tempstring, 13, 1)) * Factor1 + (Asc(Mid(tempstring, 12, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 11, 1)) * (Factor1 * 256.0 * 256.0))
                                 VL1 = (Asc(Mid(tempstring, 10, 1)) * Factor1) + (Asc(Mid(tempstring, 9, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 8, 1)) * (Factor1 * 256.0 * 256.0))
 
                                 IsNew = False
                                 ' odorant injection rate
                                 If (gDataSets And 1) Then
-                                    If InjUnits > 0 Then
+                                    If FlowAmt > 0 Then
                                         If (curFileType = 10) Or (curFileType = 11) Or (curFileType = 12) Then
                                             If AFMode = 1 Then
-                                                InjRate = (DefaultColor / InjUnits) * 2.20462262
+                                                InjRate = (OdorantAmt / FlowAmt) * 2.20462262
                                             ElseIf AFMode = 2 Then
-                                                InjRate = (DefaultColor / InjUnits) * 35.31466672
+                                                InjRate = (OdorantAmt / FlowAmt) * 35.31466672
                                             ElseIf AFMode = 3 Then
-                                                InjRate = (DefaultColor / InjUnits) * 0.00294715
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.00294715
                                             Else
-                                                InjRate = (DefaultColor / InjUnits) * 0.03531467
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.03531467
                                             End If
                                         Else
                                             If AFMode = 2 Then
-                                                InjRate = (DefaultColor * 277.77777777777777) / InjUnits
+                                                InjRate = (OdorantAmt * 277.77777777777777) / FlowAmt
                                             Else
-                                                InjRate = DefaultColor / InjUnits
+                                                InjRate = OdorantAmt / FlowAmt
                                             End If
                                         End If
 
@@ -620,16 +620,16 @@ Partial Module mdlGraph
                                 End If
 
                                 If (gDataSets And 2) Then ' accum. flow
-                                    If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                    If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                         .PeData.Xii(AFile, PCount) = CHours
-                                        .PeData.Yii(AFile, PCount) = InjUnits
+                                        .PeData.Yii(AFile, PCount) = FlowAmt
                                         AFile = AFile + 1
                                         IsNew = True
                                     End If
                                 End If
 
                                 If (gDataSets And 4) Then
-                                    If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                    If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
 
                                         .PeData.Xii(AFile, PCount) = CHours
                                         .PeData.Yii(AFile, PCount) = VL1
@@ -685,11 +685,11 @@ Partial Module mdlGraph
                                     End If
 
                                     If (Asc(Mid(tempstring, 17 + (ECount * 5) + 2, 1)) And &H1) Then
-                                        InjUnits = &H10000L * Factor2
+                                        FlowAmt = &H10000L * Factor2
                                     Else
-                                        InjUnits = 0
+                                        FlowAmt = 0
                                     End If
-                                    InjUnits = InjUnits + Asc(Mid(tempstring, 17 + (ECount * 5) + 4, 1)) * Factor2 + Asc(Mid(tempstring, 17 + (ECount * 5) + 3, 1)) * Factor2 * 256.0
+                                    FlowAmt = FlowAmt + Asc(Mid(tempstring, 17 + (ECount * 5) + 4, 1)) * Factor2 + Asc(Mid(tempstring, 17 + (ECount * 5) + 3, 1)) * Factor2 * 256.0
 
                                     If Err.Number <> 0 Then
                                         Err.Clear()
@@ -700,22 +700,22 @@ Partial Module mdlGraph
                                         Exit Sub
                                     End If
 
-                                    If InjUnits > 0 Then
+                                    If FlowAmt > 0 Then
                                         If (curFileType = 10) Or (curFileType = 11) Or (curFileType = 12) Then
                                             If AFMode = 1 Then
-                                                InjRate = (VL1 / InjUnits) * 2.20462262
+                                                InjRate = (VL1 / FlowAmt) * 2.20462262
                                             ElseIf AFMode = 2 Then
-                                                InjRate = (VL1 / InjUnits) * 35.31466672
+                                                InjRate = (VL1 / FlowAmt) * 35.31466672
                                             ElseIf AFMode = 3 Then
-                                                InjRate = (VL1 / InjUnits) * 0.00294715
+                                                InjRate = (VL1 / FlowAmt) * 0.00294715
                                             Else
-                                                InjRate = (VL1 / InjUnits) * 0.03531467
+                                                InjRate = (VL1 / FlowAmt) * 0.03531467
                                             End If
                                         Else
                                             If AFMode = 2 Then
-                                                InjRate = (VL1 * 277.77777777777777) / InjUnits
+                                                InjRate = (VL1 * 277.77777777777777) / FlowAmt
                                             Else
-                                                InjRate = VL1 / InjUnits
+                                                InjRate = VL1 / FlowAmt
                                             End If
                                         End If
                                     Else
@@ -739,7 +739,7 @@ Partial Module mdlGraph
                                     AFile = 0
                                     ' new method for estimating injection rate
                                     If (gDataSets And 1) Then
-                                        If (InjUnits > 0) Then
+                                        If (FlowAmt > 0) Then
                                             .PeData.Xii(AFile, PCount) = TempStamp.ToOADate
                                             .PeData.Yii(AFile, PCount) = InjRate
                                             If PCount = 0 Then
@@ -756,9 +756,9 @@ Partial Module mdlGraph
                                     End If
 
                                     If (gDataSets And 2) Then ' accum. flow
-                                        If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                        If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                             .PeData.Xii(AFile, PCount) = TempStamp.ToOADate
-                                            .PeData.Yii(AFile, PCount) = InjUnits
+                                            .PeData.Yii(AFile, PCount) = FlowAmt
                                             If Not (IsNew) Then .PeData.Points = .PeData.Points + 1
                                             IsNew = True
                                             AFile = AFile + 1
@@ -766,7 +766,7 @@ Partial Module mdlGraph
                                     End If
 
                                     If (gDataSets And 4) Then
-                                        If ((gDataSets And 1) = 0) Or ((InjUnits > 0) And (gDataSets And 1)) Then
+                                        If ((gDataSets And 1) = 0) Or ((FlowAmt > 0) And (gDataSets And 1)) Then
                                             .PeData.Xii(AFile, PCount) = TempStamp.ToOADate
                                             .PeData.Yii(AFile, PCount) = VL1
                                             If Not (IsNew) Then .PeData.Points = .PeData.Points + 1
@@ -816,33 +816,33 @@ Partial Module mdlGraph
 
                                 AFile = 0
 
-                                ' Flow is at bytes 9 to 12 (Factor2) and DefaultColor at 13 to 16
-                                ' (Factor1), both 32-bit big-endian. Here DefaultColor is both the
+                                ' Flow is at bytes 9 to 12 (Factor2) and OdorantAmt at 13 to 16
+                                ' (Factor1), both 32-bit big-endian. Here OdorantAmt is both the
                                 ' rate numerator and the odorant series value.
-                                InjUnits = (Asc(Mid(tempstring, 12, 1)) * Factor2) + (Asc(Mid(tempstring, 11, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 10, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 9, 1)) * (Factor2 * 256.0 * 256.0 * 256.0))
-                                DefaultColor = (Asc(Mid(tempstring, 16, 1)) * Factor1) + (Asc(Mid(tempstring, 15, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 14, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 13, 1)) * (Factor1 * 256.0 * 256.0 * 256.0))
+                                FlowAmt = (Asc(Mid(tempstring, 12, 1)) * Factor2) + (Asc(Mid(tempstring, 11, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 10, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 9, 1)) * (Factor2 * 256.0 * 256.0 * 256.0))
+                                OdorantAmt = (Asc(Mid(tempstring, 16, 1)) * Factor1) + (Asc(Mid(tempstring, 15, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 14, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 13, 1)) * (Factor1 * 256.0 * 256.0 * 256.0))
 
                                 IsNew = False
                                 ' odorant injection rate
                                 If (gDataSets And 1) Then
-                                    If InjUnits > 0 Then
+                                    If FlowAmt > 0 Then
                                         If (curFileType = 10) Or (curFileType = 11) Or (curFileType = 12) Then
                                             If AFMode = 1 Then
-                                                InjRate = (DefaultColor / InjUnits) * 2.20462262
+                                                InjRate = (OdorantAmt / FlowAmt) * 2.20462262
                                             ElseIf AFMode = 2 Then
-                                                InjRate = (DefaultColor / InjUnits) * 35.31466672
+                                                InjRate = (OdorantAmt / FlowAmt) * 35.31466672
                                             ElseIf AFMode = 3 Then
-                                                InjRate = (DefaultColor / InjUnits) * 0.00294715
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.00294715
                                             Else
-                                                InjRate = (DefaultColor / InjUnits) * 0.03531467
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.03531467
                                             End If
                                         Else
-                                            ' Mode 3 works out to DefaultColor × 10 000 /
-                                            ' InjUnits, and mode 4 to DefaultColor × 1 000 000 /
-                                            ' InjUnits. Example for mode 4: DefaultColor 0.002 and
-                                            ' InjUnits 4 give 500.
-                                            If AFMode = 3 Then InjRate = DefaultColor / (InjUnits * 0.0001)
-                                            If AFMode = 4 Then InjRate = (DefaultColor * 1000.0#) / (InjUnits * 0.001)
+                                            ' Mode 3 works out to OdorantAmt × 10 000 /
+                                            ' FlowAmt, and mode 4 to OdorantAmt × 1 000 000 /
+                                            ' FlowAmt. Example for mode 4: OdorantAmt 0.002 and
+                                            ' FlowAmt 4 give 500.
+                                            If AFMode = 3 Then InjRate = OdorantAmt / (FlowAmt * 0.0001)
+                                            If AFMode = 4 Then InjRate = (OdorantAmt * 1000.0#) / (FlowAmt * 0.001)
                                         End If
 
                                         ' The X value is the load-cycle number, 1 for the first
@@ -865,18 +865,18 @@ Partial Module mdlGraph
                                 If (gDataSets And 2) Then ' accum. flow
                                     ' Same rule as for usage records: with injection rate
                                     ' selected, zero-flow cycles are left out of every series.
-                                    If ((gDataSets And 1) = 0) Or (InjUnits > 0) Then
+                                    If ((gDataSets And 1) = 0) Or (FlowAmt > 0) Then
                                         .PeData.X(AFile, PCount) = PCount + 1
-                                        .PeData.Yii(AFile, PCount) = InjUnits
+                                        .PeData.Yii(AFile, PCount) = FlowAmt
                                         AFile = AFile + 1
                                         IsNew = True
                                     End If
                                 End If
 
                                 If (gDataSets And 4) Then
-                                    If ((gDataSets And 1) = 0) Or (InjUnits > 0) Then
+                                    If ((gDataSets And 1) = 0) Or (FlowAmt > 0) Then
                                         .PeData.X(AFile, PCount) = PCount + 1
-                                        .PeData.Yii(AFile, PCount) = DefaultColor
+                                        .PeData.Yii(AFile, PCount) = OdorantAmt
                                         AFile = AFile + 1
                                         IsNew = True
                                     End If
@@ -932,33 +932,33 @@ Partial Module mdlGraph
                                 ' big-endian.
                                 If AFType = 4 Then
                                     If Asc(Left(tempstring, 1)) And &H80 Then
-                                        DefaultColor = &H10000L * Factor1
+                                        OdorantAmt = &H10000L * Factor1
                                     Else
-                                        DefaultColor = 0
+                                        OdorantAmt = 0
                                     End If
-                                    DefaultColor = DefaultColor + (Asc(Mid(tempstring, 8, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 9, 1)) * Factor1)
+                                    OdorantAmt = OdorantAmt + (Asc(Mid(tempstring, 8, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 9, 1)) * Factor1)
                                 Else
-                                    DefaultColor = (Asc(Mid(tempstring, 7, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 8, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 9, 1)) * Factor1)
+                                    OdorantAmt = (Asc(Mid(tempstring, 7, 1)) * (Factor1 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 8, 1)) * Factor1 * 256.0) + (Asc(Mid(tempstring, 9, 1)) * Factor1)
                                 End If
-                                InjUnits = (Asc(Mid(tempstring, 10, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 11, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 12, 1)) * Factor2)
+                                FlowAmt = (Asc(Mid(tempstring, 10, 1)) * (Factor2 * 256.0 * 256.0)) + (Asc(Mid(tempstring, 11, 1)) * Factor2 * 256.0) + (Asc(Mid(tempstring, 12, 1)) * Factor2)
 
                                 IsNew = False
                                 ' odorant injection rate
                                 If (gDataSets And 1) Then
-                                    If InjUnits > 0 Then
+                                    If FlowAmt > 0 Then
                                         If (curFileType = 10) Or (curFileType = 11) Or (curFileType = 12) Then
                                             If AFMode = 1 Then
-                                                InjRate = (DefaultColor / InjUnits) * 2.20462262
+                                                InjRate = (OdorantAmt / FlowAmt) * 2.20462262
                                             ElseIf AFMode = 2 Then
-                                                InjRate = (DefaultColor / InjUnits) * 35.31466672
+                                                InjRate = (OdorantAmt / FlowAmt) * 35.31466672
                                             ElseIf AFMode = 3 Then
-                                                InjRate = (DefaultColor / InjUnits) * 0.00294715
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.00294715
                                             Else
-                                                InjRate = (DefaultColor / InjUnits) * 0.03531467
+                                                InjRate = (OdorantAmt / FlowAmt) * 0.03531467
                                             End If
                                         Else
-                                            If AFMode = 3 Then InjRate = DefaultColor / (InjUnits * 0.0001)
-                                            If AFMode = 4 Then InjRate = (DefaultColor * 1000.0#) / (InjUnits * 0.001)
+                                            If AFMode = 3 Then InjRate = OdorantAmt / (FlowAmt * 0.0001)
+                                            If AFMode = 4 Then InjRate = (OdorantAmt * 1000.0#) / (FlowAmt * 0.001)
                                         End If
 
                                         .PeData.X(AFile, PCount) = PCount + 1
@@ -976,18 +976,18 @@ Partial Module mdlGraph
                                 End If
 
                                 If (gDataSets And 2) Then ' accum. flow
-                                    If ((gDataSets And 1) = 0) Or (InjUnits > 0) Then
+                                    If ((gDataSets And 1) = 0) Or (FlowAmt > 0) Then
                                         .PeData.X(AFile, PCount) = PCount + 1
-                                        .PeData.Yii(AFile, PCount) = InjUnits
+                                        .PeData.Yii(AFile, PCount) = FlowAmt
                                         AFile = AFile + 1
                                         IsNew = True
                                     End If
                                 End If
 
                                 If (gDataSets And 4) Then
-                                    If ((gDataSets And 1) = 0) Or (InjUnits > 0) Then
+                                    If ((gDataSets And 1) = 0) Or (FlowAmt > 0) Then
                                         .PeData.X(AFile, PCount) = PCount + 1
-                                        .PeData.Yii(AFile, PCount) = DefaultColor
+                                        .PeData.Yii(AFile, PCount) = OdorantAmt
                                         AFile = AFile + 1
                                         IsNew = True
                                     End If
