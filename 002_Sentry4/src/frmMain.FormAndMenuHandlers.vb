@@ -305,7 +305,7 @@ Partial Friend Class frmMain
             frmSave.optText.Checked = True
 
             If curFileType = 10 Then
-                ReplFileSN = myObject.ExtractSN(curFilename)
+                ReplFileSN = MMLogsReader.ExtractSN(curFilename)
             Else
                 ReplFileSN = ExtractSN(curFilename, curFileType)
             End If

@@ -48,7 +48,7 @@ Partial Public Module mdlLogs
     '----------------------------------------------------------------------------
 
     Dim OpenTest As Short = VB.FreeFile()
-    ' Type 10 files are read through myObject by file name, so no handle is opened. The FileClose
+    ' Type 10 files are read through MMLogsReader by file name, so no handle is opened. The FileClose
     ' calls on OpenTest then run under Resume Next.
     If curFileType = 10 Then
     Else
@@ -66,7 +66,7 @@ Partial Public Module mdlLogs
     Dim Cnt As Integer = CurPtr
     Dim X As String
     If curFileType = 10 Then
-      X = myObject.ExtractText(Filename, Cnt, 2)
+      X = MMLogsReader.ExtractText(Filename, Cnt, 2)
 
     Else
       X = ExtractText2(OpenTest, Cnt, 2)
@@ -114,7 +114,7 @@ Partial Public Module mdlLogs
       If Not dFound Then
         'get next data block
         If curFileType = 10 Then
-          X = myObject.ExtractText(Filename, Cnt, 2)
+          X = MMLogsReader.ExtractText(Filename, Cnt, 2)
 
         Else
           X = ExtractText2(OpenTest, Cnt, 2)
@@ -129,7 +129,7 @@ Partial Public Module mdlLogs
           Dim Y As String
           'get event block
           If curFileType = 10 Then
-            Y = myObject.ExtractText(Filename, Cnt + 2, 32)
+            Y = MMLogsReader.ExtractText(Filename, Cnt + 2, 32)
 
           Else
             Y = ExtractText2(OpenTest, Cnt + 2, 12)
@@ -212,7 +212,7 @@ Partial Public Module mdlLogs
     Dim X, Y As String
     Cnt = CurPtr 'start at the current pointer
     If curFileType = 10 Then
-      X = myObject.ExtractText(Filename, Cnt, 2)
+      X = MMLogsReader.ExtractText(Filename, Cnt, 2)
     Else
       X = ExtractText2(OpenTest, Cnt, 2)
     End If
@@ -252,7 +252,7 @@ Partial Public Module mdlLogs
       If Not dFound Then
         'get next block of data
         If curFileType = 10 Then
-          X = myObject.ExtractText(Filename, Cnt, 2)
+          X = MMLogsReader.ExtractText(Filename, Cnt, 2)
         Else
           X = ExtractText2(OpenTest, Cnt, 2)
         End If
@@ -266,7 +266,7 @@ Partial Public Module mdlLogs
           VB.FileSystem.FileClose(OpenTest)
           'get event block
           If curFileType = 10 Then
-            TMP = myObject.ExtractText(Filename, Cnt + 2, 32)
+            TMP = MMLogsReader.ExtractText(Filename, Cnt + 2, 32)
           Else
             TMP = ExtractText(Filename, Cnt + 2, 12)
           End If
@@ -322,7 +322,7 @@ Partial Public Module mdlLogs
     End If
     Err.Clear()
     If curFileType = 10 Then
-      X = myObject.ExtractText(Filename, CntStart, 2)
+      X = MMLogsReader.ExtractText(Filename, CntStart, 2)
     Else
       X = ExtractText2(OpenTest, CntStart, 2)
     End If
@@ -362,7 +362,7 @@ Partial Public Module mdlLogs
       If Not dFound Then
         'get next block of data
         If curFileType = 10 Then
-          X = myObject.ExtractText(Filename, CntStart, 2)
+          X = MMLogsReader.ExtractText(Filename, CntStart, 2)
         Else
           X = ExtractText2(OpenTest, CntStart, 2)
         End If
@@ -376,7 +376,7 @@ Partial Public Module mdlLogs
         If VB.Strings.Asc(VB.Strings.Right(X, 1)) = 16 Then  'we have an event
           'get and check event data
           If curFileType = 10 Then
-            Y = myObject.ExtractText(Filename, CntStart + 2, 32)
+            Y = MMLogsReader.ExtractText(Filename, CntStart + 2, 32)
           Else
             Y = ExtractText2(OpenTest, CntStart + 2, 12)
           End If

@@ -6,7 +6,7 @@ Imports MM_N400
 Partial Public Module mdlLogs
 
     ''' <summary>
-    ''' Fills frmHOU from the hourly record at FPtr, reading through myObject with unit settings at
+    ''' Fills frmHOU from the hourly record at FPtr, reading through MMLogsReader with unit settings at
     ''' offset 11. Returns True only when every header field was read and all steps were listed.
     ''' </summary>
     Public Function FillHOUScreenN400(ByRef Filename As String, ByRef FPtr As Integer) As Boolean
@@ -33,7 +33,7 @@ Partial Public Module mdlLogs
         Err.Clear()
 
 
-        HOUData = myObject.ExtractText(Filename, FPtr + 2, curDOULen - 2) 'drop byte count and checksum
+        HOUData = MMLogsReader.ExtractText(Filename, FPtr + 2, curDOULen - 2) 'drop byte count and checksum
 
         If HOUData = "" Then Exit Function
 
@@ -289,10 +289,10 @@ Partial Public Module mdlLogs
 
         Err.Clear()
 
-        ' File types 10, 11 and 12 are read through myObject; all other types use the module's
+        ' File types 10, 11 and 12 are read through MMLogsReader; all other types use the module's
         ' ExtractText.
         If curFileType = 10 Or curFileType = 11 Or curFileType = 12 Then
-            HOUData = myObject.ExtractText(Filename, FPtr + 2, curDOULen - 2) 'drop byte count and checksum
+            HOUData = MMLogsReader.ExtractText(Filename, FPtr + 2, curDOULen - 2) 'drop byte count and checksum
         Else
             HOUData = ExtractText(Filename, FPtr + 2, curDOULen - 2) 'drop byte count and checksum
         End If

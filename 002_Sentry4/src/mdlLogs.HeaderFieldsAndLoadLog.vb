@@ -95,10 +95,10 @@ Partial Public Module mdlLogs
 
         Err.Clear()
 
-        ' Types 10 to 12 return a 4-character version read through myObject with no length check.
+        ' Types 10 to 12 return a 4-character version read through MMLogsReader with no length check.
         ' All other types return exactly 2 characters or "".
         If FileTypeS = 10 Or FileTypeS = 11 Or FileTypeS = 12 Then
-            TmpString = myObject.ExtractText(Filename, 8, 4)
+            TmpString = MMLogsReader.ExtractText(Filename, 8, 4)
             ExtractFWVer = TmpString
             Exit Function
         ElseIf FileTypeS = 1 Then
@@ -385,13 +385,13 @@ Partial Public Module mdlLogs
 
         If FileTypeS = 4 Or FileTypeS = 7 Then Loc = 276
         If FileTypeS = 5 Or FileTypeS = 8 Then Loc = 217
-        ' Types 11 and 12 use a different layout and are read through myObject, so myObject must
+        ' Types 11 and 12 use a different layout and are read through MMLogsReader, so MMLogsReader must
         ' be set first. This function has no On Error handler, so any failure from that call
         ' reaches the caller.
         If FileTypeS = 11 Or FileTypeS = 12 Then Loc = 261
 
         If FileTypeS = 11 Or FileTypeS = 12 Then
-            TmpString = myObject.ExtractText(Filename, Loc, 5)
+            TmpString = MMLogsReader.ExtractText(Filename, Loc, 5)
         Else
             TmpString = ExtractText(Filename, Loc, 5)
         End If
@@ -417,7 +417,7 @@ Partial Public Module mdlLogs
         If FileTypeS = 11 Or FileTypeS = 12 Then Loc = 266
 
         If FileTypeS = 11 Or FileTypeS = 12 Then
-            TmpString = myObject.ExtractText(Filename, Loc, 5)
+            TmpString = MMLogsReader.ExtractText(Filename, Loc, 5)
         Else
             TmpString = ExtractText(Filename, Loc, 5)
         End If

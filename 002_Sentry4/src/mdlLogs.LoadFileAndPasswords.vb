@@ -688,9 +688,9 @@ Partial Module mdlLogs
         If FileTypeS = LogFileType.Mod_400_CSS Or FileTypeS = LogFileType.Mod_400_SER9 Then StartPos = 22
 
         If FileTypeS = LogFileType.Rpt_400_ISS_CORR Then
-            TmpString = myObject.ExtractText(Filename, StartPos, 64)
+            TmpString = MMLogsReader.ExtractText(Filename, StartPos, 64)
         ElseIf FileTypeS = LogFileType.Mod_400_SER9 Or FileTypeS = LogFileType.Mod_400_CSS Then   ' for CSS and SER9 MOD files
-            TmpString = myObject.ExtractText(Filename, StartPos, 64)
+            TmpString = MMLogsReader.ExtractText(Filename, StartPos, 64)
         Else
             TmpString = ExtractText(Filename, StartPos, 25)
             If Not Len(TmpString) = 25 Then
@@ -797,9 +797,9 @@ Partial Module mdlLogs
         If FileTypeS = LogFileType.Mod_400_CSS Or FileTypeS = LogFileType.Mod_400_SER9 Then StartPos = 7
 
         If FileTypeS = LogFileType.Rpt_400_ISS_CORR Then
-            ExtractedNumber = myObject.ExtractText(Filename, StartPos, 2)
+            ExtractedNumber = MMLogsReader.ExtractText(Filename, StartPos, 2)
         ElseIf FileTypeS = LogFileType.Mod_400_SER9 Or FileTypeS = LogFileType.Mod_400_CSS Then
-            ExtractedNumber = myObject.ExtractText(Filename, StartPos, 1)
+            ExtractedNumber = MMLogsReader.ExtractText(Filename, StartPos, 1)
         Else
             ExtractedNumber = ExtractText(Filename, StartPos, 1)
         End If
@@ -863,10 +863,10 @@ Partial Module mdlLogs
         If FileTypeS = LogFileType.Mod_400_CSS Or FileTypeS = LogFileType.Mod_400_SER9 Then StartPos = 20
 
         If FileTypeS = LogFileType.Rpt_400_ISS_CORR Then
-            ExtractedString = myObject.ExtractText(Filename, StartPos, 2)
+            ExtractedString = MMLogsReader.ExtractText(Filename, StartPos, 2)
         Else
             If FileTypeS = LogFileType.Mod_400_SER9 Or FileTypeS = LogFileType.Mod_400_CSS Then   ' for CSS and SER9 MOD files
-                ExtractedString = myObject.ExtractText(Filename, StartPos, 1)
+                ExtractedString = MMLogsReader.ExtractText(Filename, StartPos, 1)
             Else
                 ExtractedString = ExtractText(Filename, StartPos, 1)
             End If

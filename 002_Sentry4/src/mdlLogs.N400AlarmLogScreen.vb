@@ -30,7 +30,7 @@ Partial Public Module mdlLogs
 
         ' Each entry is read as 32 characters starting at FPtr + 2. The first 6 characters are the
         ' timestamp and characters 7 to 32 are the 26 flag bytes.
-        TextIn = myObject.ExtractText(Filename, FPtr + 2, 32)
+        TextIn = MMLogsReader.ExtractText(Filename, FPtr + 2, 32)
         'First make sure we are not at the end of the file 
         If TextIn = "" Then
             Exit Function
@@ -48,7 +48,7 @@ Partial Public Module mdlLogs
         ' earlier entry.
         PrevEventPtr = GetPrevEventPtr(Filename, FPtr, TextIn)
         If PrevEventPtr = -1 Then Exit Function
-        PrevEventText = myObject.ExtractText(Filename, PrevEventPtr + 2, 32)
+        PrevEventText = MMLogsReader.ExtractText(Filename, PrevEventPtr + 2, 32)
         If PrevEventText = "" Then Exit Function
         ' Each flag bit is compared against this entry to decide which boxes get a star. When the
         ' previous pointer equals FPtr, both texts are the same entry and no star is set.
@@ -58,7 +58,7 @@ Partial Public Module mdlLogs
         If NextEventPtr = -1 Then Exit Function
 
         ' Only the first 6 characters of the next entry are used, for its timestamp.
-        NextEventCoil = myObject.ExtractText(Filename, NextEventPtr + 2, 32)
+        NextEventCoil = MMLogsReader.ExtractText(Filename, NextEventPtr + 2, 32)
         If NextEventCoil = "" Then Exit Function
 
         With frmAlarmLogN400

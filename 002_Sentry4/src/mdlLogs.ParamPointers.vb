@@ -46,7 +46,7 @@ Partial Public Module mdlLogs
 
         'returns "" if already at last record (?) of file
         If curFileType = 10 Then
-            retval = myObject.ExtractText(Filename, rp, 2)
+            retval = MMLogsReader.ExtractText(Filename, rp, 2)
         Else
             retval = ExtractText2(fileNum, rp, 2)
         End If
@@ -89,7 +89,7 @@ Partial Public Module mdlLogs
             End Select
             If Not foundP Then
                 If curFileType = 10 Then
-                    retval = myObject.ExtractText(Filename, rp, 2)
+                    retval = MMLogsReader.ExtractText(Filename, rp, 2)
                 Else
                     retval = ExtractText2(fileNum, rp, 2)
                 End If
@@ -106,7 +106,7 @@ Partial Public Module mdlLogs
                     'just got past last event being examined
                     'get his parms
                     If curFileType = 10 Then
-                        TapeNm = myObject.ExtractText(Filename, rp + 2, 128)
+                        TapeNm = MMLogsReader.ExtractText(Filename, rp + 2, 128)
                     Else
                         TapeNm = ExtractText2(fileNum, rp + 2, 128)
                     End If
@@ -169,7 +169,7 @@ Partial Public Module mdlLogs
 
         'returns "" if already at last record (?) of file
         If curFileType = 10 Then
-            retval = myObject.ExtractText(Filename, rr, 2)
+            retval = MMLogsReader.ExtractText(Filename, rr, 2)
         Else
             retval = ExtractText2(fileNum, rr, 2)
         End If
@@ -207,7 +207,7 @@ Partial Public Module mdlLogs
             End Select
             If Not foundP Then
                 If curFileType = 10 Then
-                    retval = myObject.ExtractText(Filename, rr, 2)
+                    retval = MMLogsReader.ExtractText(Filename, rr, 2)
                 Else
                     retval = ExtractText2(fileNum, rr, 2)
                 End If
@@ -224,7 +224,7 @@ Partial Public Module mdlLogs
                     'just got past last event being examined
                     'get his parms
                     If curFileType = 10 Then
-                        PrevNm = myObject.ExtractText(Filename, rr + 2, 128)
+                        PrevNm = MMLogsReader.ExtractText(Filename, rr + 2, 128)
                     Else
                         PrevNm = ExtractText2(fileNum, rr + 2, 128)
                     End If
@@ -294,7 +294,7 @@ Partial Public Module mdlLogs
         End If
 
         fileNum = FreeFile()
-        ' For type 10 the file is not opened, because every read goes through myObject by file
+        ' For type 10 the file is not opened, because every read goes through MMLogsReader by file
         ' name. Any error from the FileClose calls on the unused number is suppressed by On Error
         ' Resume Next.
         If curFileType <> 10 Then
@@ -314,7 +314,7 @@ Partial Public Module mdlLogs
 
         'backstep to start of parm block of event with CurParms
         If curFileType = 10 Then
-            retval = myObject.ExtractText(Filename, rp, 2)
+            retval = MMLogsReader.ExtractText(Filename, rp, 2)
         Else
             retval = ExtractText2(fileNum, rp, 2)
         End If
@@ -355,7 +355,7 @@ Partial Public Module mdlLogs
             End Select
             If Not foundP Then
                 If curFileType = 10 Then
-                    retval = myObject.ExtractText(Filename, rp, 2)
+                    retval = MMLogsReader.ExtractText(Filename, rp, 2)
                 Else
                     retval = ExtractText2(fileNum, rp, 2)
                 End If
@@ -371,7 +371,7 @@ Partial Public Module mdlLogs
                     'just got past last event being examined
                     'get his parms
                     If curFileType = 10 Then
-                        TapeNm = myObject.ExtractText(Filename, rp + 2, 128)
+                        TapeNm = MMLogsReader.ExtractText(Filename, rp + 2, 128)
                     Else
                         TapeNm = ExtractText2(fileNum, rp + 2, 128)
                     End If

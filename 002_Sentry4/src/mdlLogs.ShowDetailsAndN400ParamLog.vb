@@ -231,7 +231,7 @@ Partial Module mdlLogs
             Return False
         End If
 
-        LogRead = myObject.ExtractText(Filename, FPtr + 2, 128)
+        LogRead = MMLogsReader.ExtractText(Filename, FPtr + 2, 128)
 
         If LogRead = "" Then Return False
         'LogRead now holds 128 bytes of data
@@ -274,18 +274,18 @@ Partial Module mdlLogs
             .lblConfig.Text = tmpStr
             ' Byte 6 is the unit, byte 8 redundancy, byte 10 power loss and byte 12 mode. The
             ' config text at byte 84 is added only when the mode byte is non-zero.
-            tmpUnitModeUnitType = myObject.ExtractNJEXUnit(Asc(LogRead.Substring(6, 1)))
+            tmpUnitModeUnitType = MMLogsReader.ExtractNJEXUnit(Asc(LogRead.Substring(6, 1)))
             .lblNjexUnit.Text = tmpUnitModeUnitType
-            tmpStr = myObject.ExtractNJEXMode(Asc(LogRead.Substring(12, 1)))
+            tmpStr = MMLogsReader.ExtractNJEXMode(Asc(LogRead.Substring(12, 1)))
             If Asc(LogRead.Substring(12, 1)) Then
                 tmpStr = tmpStr & ExtractConfigText(Asc(LogRead.Substring(84, 1)))
             End If
             .lblNjexMode.Text = tmpStr
-            tmpStr = myObject.ExtractNJEXRedundancy(Asc(LogRead.Substring(8, 1)))
+            tmpStr = MMLogsReader.ExtractNJEXRedundancy(Asc(LogRead.Substring(8, 1)))
             .lblNjexRedundancy.Text = tmpStr
-            tmpStr = myObject.ExtractPowerLoss(Asc(LogRead.Substring(10, 1)))
+            tmpStr = MMLogsReader.ExtractPowerLoss(Asc(LogRead.Substring(10, 1)))
             .lblPowerLoss.Text = tmpStr
-            tmpStr = myObject.ExtractBulkTankSignal(Asc(LogRead.Substring(104, 2)))
+            tmpStr = MMLogsReader.ExtractBulkTankSignal(Asc(LogRead.Substring(104, 2)))
             .lblBulkTankSignal.Text = tmpStr
 
             ' The previous pointer equals FPtr only at the first entry, so Back is disabled there.

@@ -12,7 +12,7 @@ Partial Public Module mdlLogs
 
     Private Const SentryUtilityCfgFilename As String = "Sentry_Utility.cfg"
 
-    Public myObject As New MM_N400.MMLogs
+    Public MMLogsReader As New MM_N400.MMLogs
     Private MyModFile As ModFileData = Nothing
 
     '' Global Properties of the Currently Open File
