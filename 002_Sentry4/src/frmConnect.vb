@@ -104,14 +104,14 @@ Friend Class frmConnect
 						Exit Sub
 					Else
 						If ConnectionType = 0 Then
-							SetMonitorPortType(0)
+							SetMonitorPortType(prefProp)
 						End If
 						If ConnectionType = 1 Then
-							SetMonitorPortType(1)
+							SetMonitorPortType(prefModem)
 							RetlbValue = GetConnectionDialString(SelectedDeviceNumber)
 						End If
 						If ConnectionType = 3 Then
-							SetMonitorPortType(3)
+							SetMonitorPortType(prefTcpip)
 							If TCPIP_Address <> "" And TCPIP_Port <> 0 Then
 								If Not OpenPort(ConnectionType, TCPIP_Port, TCPIP_Address, Nothing) Then
 									MsgBox("The tcpip port could not be opened.", MsgBoxStyle.OkOnly)

@@ -6,7 +6,7 @@ Friend Class frmFillVerometer
 
 	Private Sub cmdFill_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFill.Click
 		
-        AddCommandToQueue(3)
+        AddCommandToQueue(queFillVerometer)
         DisableCommButtons()
 		Me.Close()
 	End Sub

@@ -95,7 +95,7 @@ Partial Friend Class frmMain
         'The CommPort is opened within the next procedure
         If Not SelectUnit() Then
             MsgBox("Could not connect!")
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
             mnuSetupCommunication.Enabled = True
@@ -123,7 +123,7 @@ Partial Friend Class frmMain
             ' From here on the port is open, so each failure closes it and sets the status to 0
             ' before returning.
             ClosePort()
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
@@ -136,7 +136,7 @@ Partial Friend Class frmMain
         'Check for existance of Memory Module
         If Not GetModulePresent() Then
             ClosePort()
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             MsgBox("Error - Could not access controller's Memory Module.  The connection has been terminated!")
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
@@ -160,7 +160,7 @@ Partial Friend Class frmMain
         'Check if Read was successful
         If i > 5 Or Len(controllerPassword) <> 6 Then
             Call ClosePort()
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
@@ -175,7 +175,7 @@ Partial Friend Class frmMain
         'and does not equal the user entered password
         If Trim(controllerPassword) <> "" And Trim(controllerPassword) <> Trim(GetSysPassword()) Then
             Call ClosePort()
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             MsgBox("Error - Passwords do not match.  Connection refused!")
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
@@ -201,7 +201,7 @@ Partial Friend Class frmMain
         'Check if Read was successful
         If i > 5 Or Len(LocationName) <> 16 Then
             Call ClosePort()
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
@@ -223,7 +223,7 @@ Partial Friend Class frmMain
         'Check if Read was successful
         If i > 5 Or Len(CustName) <> 9 Then
             Call ClosePort()
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
             tbMain.Items.Item(11).Enabled = True
             cmdConnect.Enabled = True
@@ -239,7 +239,7 @@ Partial Friend Class frmMain
         Call frmMain_Resize(Me, New System.EventArgs())
         ' Status 1 is set only after the poll, module check, password check and both name reads
         ' have succeeded.
-        Call SetComStat(1)
+        Call SetComStat(cstatPoll)
 
 
         'This prevents user from choosing to try different SensorLink if
@@ -280,7 +280,7 @@ Partial Friend Class frmMain
         End If
         ' Disconnect is queued as code 2 like the other unit commands instead of closing the port
         ' here. Unlike the form-opening commands, it does not set CommandPopup.
-        Call AddCommandToQueue(2)
+        Call AddCommandToQueue(queDisconnect)
         Call DisableCommButtons()
 
     End Sub
@@ -293,7 +293,7 @@ Partial Friend Class frmMain
         End If
         ' Queue codes used by these handlers are 2 for disconnect, 9 for standby and 10 for exit
         ' standby.
-        Call AddCommandToQueue(10)
+        Call AddCommandToQueue(queStandbyOff)
         Call DisableCommButtons()
 
     End Sub
@@ -345,7 +345,7 @@ Partial Friend Class frmMain
             Exit Sub
         End If
 
-        Call AddCommandToQueue(9)
+        Call AddCommandToQueue(queStandbyOn)
         Call DisableCommButtons()
 
     End Sub

@@ -114,7 +114,7 @@ Partial Friend Class frmMain
         ' Closes for any other reason, such as Windows shutdown, skip this and continue.
         If (GetQueueBusy() = True) And (UnloadMode = CloseReason.UserClosing) Then
             Cancel = True
-            Call AddCommandToQueue(15)
+            Call AddCommandToQueue(queShutDown)
             eventArgs.Cancel = Cancel
             Exit Sub
         End If

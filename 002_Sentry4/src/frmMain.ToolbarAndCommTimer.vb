@@ -187,7 +187,7 @@ Partial Friend Class frmMain
 
                 ElseIf OMSToggle.Checked = False Then
                     ClearQueue()
-                    Call AddCommandToQueue(21)
+                    Call AddCommandToQueue(queStopMonitoring)
                     tbMain.Enabled = False
                 End If
 
@@ -208,15 +208,15 @@ Partial Friend Class frmMain
         'If ComStat is one of the following codes, 
         'there is no need for the application to be
         'doing anything with the monitoring port
-        If ComStat <> 1 _
-        And ComStat <> 2 _
-        And ComStat <> 3 _
-        And ComStat <> 3 _
-        And ComStat <> 4 Then
+        If ComStat <> cstatPoll _
+        And ComStat <> cstatAuto _
+        And ComStat <> cstatMon _
+        And ComStat <> cstatMon _
+        And ComStat <> cstatAutoMon Then
 
             ' Any status outside 1 to 4, including 0, is stored back as 0, and nothing is queued
             ' or processed on this tick.
-            Call SetComStat(0)
+            Call SetComStat(cstatNone)
             Exit Sub
         End If
 
@@ -234,9 +234,9 @@ Partial Friend Class frmMain
         End If
 
         'Always run a poll when necessary
-        If ComStat = 1 Then
+        If ComStat = cstatPoll Then
             If Not PollInQueue() Then 'Only poll if the current poll is complete
-                Call AddCommandToQueue(1)
+                Call AddCommandToQueue(queFullPoll)
             End If
         End If
 
@@ -249,7 +249,7 @@ Partial Friend Class frmMain
         'with the real time screen initialize, log file filters, 
         'and graph parameter filters.
 
-        If ComStat = 2 Then
+        If ComStat = cstatAuto Then
 
             ' Statuses 2, 3 and 4 differ only in the command queued once the port is open: 19, 18
             ' and 20.
@@ -269,7 +269,7 @@ Partial Friend Class frmMain
                 ' the same steps as releasing the OMSToggle button.
                 If OpenRetries > 10 Then
                     Call ClearQueue()
-                    Call AddCommandToQueue(21)
+                    Call AddCommandToQueue(queStopMonitoring)
                     tbMain.Enabled = False
                 End If
 
@@ -281,13 +281,13 @@ Partial Friend Class frmMain
                     OpenRetries = OpenRetries - 1
                 End If
 
-                Call AddCommandToQueue(19)
+                Call AddCommandToQueue(queAlarmCallIn)
 
             End If
 
         End If
 
-        If ComStat = 3 Then
+        If ComStat = cstatMon Then
 
             If Not commPort.IsOpen Then
 
@@ -299,7 +299,7 @@ Partial Friend Class frmMain
                 OpenRetries = OpenRetries + 1
                 If OpenRetries > 10 Then
                     Call ClearQueue()
-                    Call AddCommandToQueue(21)
+                    Call AddCommandToQueue(queStopMonitoring)
                     tbMain.Enabled = False
                 End If
 
@@ -311,13 +311,13 @@ Partial Friend Class frmMain
                     OpenRetries = OpenRetries - 1
                 End If
 
-                Call AddCommandToQueue(18)
+                Call AddCommandToQueue(queMonitor)
 
             End If
 
         End If
 
-        If ComStat = 4 Then
+        If ComStat = cstatAutoMon Then
 
             If Not commPort.IsOpen Then
 
@@ -329,7 +329,7 @@ Partial Friend Class frmMain
                 OpenRetries = OpenRetries + 1
                 If OpenRetries > 10 Then
                     Call ClearQueue()
-                    Call AddCommandToQueue(21)
+                    Call AddCommandToQueue(queStopMonitoring)
                     tbMain.Enabled = False
                 End If
 
@@ -341,7 +341,7 @@ Partial Friend Class frmMain
                     OpenRetries = OpenRetries - 1
                 End If
 
-                Call AddCommandToQueue(20)
+                Call AddCommandToQueue(queMonitorAndAlarms)
 
             End If
 

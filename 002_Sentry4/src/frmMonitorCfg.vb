@@ -23,8 +23,8 @@ Friend Class frmMonitorCfg
             CType(frmMain.tbMain.Items.Item(11), System.Windows.Forms.ToolStripButton).Checked = False
             frmMain.cmdConnect.Enabled = True
             frmMain.mnuSetupCommunication.Enabled = True
-            Call mdlComm.SetComStat(0)
-            Call mdlComm.SetMonitorPortType(0)
+            Call mdlComm.SetComStat(cstatNone)
+            Call mdlComm.SetMonitorPortType(prefProp)
             Beep()
             Me.Close()
         Else
@@ -33,17 +33,17 @@ Friend Class frmMonitorCfg
             If ckMonitor.CheckState = System.Windows.Forms.CheckState.Checked And ckPoll.CheckState = System.Windows.Forms.CheckState.Unchecked Then
                 frmMain.cmdConnect.Enabled = False
                 frmMain.mnuSetupCommunication.Enabled = False
-                Call mdlComm.SetComStat(2)
+                Call mdlComm.SetComStat(cstatAuto)
             End If
             If ckMonitor.CheckState = System.Windows.Forms.CheckState.Unchecked And ckPoll.CheckState = System.Windows.Forms.CheckState.Checked Then
                 frmMain.cmdConnect.Enabled = False
                 frmMain.mnuSetupCommunication.Enabled = False
-                Call mdlComm.SetComStat(3)
+                Call mdlComm.SetComStat(cstatMon)
             End If
             If ckMonitor.CheckState = System.Windows.Forms.CheckState.Checked And ckPoll.CheckState = System.Windows.Forms.CheckState.Checked Then
                 frmMain.cmdConnect.Enabled = False
                 frmMain.mnuSetupCommunication.Enabled = False
-                Call mdlComm.SetComStat(4)
+                Call mdlComm.SetComStat(cstatAutoMon)
             End If
             Call mdlComm.SetMonitorPortType(MonitorPortType)
             Me.Close()

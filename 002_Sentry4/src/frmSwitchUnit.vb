@@ -108,7 +108,7 @@ Friend Class frmSwitchUnit
 
 		' stop background polling
 		' pass thru netRS232Queue
-		SetComStat(0)
+		SetComStat(cstatNone)
 
 		' clear netRS232Queue
 		ClearQueue()
@@ -129,7 +129,7 @@ Friend Class frmSwitchUnit
 			MsgBox("Will reconnect with original Controller/Unit.")
 			' Every failure path restarts background polling before closing. Device settings are
 			' still untouched, so the original unit resumes.
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -146,7 +146,7 @@ Friend Class frmSwitchUnit
 		If GotData = False Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -155,7 +155,7 @@ Friend Class frmSwitchUnit
 		If GetModulePresent() = False Then
 			MsgBox("Unable to Switch - Could not access controller's Memory Module.")
 			MsgBox("Will reconnect with original Controller/Unit.")
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -170,7 +170,7 @@ Friend Class frmSwitchUnit
 		If i > 5 Or Len(Pwd) <> 6 Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -180,7 +180,7 @@ Friend Class frmSwitchUnit
 		If Trim(Pwd) <> "" And Trim(GetSysPassword()) <> Trim(Pwd) Then
 			MsgBox("Unable to Switch - Passwords do not match.")
 			MsgBox("Will reconnect with original Controller/Unit.")
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -195,7 +195,7 @@ Friend Class frmSwitchUnit
 		If i > 5 Or Len(Pwd) <> 16 Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -213,7 +213,7 @@ Friend Class frmSwitchUnit
 		If i > 5 Or Len(Pwd) <> 9 Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
-			SetComStat((1)) ' run background polls
+			SetComStat(cstatPoll) ' run background polls
 			Me.Close()
 			Exit Sub
 		End If
@@ -230,7 +230,7 @@ Friend Class frmSwitchUnit
 		' Set before polling resumes.
 		SetIgnoreLastPoll()
 
-		SetComStat((1)) ' run background polls
+		SetComStat(cstatPoll) ' run background polls
 
 	End Sub
 End Class

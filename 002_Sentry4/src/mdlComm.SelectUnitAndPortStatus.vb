@@ -420,7 +420,7 @@ Partial Module mdlComm
 		Err.Clear()
 		
 		' -1 marks a port type this module does not handle. Direct and modem share one PortStat.
-		CheckPortStatus = -1
+		CheckPortStatus = pstatError
 		If PortType <> prefProp And PortType <> prefModem Then
 			Exit Function
 		End If
