@@ -30,9 +30,9 @@ Friend Class frmDelete
 		Me.Enabled = False
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 		Deleted = False
-		If curFileType = 2 Or curFileType = 5 Or curFileType = 8 Then
+		If curFileType = ftypeMod3 Or curFileType = ftypeLog3 Or curFileType = ftypeRpt3 Then
 			Deleted = DeleteLOGRecords(DateTo)
-		ElseIf curFileType = 1 Or curFileType = 4 Or curFileType = 7 Then
+		ElseIf curFileType = ftypeMod2 Or curFileType = ftypeLog2 Or curFileType = ftypeRpt2 Then
 			Deleted = DeleteN200LOGRecords(DateTo)
 		End If
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -64,11 +64,11 @@ Partial Public Module mdlLogs
         logtmpFilename = curTempFilename
 
         ' Record lengths and the DOU stamps follow the log's mode and contract hour.
-        UnitMode = ExtractUnitMode(logFilename, 4)
+        UnitMode = ExtractUnitMode(logFilename, ftypeLog2)
         If UnitMode = 0 Then Exit Function
-        CHour = ExtractCHour(logFilename, 4)
+        CHour = ExtractCHour(logFilename, ftypeLog2)
         If CHour = -1 Then Exit Function
-        TempUnitType = ExtractUnitType(logtmpFilename, 4)
+        TempUnitType = ExtractUnitType(logtmpFilename, ftypeLog2)
 
         LogLength = FileLen(logFilename)
         TempLength = FileLen(logtmpFilename)
@@ -154,9 +154,9 @@ Partial Public Module mdlLogs
                 NoteN200Date(RecDate, HaveDates, FirstDate, LastDate)
             End If
             Select Case RecType
-                Case 2
+                Case nibAlarm
                     OldState = Chr(Asc(Mid(Rec, 7, 1)) And &HC0) & Mid(Rec, 8, 2)
-                Case 3
+                Case nibParam
                     OldParms = Mid(Rec, 7, 2) & Mid(Rec, 10, 38)
             End Select
             PrevBlkType = RecType
@@ -334,7 +334,7 @@ Partial Public Module mdlLogs
                 Exit Function
             End If
             If RecLen = 0 Then
-                Print(outFileNum, Chr(PrevBlkType * 16 + 15))
+                Print(outFileNum, Chr(PrevBlkType * 16 + nibLogEnd))
                 If Err.Number <> 0 Then
                     Err.Clear()
                     Call closeFiles(logCTFilename, outFileNum, logFileNum, tempFileNum)
@@ -351,28 +351,28 @@ Partial Public Module mdlLogs
 
             OutData = ""
             Select Case RecType
-                Case 0
+                Case nibLogStart
                     OutData = Rec
-                    PrevBlkType = 0
-                Case 1
-                    OutData = Chr(PrevBlkType * 16 + 1) & Mid(Rec, 2, 8)
-                    PrevBlkType = 1
-                Case 2
+                    PrevBlkType = nibLogStart
+                Case nibStartStop
+                    OutData = Chr(PrevBlkType * 16 + nibStartStop) & Mid(Rec, 2, 8)
+                    PrevBlkType = nibStartStop
+                Case nibAlarm
                     NewState = Chr(Asc(Mid(Rec, 7, 1)) And &HC0) & Mid(Rec, 8, 2)
                     If NewState <> OldState Then
                         If OldState = "" Then OldState = Chr(0) & Chr(0) & Chr(0)
                         OutData = N200StateRecords(Rec, OldState, NewState, PrevBlkType)
                         OldState = NewState
                     End If
-                Case 3
+                Case nibParam
                     If Mid(Rec, 7, 2) & Mid(Rec, 10, 38) <> OldParms Then
                         OldParms = Mid(Rec, 7, 2) & Mid(Rec, 10, 38)
-                        OutData = Chr(PrevBlkType * 16 + 3) & Mid(Rec, 2, 48)
-                        PrevBlkType = 3
+                        OutData = Chr(PrevBlkType * 16 + nibParam) & Mid(Rec, 2, 48)
+                        PrevBlkType = nibParam
                     End If
-                Case 4
-                    OutData = Chr(PrevBlkType * 16 + 4) & Mid(Rec, 2)
-                    PrevBlkType = 4
+                Case nibOU
+                    OutData = Chr(PrevBlkType * 16 + nibOU) & Mid(Rec, 2)
+                    PrevBlkType = nibOU
             End Select
             If OutData <> "" Then
                 Print(outFileNum, OutData)
@@ -423,15 +423,15 @@ Partial Public Module mdlLogs
     ''' </summary>
     Private Function N200RecordLength(ByVal RecType As Integer, ByVal UnitMode As Short) As Integer
         Select Case RecType
-            Case 0
+            Case nibLogStart
                 N200RecordLength = 1
-            Case 15
+            Case nibLogEnd
                 N200RecordLength = 0
-            Case 1, 2
+            Case nibStartStop, nibAlarm
                 N200RecordLength = 9
-            Case 3
+            Case nibParam
                 N200RecordLength = 49
-            Case 4
+            Case nibOU
                 If UnitMode = 1 Or UnitMode = 2 Then
                     N200RecordLength = 137
                 Else
@@ -473,8 +473,8 @@ Partial Public Module mdlLogs
             For T = 7 To LastBit Step -1
                 iMask = CInt(2 ^ T)
                 If (Asc(Mid(OldState, ByteNo, 1)) And iMask) <> (Asc(Mid(NewState, ByteNo, 1)) And iMask) Then
-                    OutData = OutData & Chr(16 * PrevBlkType + 2) & Mid(Rec, 2, 5)
-                    PrevBlkType = 2
+                    OutData = OutData & Chr(16 * PrevBlkType + nibAlarm) & Mid(Rec, 2, 5)
+                    PrevBlkType = nibAlarm
                     If (Asc(Mid(OldState, ByteNo, 1)) And iMask) = 0 Then
                         OldState = Left(OldState, ByteNo - 1) & Chr(Asc(Mid(OldState, ByteNo, 1)) Or iMask) & Mid(OldState, ByteNo + 1)
                         Code = 32

@@ -60,9 +60,9 @@ Partial Public Module mdlLogs
         frmMain.lvEventLog.BeginUpdate()
 
         Select Case FileType
-            Case 2, 5, 8
+            Case ftypeMod3, ftypeLog3, ftypeRpt3
                 ShowLogs = ShowN300LogRecords(Filename, DisplayFlags, UseFrom, FDate, UseTo, TDate)
-            Case 1, 4, 7
+            Case ftypeMod2, ftypeLog2, ftypeRpt2
                 ShowLogs = ShowN200LogRecords(Filename, DisplayFlags, UseFrom, FDate, UseTo, TDate)
             Case Else
                 ShowLogs = False
@@ -112,12 +112,12 @@ Partial Public Module mdlLogs
         Err.Clear()
 
         ' Header of the 2/5/8 family, read as type 5 (the layout of the temp copy as well).
-        UMode = ExtractUnitMode(Filename, 5)
+        UMode = ExtractUnitMode(Filename, ftypeLog3)
         If UMode = 0 Then Exit Function
-        UType = ExtractUnitType(Filename, 5)
+        UType = ExtractUnitType(Filename, ftypeLog3)
 
         ' The DOU record length follows the HOU interval, as FillHOUScreen and the graphs expect.
-        Ivl = ExtractHOUIvl(Filename, 5)
+        Ivl = ExtractHOUIvl(Filename, ftypeLog3)
         If GetDOUBlkLen(Ivl) = -1 Then Exit Function
         curDOULen = GetDOUBlkLen(Ivl)
 
@@ -247,7 +247,7 @@ Partial Public Module mdlLogs
             End If
         End If
 
-        FillLogSummary(ExtractLocation(Filename, 5), ExtractSN(Filename, 5), UType, UMode, Sum)
+        FillLogSummary(ExtractLocation(Filename, ftypeLog3), ExtractSN(Filename, ftypeLog3), UType, UMode, Sum)
 
         ShowN300LogRecords = True
 
@@ -441,10 +441,10 @@ Partial Public Module mdlLogs
         On Error Resume Next
         Err.Clear()
 
-        UMode = ExtractUnitMode(Filename, 4)
+        UMode = ExtractUnitMode(Filename, ftypeLog2)
         If UMode = 0 Then Exit Function
-        UType = ExtractUnitType(Filename, 4)
-        CHour = ExtractCHour(Filename, 4)
+        UType = ExtractUnitType(Filename, ftypeLog2)
+        CHour = ExtractCHour(Filename, ftypeLog2)
         If CHour = -1 Then Exit Function
 
         HaveLimits = ReadLogLimits(Filename, 4, LoLimit, HiLimit)
@@ -596,7 +596,7 @@ Partial Public Module mdlLogs
             End If
         End If
 
-        FillLogSummary(ExtractLocation(Filename, 4), ExtractSN(Filename, 4), UType, UMode, Sum)
+        FillLogSummary(ExtractLocation(Filename, ftypeLog2), ExtractSN(Filename, ftypeLog2), UType, UMode, Sum)
 
         ShowN200LogRecords = True
 
