@@ -206,7 +206,7 @@ Friend Class clsMMCable
         If Not ReadModule(0, 6, H) Then Exit Function
         Select Case MMType
             Case YZMM_Type.N300
-                SN = CUInt(H(2)) * 256UI + H(3)
+                SN = H(2) * 256UI + H(3)
             Case YZMM_Type.N400
                 SN = BitConverter.ToUInt32(H, 2)
             Case Else

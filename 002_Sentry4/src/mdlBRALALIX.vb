@@ -36,47 +36,35 @@ Module mdlBRALALIX
         ' A number is formatted as a number, though text such as "7.1" also reads as a date.
         If Not IsNumeric(source) AndAlso MM_N400.DateFix.IsDate_US(source) Then
             Dim dateObj As Date = MM_N400.DateFix.CDate_US(source)
-            bralalixFormat = Format(dateObj, formatStr).ToString
+            bralalixFormat = Format(dateObj, formatStr)
         ElseIf IsNumeric(source) Then
             ' Goes through Decimal, so numbers outside its range throw OverflowException.
             bralalixFormat = CDbl(CDec(source)).ToString(formatStr)
         Else
-            bralalixFormat = CStr(Format(source, formatStr)).Trim
+            bralalixFormat = Format(source, formatStr).Trim
         End If
     End Function
 
     '============================================================================================================
-    Public Function TwipsToPixelsX(intPixels As Integer) As Integer
-        Dim ReturnVal As Integer = 0
-
+    Public Function TwipsToPixelsX(twips As Integer) As Integer
         ' Result is rounded to Integer, e.g. 20 twips * 96 / 1440 = 1.33, giving 1 pixel.
-        ReturnVal = intPixels * DpiX / 1440
-        Return ReturnVal
+        Return twips * DpiX / 1440
     End Function
 
     '============================================================================================================
-    Public Function PixelsToTwipsX(pixles As Integer) As Integer
-        Dim ReturnVal As Integer = 0
-
+    Public Function PixelsToTwipsX(pixels As Integer) As Integer
         ' Example: 1 pixel * 1440 / 96 = 15 twips.
-        ReturnVal = pixles * 1440 / DpiX
-        Return ReturnVal
+        Return pixels * 1440 / DpiX
     End Function
 
     '============================================================================================================
-    Public Function TwipsToPixelsY(intPixels As Integer) As Integer
-        Dim ReturnVal As Integer = 0
-
-        ReturnVal = intPixels * DpiY / 1440
-        Return ReturnVal
+    Public Function TwipsToPixelsY(twips As Integer) As Integer
+        Return twips * DpiY / 1440
     End Function
 
     '============================================================================================================
-    Public Function PixelsToTwipsY(pixles As Integer) As Integer
-        Dim ReturnVal As Integer = 0
-
-        ReturnVal = pixles * 1440 / DpiY
-        Return ReturnVal
+    Public Function PixelsToTwipsY(pixels As Integer) As Integer
+        Return pixels * 1440 / DpiY
     End Function
 
 End Module

@@ -244,7 +244,6 @@ Partial Public Module mdlLogs
         Dim Size As Integer
         Dim PageHeight As Single = 0
         Dim PageLines As Single = 0
-        Dim xcd As Single = 0
         Dim SkipLines As Integer = 0
         Dim MiscX As Integer = MarginL
         Dim MiscY As Integer = MarginBot - FooterY
@@ -418,7 +417,6 @@ Partial Public Module mdlLogs
         Dim Size As Integer
         Dim PageHeight As Single = 0
         Dim PageLines As Single = 0
-        Dim xcd As Single = 0
         Dim SkipLines As Integer = 0
         PageHeight = ev.MarginBounds.Width
         PageLines = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)

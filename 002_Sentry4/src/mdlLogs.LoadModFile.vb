@@ -219,9 +219,8 @@ Partial Public Module mdlLogs
         End If
         Records.Add(recLogEnd)
 
-        Dim Body() As Byte = Records.ToArray
         Dim Pad() As Byte = {0}
-        DecodeN300ModFile = WriteModTempFile(TempName, Header, Pad, Body)
+        DecodeN300ModFile = WriteModTempFile(TempName, Header, Pad, Records.ToArray)
     End Function
 
     ''' <summary>
@@ -230,7 +229,6 @@ Partial Public Module mdlLogs
     ''' </summary>
     Private Function DecodeN200ModFile(ByVal Filename As String, ByVal TempName As String) As Boolean
         Dim ModData() As Byte
-        Dim ModType As Short = ftypeMod2
         Dim UnitMode As Short
         Dim Pos As Integer
         Dim RecLen As Integer
@@ -245,7 +243,7 @@ Partial Public Module mdlLogs
         If ModData.Length < ModN200HeaderLen Then Exit Function
 
         ' The OU record length follows the unit mode, as in FirstN200AlarmPtr.
-        UnitMode = ExtractUnitMode(Filename, ModType)
+        UnitMode = ExtractUnitMode(Filename, ftypeMod2)
         If UnitMode = 0 Then Exit Function
 
         Pos = ModN200HeaderLen

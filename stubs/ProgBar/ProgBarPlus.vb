@@ -253,7 +253,7 @@ Public Class ProgBarPlus
 
         ' Share of the range that is filled, held to 0..1.
         Dim share As Double = 0
-        If mMax > mMin Then share = CDbl(mValue - mMin) / CDbl(mMax - mMin)
+        If mMax > mMin Then share = (mValue - mMin) / (mMax - mMin)
         If share < 0 Then share = 0
         If share > 1 Then share = 1
 
