@@ -168,13 +168,13 @@ Friend Module mdlByteOperations
         'Module Assumes Little-Endian 2-Byte Input
         'If input value = 1, then return true
 
-        Dim pom As Boolean = False
+        Dim result As Boolean = False
 
         ' Only exactly 1 counts as true, so 2 or &HFFFF read as false. GetDataValueBool8LE differs
         ' and accepts any non-zero byte.
-        If GetDataValue16ULE(DataBytes) = &H1 Then pom = True
+        If GetDataValue16ULE(DataBytes) = &H1 Then result = True
 
-        Return pom
+        Return result
 
     End Function
 
@@ -183,11 +183,11 @@ Friend Module mdlByteOperations
         'Module Assumes Single-Byte Input
         'If input > 0, then return true
 
-        Dim pom As Boolean = False
+        Dim result As Boolean = False
 
-        If DataByte > 0 Then pom = True
+        If DataByte > 0 Then result = True
 
-        Return pom
+        Return result
 
     End Function
 

@@ -35,7 +35,7 @@ Module mdlCallMonitor
 
     Public Function InitCallInLogFile() As Boolean
         Dim iFile As Short
-        Dim iRadix As Short
+        Dim callInFileNum As Short
 
         InitCallInLogFile = False
         On Error Resume Next
@@ -45,17 +45,17 @@ Module mdlCallMonitor
         Kill(My.Application.Info.DirectoryPath & "\" & CallInFileName)
         Err.Clear()
 
-        iRadix = FreeFile()
+        callInFileNum = FreeFile()
         If Err.Number <> 0 Then
             Err.Clear()
         Else
-            FileOpen(iRadix, My.Application.Info.DirectoryPath & "\" & CallInFileName, OpenMode.Output) ' create new file
+            FileOpen(callInFileNum, My.Application.Info.DirectoryPath & "\" & CallInFileName, OpenMode.Output) ' create new file
             If Err.Number <> 0 Then
                 Err.Clear()
-                FileClose(iRadix)
+                FileClose(callInFileNum)
                 Err.Clear()
             Else
-                FileClose(iRadix)
+                FileClose(callInFileNum)
                 If Err.Number <> 0 Then
                     Err.Clear()
                 Else     ' init call-in log successful

@@ -15,9 +15,9 @@ Partial Public Module mdlLogs
         Dim pText As String
         Dim ES As Date, recT As Integer, recLen As Integer
         Dim moreRecords As Boolean, prvData As String, oldData As String, allData As String
-        Dim TLGName As String, mTLGIsDlg As Boolean
+        Dim TLGName As String, baselineWritten As Boolean
         Dim recType As String, flagData As String, tsText As String
-        Dim ADVmask As Integer, lngADVmask As Byte
+        Dim bitIx As Integer, bitMask As Byte
         ' With On Error Resume Next a failing statement only sets Err and execution continues.
         ' That is why each file operation is followed by an Err check that closes both files and
         ' returns False.
@@ -100,7 +100,7 @@ Partial Public Module mdlLogs
         allData = ""
         prvData = ""
         oldData = ""
-        mTLGIsDlg = False
+        baselineWritten = False
         Do 'THE whole file
 
             'Get Next loop
@@ -248,7 +248,7 @@ Partial Public Module mdlLogs
                             ' state held just before the range, so the report starts from the
                             ' right baseline. The first sample of the file never triggers it
                             ' because oldData equals prvData there.
-                            If Not mTLGIsDlg And prvData <> oldData Then pText = pText & Chr(8) & Mid(Text, 2, 7) & oldData & flagData & Chr(8)
+                            If Not baselineWritten And prvData <> oldData Then pText = pText & Chr(8) & Mid(Text, 2, 7) & oldData & flagData & Chr(8)
 
                             ' Bit 4 of byte 1 resets the old state to all-zero bits, with only bit
                             ' 4 set. So after that entry, every bit still set in the new data is
@@ -345,47 +345,47 @@ Partial Public Module mdlLogs
 
                             'Check bytes 1-3
                             For ind = 2 To 3
-                                ' Bytes 2 and 3 are walked from bit 7 down to bit 0. lngADVmask
-                                ' takes 128, 64 ... 1, and &HFF - lngADVmask clears that bit, e.g.
+                                ' Bytes 2 and 3 are walked from bit 7 down to bit 0. bitMask
+                                ' takes 128, 64 ... 1, and &HFF - bitMask clears that bit, e.g.
                                 ' 32 gives &HDF.
-                                For ADVmask = 7 To 0 Step -1
-                                    lngADVmask = 2 ^ ADVmask
-                                    If (Asc(Mid(prvData, ind, 1)) And lngADVmask) <> (Asc(Mid(oldData, ind, 1)) And lngADVmask) Then
-                                        If (Asc(Mid(oldData, ind, 1)) And lngADVmask) = 0 Then
-                                            oldData = Left(oldData, ind - 1) & Chr(Asc(Mid(oldData, ind, 1)) Or lngADVmask) & Mid(oldData, ind + 1)
+                                For bitIx = 7 To 0 Step -1
+                                    bitMask = 2 ^ bitIx
+                                    If (Asc(Mid(prvData, ind, 1)) And bitMask) <> (Asc(Mid(oldData, ind, 1)) And bitMask) Then
+                                        If (Asc(Mid(oldData, ind, 1)) And bitMask) = 0 Then
+                                            oldData = Left(oldData, ind - 1) & Chr(Asc(Mid(oldData, ind, 1)) Or bitMask) & Mid(oldData, ind + 1)
                                         Else
-                                            oldData = Left(oldData, ind - 1) & Chr(Asc(Mid(oldData, ind, 1)) And (&HFF - lngADVmask)) & Mid(oldData, ind + 1)
+                                            oldData = Left(oldData, ind - 1) & Chr(Asc(Mid(oldData, ind, 1)) And (&HFF - bitMask)) & Mid(oldData, ind + 1)
                                         End If
 
                                         pText = pText & Chr(16) & Mid(Text, 2, 7) & oldData & flagData & Chr(16)
 
                                     End If
 
-                                Next ADVmask
+                                Next bitIx
 
                             Next ind
                             ' Byte 4 is walked the same way.
-                            For ADVmask = 7 To 0 Step -1
-                                lngADVmask = 2 ^ ADVmask
-                                If (Asc(Mid(oldData, 4, 1)) And lngADVmask) <> (Asc(Mid(prvData, 4, 1)) And lngADVmask) Then
-                                    If (Asc(Mid(oldData, 4, 1)) And lngADVmask) = 0 Then
-                                        oldData = Left(oldData, 3) & Chr(Asc(Mid(oldData, 4, 1)) Or lngADVmask)
+                            For bitIx = 7 To 0 Step -1
+                                bitMask = 2 ^ bitIx
+                                If (Asc(Mid(oldData, 4, 1)) And bitMask) <> (Asc(Mid(prvData, 4, 1)) And bitMask) Then
+                                    If (Asc(Mid(oldData, 4, 1)) And bitMask) = 0 Then
+                                        oldData = Left(oldData, 3) & Chr(Asc(Mid(oldData, 4, 1)) Or bitMask)
                                     Else
-                                        oldData = Left(oldData, 3) & Chr(Asc(Mid(oldData, 4, 1)) And (255 - lngADVmask))
+                                        oldData = Left(oldData, 3) & Chr(Asc(Mid(oldData, 4, 1)) And (255 - bitMask))
                                     End If
 
                                     pText = pText & Chr(16) & Mid(Text, 2, 7) & oldData & flagData & Chr(16)
 
                                 End If
 
-                            Next ADVmask
+                            Next bitIx
                             ' Every entry is 14 characters: marker, 7 timestamp bytes, 4 status
                             ' bytes, flag byte, marker. If no bit produced an entry, one Chr(8)
                             ' entry with the current state is still written.
                             If pText = "" Then pText = Chr(8) & Mid(Text, 2, 7) & oldData & flagData & Chr(8)
 
                             ' From here on the baseline entry is no longer written.
-                            mTLGIsDlg = True
+                            baselineWritten = True
                             Print(PrnFile, pText)
                             If Err.Number Then
 

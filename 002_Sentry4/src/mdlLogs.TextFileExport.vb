@@ -19,7 +19,7 @@ Partial Public Module mdlLogs
         Dim curDOUTime As Date
         Dim curDOUDOY As Date
         Dim curHOU As Double
-        Dim curINTINTime As Double
+        Dim curIntFlow As Double
         Dim UnitType As Short
         Dim CHour As Short
         Dim Popup As String = ""
@@ -399,10 +399,10 @@ Partial Public Module mdlLogs
                                 Err.Clear()
                                 Exit Function
                             End If
-                            ' The interval time is big-endian in slot bytes 0 to 3, scaled by
+                            ' The interval flow is big-endian in slot bytes 0 to 3, scaled by
                             ' DisUnits. A slot past the end of Scratch makes Asc fail, and the
                             ' check below then abandons the report.
-                            curINTINTime = Asc(Microsoft.VisualBasic.Mid(Scratch, 20 + TempInt2 * 9 + 3, 1)) * DisUnits _
+                            curIntFlow = Asc(Microsoft.VisualBasic.Mid(Scratch, 20 + TempInt2 * 9 + 3, 1)) * DisUnits _
                                     + Asc(Microsoft.VisualBasic.Mid(Scratch, 20 + TempInt2 * 9 + 2, 1)) * DisUnits * 256.0# _
                                     + Asc(Microsoft.VisualBasic.Mid(Scratch, 20 + TempInt2 * 9 + 1, 1)) * DisUnits * 256.0# * 256.0# _
                                     + Asc(Microsoft.VisualBasic.Mid(Scratch, 20 + TempInt2 * 9, 1)) * DisUnits * 256.0# * 256.0# * 256.0#
@@ -418,14 +418,14 @@ Partial Public Module mdlLogs
                             HouLine = " HOU - " & bralalixFormat(curHOU, GetOUFormat(UnitType, ModeFound)) & " " & GetOUUnits(UnitType, ModeFound)
                             ' The rate, and the limit flags after it, only appear for a positive
                             ' interval, which also keeps the division from dividing by zero.
-                            If curINTINTime > 0.0# Then
+                            If curIntFlow > 0.0# Then
                                 If ModeFound = 2 Then
                                     ' For mode 2 the rate is scaled by this constant; other modes
                                     ' divide directly. The limit checks below compare the scaled
                                     ' value.
-                                    curIntRate = curHOU * 277.77777777777777 / curINTINTime
+                                    curIntRate = curHOU * 277.77777777777777 / curIntFlow
                                 Else
-                                    curIntRate = curHOU / curINTINTime
+                                    curIntRate = curHOU / curIntFlow
                                 End If
                                 If Err.Number <> 0 Then
                                     Err.Clear()
@@ -440,7 +440,7 @@ Partial Public Module mdlLogs
                             ' A non-null ninth byte in the slot marks the line with "*".
                             If Microsoft.VisualBasic.Mid(Scratch, 20 + TempInt2 * 9 + 8, 1) <> vbNullChar Then HouLine = HouLine & " *"
 
-                            If curINTINTime > 0.0# Then
+                            If curIntFlow > 0.0# Then
                                 If curIntRate < LoLimit Then HouLine = HouLine & " <Low Injection Rate>"
                                 If curIntRate > HiLimit Then HouLine = HouLine & " <High Injection Rate>"
                             End If
@@ -554,8 +554,8 @@ Partial Public Module mdlLogs
                             End If
                             ' Bit &H1 of the flag byte is the 17th bit of the interval time. Its
                             ' low 16 bits are in slot bytes 3 (high) and 4 (low).
-                            If ((Asc(Microsoft.VisualBasic.Mid(Scratch, 17 + TempInt2 * 5 + 2, 1)) And &H1S) <> 0) Then curINTINTime = 65536.0# * DisUnits Else curINTINTime = 0.0#
-                            curINTINTime = curINTINTime _
+                            If ((Asc(Microsoft.VisualBasic.Mid(Scratch, 17 + TempInt2 * 5 + 2, 1)) And &H1S) <> 0) Then curIntFlow = 65536.0# * DisUnits Else curIntFlow = 0.0#
+                            curIntFlow = curIntFlow _
                                     + Asc(Microsoft.VisualBasic.Mid(Scratch, 17 + TempInt2 * 5 + 4, 1)) * DisUnits _
                                     + Asc(Microsoft.VisualBasic.Mid(Scratch, 17 + TempInt2 * 5 + 3, 1)) * DisUnits * 256.0#
                             If Err.Number <> 0 Then
@@ -568,11 +568,11 @@ Partial Public Module mdlLogs
                             End If
 
                             HouLine = " HOU - " & bralalixFormat(curHOU, GetOUFormat(UnitType, ModeFound)) & " " & GetOUUnits(UnitType, ModeFound)
-                            If curINTINTime > 0.0# Then
+                            If curIntFlow > 0.0# Then
                                 If ModeFound = 2 Then
-                                    curIntRate = curHOU * 277.77777777777777 / curINTINTime
+                                    curIntRate = curHOU * 277.77777777777777 / curIntFlow
                                 Else
-                                    curIntRate = curHOU / curINTINTime
+                                    curIntRate = curHOU / curIntFlow
                                 End If
                                 If Err.Number <> 0 Then
                                     Err.Clear()
@@ -588,7 +588,7 @@ Partial Public Module mdlLogs
                             ' ninth byte in "D" records.
                             If ((Asc(Microsoft.VisualBasic.Mid(Scratch, 17 + TempInt2 * 5 + 2, 1)) And &H80S) <> 0) Then HouLine = HouLine & " *"
 
-                            If curINTINTime > 0.0# Then
+                            If curIntFlow > 0.0# Then
                                 If curIntRate < LoLimit Then HouLine = HouLine & " <Low Injection Rate>"
                                 If curIntRate > HiLimit Then HouLine = HouLine & " <High Injection Rate>"
                             End If
