@@ -248,18 +248,9 @@ Partial Public Module mdlLogs
 
         Pos = ModN200HeaderLen
         Do While Pos < ModData.Length
-            Select Case ModData(Pos) And 15
-                Case nibLogStart
-                    RecLen = 1
-                Case nibStartStop, nibAlarm
-                    RecLen = 9
-                Case nibParam
-                    RecLen = 49
-                Case nibOU
-                    If UnitMode = 1 Or UnitMode = 2 Then RecLen = 137 Else RecLen = 17
-                Case Else
-                    Exit Do
-            End Select
+            ' The end nibble (length 0) and an unknown type (-1) end the records.
+            RecLen = N200RecordLength(ModData(Pos) And 15, UnitMode)
+            If RecLen <= 0 Then Exit Do
             If Pos + RecLen > ModData.Length Then Exit Do
             Pos = Pos + RecLen
         Loop
