@@ -68,7 +68,7 @@ Friend Class frmAddUnit
             If frmAddConnection.lvUnits.Items.Count >= 8 Then
                 cmdOK.Enabled = False
             Else
-                cmdOK.Enabled = True
+                cmdOK.Enabled = False
             End If
 
         ElseIf CallingDisplay = 1 And DisplayFunction = 2 Then 'Edit Mode
