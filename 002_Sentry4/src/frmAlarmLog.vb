@@ -130,7 +130,7 @@ Friend Class frmAlarmLog
                 End If
                 If Not FillAlarmLogScreen(FileToUse, Result, curLogEnd) Then
                     MsgBox("Error accessing file!")
-                    frmParamLog.Close()
+                    Me.Close()
                     Exit Sub
                 End If
             End If
@@ -142,7 +142,7 @@ Friend Class frmAlarmLog
                 End If
                 If Not FillN200AlarmLogScreen(FileToUse, Result, curLogEnd) Then
                     MsgBox("Error accessing file!")
-                    frmParamLog.Close()
+                    Me.Close()
                     Exit Sub
                 End If
             End If
@@ -156,7 +156,7 @@ Friend Class frmAlarmLog
                 End If
                 If Not FillAlarmLogScreen(FileToUse, Result, curLogEnd) Then
                     MsgBox("Error accessing file!")
-                    frmParamLog.Close()
+                    Me.Close()
                     Exit Sub
                 End If
             End If
@@ -168,7 +168,7 @@ Friend Class frmAlarmLog
                 End If
                 If Not FillN200AlarmLogScreen(FileToUse, Result, curLogEnd) Then
                     MsgBox("Error accessing file!")
-                    frmParamLog.Close()
+                    Me.Close()
                     Exit Sub
                 End If
             End If
