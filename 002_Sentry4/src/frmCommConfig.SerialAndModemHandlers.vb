@@ -328,7 +328,7 @@ Partial Friend Class frmCommConfig
             .Columns.Add("", "Unit", TwipsToPixelsX((PixelsToTwipsX(lvModemMonitor.Width) / 2) - 180))
         End With
         With lvTCPIPMonitor
-            .Columns.Add("", "Controller/Unit", TwipsToPixelsX((PixelsToTwipsX(lvSerialMonitor.Width) - 360)))
+            .Columns.Add("", "Controller/Unit", TwipsToPixelsX((PixelsToTwipsX(lvTCPIPMonitor.Width) - 360)))
         End With
 
         'INITIALIZE OBJECT COLLECTIONS
