@@ -159,6 +159,7 @@ Partial Friend Class frmCommConfig
 
         If ckPropTCPIPEnabled.CheckState = 0 Then
             TCPIPComEnStat = False
+            txtPropTCPIPPort.Enabled = False
             With txtPropTCPIPAddr
                 .Enabled = False
                 ' While TCP/IP is off, the address box shows "n/a" in place of an address.
@@ -349,6 +350,7 @@ Partial Friend Class frmCommConfig
             End If
         Next i
 
+        lvTCPIPMonitor.Items.Clear()
         If StoredConnection < 0 Then
             Beep()
             Exit Sub
