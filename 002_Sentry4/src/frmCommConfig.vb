@@ -232,6 +232,7 @@ Partial Friend Class frmCommConfig
             End If
             ' Int(Val()) truncates, so "3.7", which passes IsNumeric, is tested and stored as port
             ' 3.
+            PortNum = -1
             PortNum = Int(Val((txtPropCOMPort.Text)))
             If PortNum < 0 Or PortNum > 255 Then
                 If Len(txtPropCOMPort.Text) > 0 Then
@@ -284,6 +285,7 @@ Partial Friend Class frmCommConfig
                 txtModemCOMPort.Focus()
                 Exit Sub
             End If
+            PortNum = -1
             PortNum = Int(Val((txtModemCOMPort.Text)))
             If PortNum < 0 Or PortNum > 255 Then
                 If Len(txtModemCOMPort.Text) > 0 Then
