@@ -221,7 +221,7 @@ Friend Class frmFilter
         ' Apply can report it.
         If IsDate_US((txtFrom.Text)) Then
             If bralalixFormat(txtFrom.Text, "MM/dd/yyyy") <> "12/30/1899" Then
-                txtFrom.Text = Format(Convert.ToDateTime(txtFrom.Text), "MM/dd/yyyy")
+                txtFrom.Text = Format(CDate_US(txtFrom.Text), "MM/dd/yyyy")
             End If
         End If
 	End Sub
@@ -239,7 +239,7 @@ Friend Class frmFilter
 		txtTo.Text = Trim(txtTo.Text)
         If IsDate_US((txtTo.Text)) Then
             If bralalixFormat(txtTo.Text, "MM/dd/yyyy") <> "12/30/1899" Then
-                txtTo.Text = Format(Convert.ToDateTime(txtTo.Text), "MM/dd/yyyy")
+                txtTo.Text = Format(CDate_US(txtTo.Text), "MM/dd/yyyy")
             End If
         End If
 	End Sub

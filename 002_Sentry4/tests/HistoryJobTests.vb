@@ -318,9 +318,21 @@ Public Class HistoryJobTests
     <Fact>
     Public Sub FiltersByKindAndDateAndRefusesABadDate()
         Open(MakeLog(), FileTypeEnum.Log_Any)
+        Dim left As String = Nothing
         Dim msgs = Dialogs(Sub()
                                Sentry4.My.MyProject.Forms.frmFilter.txtFrom.Text = "13/45/2024"
                                Press(Sentry4.My.MyProject.Forms.frmFilter.cmdApply)
+                               ' On a day-first machine a typed US date is still read month first when the field is left.
+                               Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                               Try
+                                   Sentry4.My.MyProject.Forms.frmFilter.txtFrom.Select()
+                                   Sentry4.My.MyProject.Forms.frmFilter.txtFrom.Text = "3/15/2024"
+                                   Sentry4.My.MyProject.Forms.frmFilter.txtTo.Select()
+                                   left = Sentry4.My.MyProject.Forms.frmFilter.txtFrom.Text
+                               Finally
+                                   Threading.Thread.CurrentThread.CurrentCulture = culture
+                               End Try
                                Sentry4.My.MyProject.Forms.frmFilter.txtFrom.Text = "3/2/2024"
                                Sentry4.My.MyProject.Forms.frmFilter.txtTo.Text = "3/2/2024"
                                Sentry4.My.MyProject.Forms.frmFilter.ckDOUs.Checked = False
@@ -330,6 +342,7 @@ Public Class HistoryJobTests
                            End Sub)
         Assert.Equal({"Date field has invalid date value."}, msgs)
         Assert.Equal({"Odorant Tank Low Alarm On|12:00:00|03/02/2024"}, Rows())
+        Assert.Equal("03/15/2024", left)
     End Sub
 
     <Fact>
