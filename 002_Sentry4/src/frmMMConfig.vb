@@ -484,8 +484,8 @@ Friend Class frmMMConfig
 
             ' Enable the proper fields before updating them
             ckLoadParms.Enabled = True   ' ckLoadParms
-            txtFileName.Enabled = True   ' txtFileName
-            cmdBrowse.Enabled = True     ' cmdBrowse
+            txtFileName.Enabled = ckLoadParms.Checked   ' txtFileName
+            cmdBrowse.Enabled = ckLoadParms.Checked     ' cmdBrowse
             txtHighInjRateAlarm.Enabled = True   ' txtHighInjRateAlarm
             txtLowInjRateAlarm.Enabled = True   ' txtLowInjRateAlarm
 
