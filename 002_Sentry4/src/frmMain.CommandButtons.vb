@@ -158,7 +158,7 @@ Partial Friend Class frmMain
         Loop Until i > 5 Or Len(controllerPassword) = 6
 
         'Check if Read was successful
-        If i > 5 Or Len(controllerPassword) <> 6 Then
+        If Len(controllerPassword) <> 6 Then
             Call ClosePort()
             Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
@@ -199,7 +199,7 @@ Partial Friend Class frmMain
         Loop Until i > 5 Or Len(LocationName) = 16
 
         'Check if Read was successful
-        If i > 5 Or Len(LocationName) <> 16 Then
+        If Len(LocationName) <> 16 Then
             Call ClosePort()
             Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
@@ -221,7 +221,7 @@ Partial Friend Class frmMain
         Loop Until i > 5 Or Len(CustName) = 9
 
         'Check if Read was successful
-        If i > 5 Or Len(CustName) <> 9 Then
+        If Len(CustName) <> 9 Then
             Call ClosePort()
             Call SetComStat(cstatNone)
             MsgBox("Error - Could not retrieve system data.  Connection refused!")
