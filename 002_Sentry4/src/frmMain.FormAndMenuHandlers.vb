@@ -188,6 +188,7 @@ Partial Friend Class frmMain
     Private Sub lvEventLog_BeforeLabelEdit(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LabelEditEventArgs) Handles lvEventLog.BeforeLabelEdit
         Dim Cancel As Boolean = eventArgs.CancelEdit
         Cancel = True
+        eventArgs.CancelEdit = Cancel
     End Sub
 
     Private Sub lvEventLog_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvEventLog.DoubleClick
@@ -215,6 +216,7 @@ Partial Friend Class frmMain
         End If
 
         Cancel = True
+        eventArgs.CancelEdit = Cancel
     End Sub
 
     Private Sub lvMonitoringLog_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvMonitoringLog.DoubleClick
@@ -245,7 +247,7 @@ Partial Friend Class frmMain
     End Sub
 
     Public Sub mnuFileExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileExit.Click
-        End
+        Me.Close()
     End Sub
 
     Public Sub mnuFileOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileOpen.Click
@@ -653,6 +655,7 @@ Partial Friend Class frmMain
         If System.IO.File.Exists(MMFilepath) = True Then
             If MsgBox("The file '" + MMFilename + ".mod' will be overwritten." + vbCr + vbCr + "Continue?", MsgBoxStyle.OkCancel, "Overwrite File?") = MsgBoxResult.Cancel Then
                 MsgBox("Download Aborted.")
+                MC.Close()
                 TaskIsRunning = False
                 Exit Sub
             End If
@@ -667,6 +670,14 @@ Partial Friend Class frmMain
                 TaskIsRunning = False
                 Exit Sub
         End Select
+
+        If ReadResult <> clsMMCable.YZMM_ReadWriteResults.SUCCESS Then
+            MessageBox.Show("Error downloading the memory module.", "MM Error", MessageBoxButtons.OK)
+            MC.Close()
+            TaskIsRunning = False
+            Exit Sub
+        End If
+        MC.Close()
 
         ' The downloaded file is opened straight away as type 0.
         Call LoadFile(MMFilepath, 0)
