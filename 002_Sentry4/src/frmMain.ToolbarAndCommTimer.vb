@@ -2,6 +2,7 @@ Imports System.IO
 Imports MM_N400
 Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
+	Private ReadOnly iBufFlagsLock As New Object
 	
     ''' <summary>
     ''' Every toolbar button routes here and is dispatched on its Name. A button renamed in the
@@ -372,13 +373,19 @@ Partial Friend Class frmMain
         Call AddToBuffer(data)
         ' Bits are ORed into the flags so an earlier &H1 from PinChanged is kept. &H2 is set only
         ' when RingInBuffer reports true.
-        If RingInBuffer() Then SetIBufFlags(GetIBufFlags() Or &H2)
+        If RingInBuffer() Then
+            SyncLock iBufFlagsLock
+                SetIBufFlags(GetIBufFlags() Or &H2)
+            End SyncLock
+        End If
 
     End Sub
 
     Private Sub commPort_PinChanged(ByVal sender As Object, ByVal e As System.IO.Ports.SerialPinChangedEventArgs) Handles commPort.PinChanged
 
-        Call SetIBufFlags(GetIBufFlags() Or &H1)
+        SyncLock iBufFlagsLock
+            Call SetIBufFlags(GetIBufFlags() Or &H1)
+        End SyncLock
 
     End Sub
 
@@ -400,6 +407,9 @@ Partial Friend Class frmMain
         e.DrawBackground()
         e.Graphics.FillRectangle(backBrush, e.Bounds) 'Paint Button
         e.Graphics.DrawString(e.Header.Text, f, Brushes.White, e.Bounds, sf) 'Draw Text
+        backBrush.Dispose()
+        sf.Dispose()
+        f.Dispose()
     End Sub
 
     Private Sub lvEventLog_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawListViewItemEventArgs) Handles lvEventLog.DrawItem
@@ -420,6 +430,9 @@ Partial Friend Class frmMain
         e.DrawBackground()
         e.Graphics.FillRectangle(backBrush, e.Bounds) 'Paint Button
         e.Graphics.DrawString(e.Header.Text, f, Brushes.White, e.Bounds, sf) 'Draw Text
+        backBrush.Dispose()
+        sf.Dispose()
+        f.Dispose()
 
     End Sub
 
