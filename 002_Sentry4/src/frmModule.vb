@@ -127,6 +127,7 @@ Friend Class frmModule
                                                 lErrNum = Err.Number
                                                 sErrDesc = Err.Description
                                                 Err.Clear()
+                                                FileClose(iFileNum)
                                                 ShowErrorMessage(lErrNum, sErrDesc)
                                                 Me.Activate()
                                                 Exit Sub
