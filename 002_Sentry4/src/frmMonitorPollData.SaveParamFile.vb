@@ -196,6 +196,12 @@ Partial Friend Class frmMonitorPollData
                 PrmStr = PrmStr & "255" & Chr(10)
             Else : PrmStr = PrmStr & Trim(Mid(lblCallOutDelay.Text, 1, Len(lblCallOutDelay.Text) - 4)) & Chr(10)
             End If
+            ' If any value above could not be read, nothing is written.
+            If Err.Number <> 0 Then
+                MsgBox("Error while saving")
+                Err.Clear()
+                Exit Sub
+            End If
             ' On a failed write, the partly written file is deleted so no incomplete parameter
             ' file is left.
             If SaveParamFile(FileToSave, PrmStr) = False Then
