@@ -47,11 +47,13 @@ Partial Friend Class frmMonitorPollData
         If (KeyCode = System.Windows.Forms.Keys.Up) Then
             If updnAlarmCt.Value < updnAlarmCt.Maximum Then
                 updnAlarmCt.Value = updnAlarmCt.Value + 1
+                updnAlarmCt_Change()
             End If
         End If
         If (KeyCode = System.Windows.Forms.Keys.Down) Then
             If updnAlarmCt.Value > 0 Then
                 updnAlarmCt.Value = updnAlarmCt.Value - 1
+                updnAlarmCt_Change()
             End If
         End If
     End Sub
