@@ -454,10 +454,11 @@ Partial Friend Class frmParamEdit
 			If cdiagFilesOpen.FileName = "" Then Exit Sub
 
 			Dim FileName As String = cdiagFilesOpen.FileName
-			' The chosen file is deleted before the new data is written. Its error, for example
+			' The chosen file is moved aside before the new data is written. Its error, for example
 			' when the file does not exist yet, is cleared so it does not trip the Err checks that
 			' follow.
-			Kill(FileName)
+			Dim BackupName As String = FileName & "." & System.Guid.NewGuid().ToString("N") & ".tmp"
+			Rename(FileName, BackupName)
 			Err.Clear()
 
 			' Line order here is the file layout, one value per LF-terminated line. Str() puts a
@@ -585,14 +586,18 @@ Partial Friend Class frmParamEdit
 				FileData = FileData & Trim(txtCallOutDelay.Text) & vbLf
 			End If
 
-			' When the save fails, the file just written is deleted and the title keeps its
-			' previous file name.
+			' When the save fails, the file just written is deleted, the previous file is put
+			' back and the title keeps its previous file name.
 			If Not mdlController.SaveParamFile(FileName, FileData) Then
 				MsgBox("Error while saving", MsgBoxStyle.OkOnly)
 				Err.Clear()
 				Kill(FileName)
 				Err.Clear()
+				Rename(BackupName, FileName)
+				Err.Clear()
 			Else
+				Kill(BackupName)
+				Err.Clear()
 				Me.Text = "Parameter File Editor - " & Trim(FileName)
 			End If
 		End If
