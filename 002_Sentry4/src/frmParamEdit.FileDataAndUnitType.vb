@@ -207,6 +207,7 @@ Partial Friend Class frmParamEdit
         Dim CDelay As Short
         ' Int rounds down, so 12.7 gives 12 and -0.5 gives -1. There is no range check. A value
         ' above 240 is shown as "Disabled", while 240 itself is shown as "240".
+        If Int(Val(TempString)) > Short.MaxValue Or Int(Val(TempString)) < Short.MinValue Then Processing = False : Exit Function
         CDelay = CShort(Int(Val(TempString)))
         TempString = ""
         ' This is the last value, so there is no end-of-file check: the line needs no trailing
@@ -219,6 +220,7 @@ Partial Friend Class frmParamEdit
         If Not IsNumeric(TempString) Then Processing = False : Exit Function
         Dim ADelay As Short
         ' The same 240 rule applies to the call-out delay.
+        If Int(Val(TempString)) > Short.MaxValue Or Int(Val(TempString)) < Short.MinValue Then Processing = False : Exit Function
         ADelay = CShort(Int(Val(TempString)))
 
         'Fill in all of the values into the form.
