@@ -26,6 +26,7 @@ Friend Class frmWriteParams
         Dim FillLen, DialLen As Short
         Dim BitVal As Integer
         Dim MessageCode As Short
+        Dim DelayVal As Integer
 
         With frmParamEdit
 
@@ -181,13 +182,23 @@ Friend Class frmWriteParams
                 Else
                     ' CInt rounds the parsed value to even on a tie: "30" gives {0, 30} and "2.5"
                     ' gives {0, 2}.
-                    StrBuff += vbNullChar & Chr(CInt(Val(.txtContactDelay.Text)))
+                    DelayVal = CInt(Val(.txtContactDelay.Text))
+                    If DelayVal < 0 OrElse DelayVal > 255 Then
+                        MsgBox("Contact delay must be from 0 to 255.", MsgBoxStyle.Exclamation)
+                        Exit Sub
+                    End If
+                    StrBuff += vbNullChar & Chr(DelayVal)
                 End If
 
                 If LCase(Trim(.txtCallOutDelay.Text)) = "disabled" Then
                     StrBuff += vbNullChar & Chr(&HFFS)
                 Else
-                    StrBuff += vbNullChar & Chr(CInt(Val(.txtCallOutDelay.Text)))
+                    DelayVal = CInt(Val(.txtCallOutDelay.Text))
+                    If DelayVal < 0 OrElse DelayVal > 255 Then
+                        MsgBox("Call out delay must be from 0 to 255.", MsgBoxStyle.Exclamation)
+                        Exit Sub
+                    End If
+                    StrBuff += vbNullChar & Chr(DelayVal)
                 End If
             End If
 
