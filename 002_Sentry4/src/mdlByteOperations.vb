@@ -304,7 +304,7 @@ Friend Module mdlByteOperations
 
         Next i
 
-        retVal = MyString.ToString().Trim
+        retVal = MyString.ToString().TrimEnd(ControlChars.NullChar).Trim
 
         Return retVal
 
