@@ -915,7 +915,7 @@ Module mdlCallMonitor
                 Else
                     .lblDataCorrupted.Visible = False
 
-                    i = ExtractAlarmCount()
+                    i = ExtractAlarmCount() - 1
                     ' ExtractRawAlarmData returns an empty string for a header index outside 0-10
                     ' or a slot past char 496, and the block is then shown as corrupted.
                     If ExtractRawAlarmData(i) = "" Then
@@ -1025,7 +1025,7 @@ Module mdlCallMonitor
             .lblSysStatus.Left = TwipsToPixelsX(i)
             .lblSysConfig.Left = TwipsToPixelsX(i)
 
-            i = i + HeadWidth2 + 30
+            i = i + k + 240
 
             .lblNextStrokeH.Left = TwipsToPixelsX(i + HeadWidth2 - PixelsToTwipsX(.lblNextStrokeH.Width))
             .lblStrokeIntervalH.Left = TwipsToPixelsX(i + HeadWidth2 - PixelsToTwipsX(.lblStrokeIntervalH.Width))
