@@ -156,6 +156,7 @@ Partial Module mdlComm
                     Port = Asc(Mid(Temp, 1, 1))
                     I = 0
                     Do
+                        Msg = ""
                         If Asc(Mid(Temp, 9, 1)) = 1 Then
                             Pause = Asc(Mid(Temp, 2, 1))
                             Msg = MonitorPoll(Port, Pause)
@@ -232,6 +233,7 @@ Partial Module mdlComm
                         End If
                         ' A return of 0 or less ends the loop. Otherwise another task runs on the
                         ' same connection without redialing.
+                        I = -1
                         I = ModemMonTaskReady(Port, Temp) - 1
                         If I < 0 Then UseModem = True
                     Loop Until UseModem = True
