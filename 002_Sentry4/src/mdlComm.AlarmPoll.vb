@@ -262,6 +262,7 @@ Partial Module mdlComm
             '---------------------------------------------------------------------
             '           This is the first part of the mConfig read, 89 bytes long
             '---------------------------------------------------------------------
+            Retries = 0
             Do
                 Tmp = ibufErrDCB
                 Tmp5 = ReadMM(Tmp, ID, ibufErrRxParity)
@@ -275,6 +276,7 @@ Partial Module mdlComm
             mSecPause(Tmp2)
 
             'Read 16 bytes from mNumber
+            Retries = 0
             Do
                 Tmp = 80
                 Tmp5 = ReadMM(Tmp, ID, ibufErrRxParity)
@@ -288,6 +290,7 @@ Partial Module mdlComm
             mSecPause(Tmp2)
 
             'Read 16 bytes from mScanDelay
+            Retries = 0
             Do
                 Tmp = 96
                 Tmp5 = ReadMM(Tmp, ID, ibufErrRxParity)
@@ -301,6 +304,7 @@ Partial Module mdlComm
             mSecPause(Tmp2)
 
             'Read 16 bytes from mExtrnModStat
+            Retries = 0
             Do
                 Tmp = 112
                 Tmp5 = ReadMM(Tmp, ID, ibufErrRxParity)
