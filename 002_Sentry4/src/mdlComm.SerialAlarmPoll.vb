@@ -39,6 +39,7 @@ Partial Module mdlComm
             outarray(i - 1) = CByte(Asc(Mid(outstr, i, 1)))
         Next
 
+        helpme = New Byte(outarray.Length - 1) {}
         Array.Copy(outarray, helpme, outarray.Length)
 
         ' Cleared before the ATA is sent so that text left from an earlier exchange cannot satisfy
@@ -186,7 +187,7 @@ Partial Module mdlComm
                     i = i + 1
                 Loop Until BcastString <> "" Or i > 3
                 ' A one-character poll result is reported in the status position instead of 2.
-                If Len(BcastString) <= 1 Or i > 3 Then
+                If Len(BcastString) <= 1 Then
                     '------------------------------------------------
                     'didn't get a response to the alarm poll request.
                     'dump the channel and go on to the next comm. interface
@@ -224,7 +225,7 @@ Partial Module mdlComm
                     retstring = SendCommand(retChar, PollTimeout + 100 * i, 3)
                     i = i + 1
                 Loop Until retstring <> "" And retstring <> NakString Or i = 5
-                If i >= 5 Or retstring = "" Then
+                If retstring = "" Or retstring = NakString Then
                     '-------------------------------------------------------------------------
                     'didn't get a response to this the disable polling request
                     'bypass this channel and go on to the next comm interface
@@ -328,7 +329,7 @@ Partial Module mdlComm
                 Loop Until retstring <> "" And retstring <> NakString Or i = 5
                 ' Anything other than a three-character, non-NAK reply clears retstring so the
                 ' unit is skipped.
-                If i >= 5 Or Len(retstring) <> 3 Or retstring = NakString Then
+                If Len(retstring) <> 3 Or retstring = NakString Then
                     retstring = ""
                 End If
             End If
