@@ -24,7 +24,7 @@ Partial Module mdlComm
 
         'Check it's size is zero - no file length return ""
         If (FileLen(cFileName) = 0) Then
-            Exit Function
+            If (Err.Number = 0) Then Exit Function
         End If
 
         ' A missing file raises an error at FileLen, and a default file is created before opening.
