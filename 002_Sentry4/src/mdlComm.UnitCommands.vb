@@ -30,7 +30,7 @@ Partial Module mdlComm
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 3
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 3 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
 
         If Len(holdData) <> 3 Then GoTo getOut
         ' The last reply byte must equal BCCcomp over every byte before it.
@@ -60,7 +60,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 3
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 3 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
 
         If Len(holdData) <> 3 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
@@ -91,7 +91,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 3
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 3 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
 
         If Len(holdData) <> 3 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
@@ -247,7 +247,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 3
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 3 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
 
         If Len(holdData) <> 3 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
@@ -285,7 +285,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 3
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 3 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
 
         If Len(holdData) <> 6 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
@@ -307,7 +307,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 5
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 5 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
         If Len(holdData) <> 5 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
 
@@ -323,7 +323,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 5
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 5 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
         If Len(holdData) <> 3 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
 
@@ -341,7 +341,7 @@ getOut:
             RetryCount = RetryCount + 1
         Loop While (holdData = Nothing Or holdData = ErrReply) And RetryCount < 5
 
-        If RetryCount >= 3 Then GoTo getOut
+        If RetryCount >= 5 And (holdData = Nothing Or holdData = ErrReply) Then GoTo getOut
         If Len(holdData) <> 3 Then GoTo getOut
         If BCCcomp(Left(holdData, Len(holdData) - 1)) <> Asc(Right(holdData, 1)) Then GoTo getOut
         ' Bit 0 of the first reply byte must be set for the start to count as done.
