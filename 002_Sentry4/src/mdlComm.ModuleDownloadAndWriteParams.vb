@@ -125,7 +125,7 @@ Partial Module mdlComm
                 'This is to solve poor cell connection issues
             Loop While Not (Len(LReadData) = 256) And (TrysMade <= 150)
             ' See if we got all the data
-            If (LReadData = "") Or (TrysMade >= 150) Then
+            If Len(LReadData) <> 256 Then
                 ' Clear any stray error
                 Err.Clear()
                 ' Error creating file - clean up, set error and exit
@@ -211,7 +211,7 @@ Partial Module mdlComm
             ' Refer to notes above regarding pauses and cell phone connections
             TrysMade = 0
             Do
-                ' This loop only waits for a non-empty reply, not a full 256 bytes.
+                ' Retry until a full block of 256 bytes has arrived
                 LReadData = ReadMM(ReadAddress, ID, 256)
                 TrysMade = TrysMade + 1
                 If LReadData <> "" Then
@@ -222,9 +222,9 @@ Partial Module mdlComm
                     ' Waiting a little longer than the minimum before trying again can be beneficial
                     System.Threading.Thread.Sleep(700)
                 End If
-            Loop While (LReadData = "") And (TrysMade <= 150)
+            Loop While Not (Len(LReadData) = 256) And (TrysMade <= 150)
             ' See if we got all the data
-            If (LReadData = "") Or (TrysMade >= 150) Then
+            If Len(LReadData) <> 256 Then
                 ' Clear any stray error
                 Err.Clear()
                 ' Error creating file - clean up, set error and exit
@@ -263,7 +263,7 @@ Partial Module mdlComm
             End If
             'UPDATE PROGRESS BAR BELOW
             LTotalBytesReceived += 256
-            frmDownloadPrg.prgDownload.Value = LTotalBytesReceived
+            frmDownloadPrg.prgDownload.Value = ReadAddress + 255
         Next ReadAddress
 
         ' Close the file
@@ -285,6 +285,11 @@ Partial Module mdlComm
         ' The old .mod is removed only just before the copy. The temp file is deleted only when
         ' the copy raised no error.
         FileCopy(LReadData, Filename)
+        If Err.Number <> Nothing Then
+            Err.Clear()
+            SoftStandbyOff(ID)
+            Return 2
+        End If
         ' Delete temp file
         If Err.Number = Nothing Then Kill(LReadData)
         Err.Clear()
@@ -423,7 +428,7 @@ Partial Module mdlComm
         Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or Cnt = 5
         ' Nested IF statements added to ensure that checksum is checked on received ACK
         ' and is copied correctly.  Structure retained for indentation...
-        If Cnt < 5 Then
+        If RetString <> "" And RetString <> Cmd_mNextSect Then
             ' An accepted reply is exactly 5 bytes, and its last byte must equal BCCcomp of the
             ' first four.
             If Len(RetString) = 5 Then
@@ -443,7 +448,7 @@ Partial Module mdlComm
                     Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or Cnt = 5
                     ' Nested IF statements added to ensure that checksum is checked on received ACK
                     ' and is copied correctly.  Structure retained for indentation...
-                    If Cnt < 5 Then
+                    If RetString <> "" And RetString <> Cmd_mNextSect Then
                         If Len(RetString) = 5 Then
                             If BCCcomp((Left(RetString, (Len(RetString) - 1)))) = Asc(Right(RetString, 1)) Then
 
@@ -461,7 +466,7 @@ Partial Module mdlComm
                                 Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or Cnt = 5
                                 ' Nested IF statements added to ensure that checksum is checked on received ACK
                                 ' and is copied correctly.  Structure retained for indentation...
-                                If Cnt < 5 Then
+                                If RetString <> "" And RetString <> Cmd_mNextSect Then
                                     If Len(RetString) = 5 Then
                                         If BCCcomp((Left(RetString, (Len(RetString) - 1)))) = Asc(Right(RetString, 1)) Then
 
@@ -479,7 +484,7 @@ Partial Module mdlComm
                                             Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or Cnt = 5
                                             ' Nested IF statements added to ensure that checksum is checked on received ACK
                                             ' and is copied correctly.  Structure retained for indentation...
-                                            If Cnt < 5 Then
+                                            If RetString <> "" And RetString <> Cmd_mNextSect Then
                                                 If Len(RetString) = 5 Then
                                                     If BCCcomp((Left(RetString, (Len(RetString) - 1)))) = Asc(Right(RetString, 1)) Then
 
@@ -497,7 +502,7 @@ Partial Module mdlComm
                                                         Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or Cnt = 5
                                                         ' Nested IF statements added to ensure that checksum is checked on received ACK
                                                         ' and is copied correctly.  Structure retained for indentation...
-                                                        If Cnt < 5 Then
+                                                        If RetString <> "" And RetString <> Cmd_mNextSect Then
                                                             If Len(RetString) = 5 Then
                                                                 If BCCcomp((Left(RetString, (Len(RetString) - 1)))) = Asc(Right(RetString, 1)) Then
 
@@ -517,7 +522,7 @@ Partial Module mdlComm
                                                                     Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or Cnt = 5
                                                                     ' Nested IF statements added to ensure that checksum is checked on received ACK
                                                                     ' and is copied correctly.  Structure retained for indentation...
-                                                                    If Cnt < 5 Then
+                                                                    If RetString <> "" And RetString <> Cmd_mNextSect Then
                                                                         If Len(RetString) = 3 Then
                                                                             If BCCcomp((Left(RetString, (Len(RetString) - 1)))) = Asc(Right(RetString, 1)) Then
 
@@ -697,7 +702,7 @@ Partial Module mdlComm
             Loop Until (RetString <> "" And RetString <> Cmd_mNextSect) Or CntL = 3
             ' Nested IF statements added to ensure that checksum is checked on received ACK
             ' and is copied correctly.  Structure retained for indentation...
-            If CntL >= 3 Then
+            If RetString = "" Or RetString = Cmd_mNextSect Then
                 ' Groups already accepted stay written when a later group fails; the function
                 ' still returns False.
                 SoftStandbyOff(ID)
