@@ -42,7 +42,7 @@ Partial Module mdlComm
         Loop Until RC <> "" And RC <> tmp Or timeout = 3
 
 
-        If timeout < 3 Then
+        If RC <> "" And RC <> tmp Then
             ' A valid reply is five bytes, and the last byte is the check byte of the first four.
             If Len(RC) = 5 Then
                 If BCCcomp(Left$(RC, Len(RC) - 1)) <> Asc(Right$(RC, 1)) Then
@@ -267,8 +267,10 @@ Partial Module mdlComm
 
         If Process = 2 Then
             NextTime(TaskID) = CalcNextSchedTime(CommCfgData(TaskID), UnitCfgData(TaskID), Operation(TaskID))
+            If NextTime(TaskID) = "" Then Exit Function
             RetryCount(TaskID) = 0
             If Not UpdateCommCfgTimes(CommCfgData(TaskID), UnitCfgData(TaskID), Operation(TaskID), NextTime(TaskID)) Then
+                Exit Function
             End If
         End If
 
