@@ -998,7 +998,7 @@ Module mdlController
         Err.Clear()
 
         'Output Contact Delay recorded in file/card in number of seconds as displayed
-        ExtractAlarmOutputDelaySet = ConvStr2Long(Mid(Data, 44, 1))
+        ExtractAlarmOutputDelaySet = Asc(Mid(Data, 44, 1))
 
         If Err.Number Then  'Unable to update alarm output delay, back off
             Err.Clear()
@@ -1134,7 +1134,7 @@ Module mdlController
 
         'Reform as a negative value
         If ExtractDiffPress > 32767 Then
-            ExtractDiffPress = 81 * (65536 - ExtractDiffPress)
+            ExtractDiffPress = -(65536 - ExtractDiffPress)
         End If
 
         'in volts to a reading in inWC x 10
@@ -1297,7 +1297,7 @@ Module mdlController
 
         'Exp Tank Pressure (psi/ht2o) is recorded as 10 x the displayed value.
         If mdlLogs.curFileType = 10 Or mdlLogs.curFileType = 11 Or mdlLogs.curFileType = 12 Then 'D400
-            ExtractExpTankHiSet = CSng(ConvStr2Long(Mid(Data, 42, 1)) * tmp)
+            ExtractExpTankHiSet = CSng(Asc(Mid(Data, 42, 1)) * tmp)
         Else                                                    'D484
             ExtractExpTankHiSet = CSng(ConvStr2Long(Mid(Data, 41, 2)) * tmp)
         End If
@@ -2301,7 +2301,7 @@ Module mdlController
         Do
 
             'Get File data
-            FileGet(1, DataByte)
+            FileGet(fileNr, DataByte)
 
             'Check for get file error
             If Err.Number Then
