@@ -470,6 +470,7 @@ Module mdlDisplay
         Dim GfxPanel As Graphics = frmMain.CreateGraphics()
         GfxPanel.DrawLine(LinePen, x1, y1, x2, y2)
         LinePen.Dispose()
+        GfxPanel.Dispose()
     End Sub
 
     Public Function ShowModel(ByRef UType As Short, ByRef UMode As Short) As Boolean
@@ -1457,6 +1458,10 @@ Module mdlDisplay
             .lnFlowTop.Y2 = TwipsToPixelsY(PixelsToTwipsY(.lnFlowTop.Y1))
             .lblFlowTop.Top = TwipsToPixelsY(PixelsToTwipsY(.lnFlowTop.Y1) + PixelsToTwipsY(.lblFlowTop.Height) / 2)
             DrawLineFloat(TwipsToPixelsX(Ofst), TwipsToPixelsY(PixelsToTwipsY(.cprgFlow.Top)) + PointerOfst, TwipsToPixelsX(Ofst + TickWidth), TwipsToPixelsY(PixelsToTwipsY(TwipsToPixelsY(PixelsToTwipsY(.cprgFlow.Top)) + PointerOfst)))
+            .lnFlowMax.X1 = TwipsToPixelsX(Ofst)
+            .lnFlowMax.X2 = TwipsToPixelsX(Ofst + TickWidth)
+            .lnFlowMax.Y1 = TwipsToPixelsY(PixelsToTwipsY(.cprgFlow.Top)) + PointerOfst 'Top
+            .lnFlowMax.Y2 = TwipsToPixelsY(PixelsToTwipsY(.lnFlowMax.Y1))
             .lblFlowMax.Left = TwipsToPixelsX(Ofst + TickWidth + TickOfst)
             .lblFlowMax.Top = TwipsToPixelsY(PixelsToTwipsY(.lnFlowMax.Y1) + PixelsToTwipsY(.lblFlowMax.Height) / 2)
         End With
