@@ -118,8 +118,10 @@ Partial Module mdlGraph
 
         ' With fewer than two points the method returns without showing the form.
         If PointCount < 2 Then
+            frmG.Dispose()
             Exit Sub
         End If
+        frmG.psgoGraph.PeData.Points = PointCount
 
         ' Pad the rate axis by 20% of its range, with a range of at least 0.5. For example, rates
         ' 2.0 to 3.0 give 1.8 to 3.2, and rates 2.0 to 2.1 give 1.9 to 2.2.
@@ -200,6 +202,7 @@ Partial Module mdlGraph
         End Select
         ' Modal, so this call blocks until the chart is closed.
         frmG.ShowDialog()
+        frmG.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the running status chart from the diagnostic records. Bit 1 is the injection rate
@@ -320,6 +323,7 @@ Partial Module mdlGraph
             ' point count.
             frmG.psgoGraph.PeData.Points = frmG.psgoGraph.PeData.Points + 1
         Next
+        If PointCount > 0 Then frmG.psgoGraph.PeData.Points = PointCount
 
         ' i now counts axes, not subsets. The whole rate group is axis 0, so flow is axis 1 when
         ' the group is present.
@@ -480,5 +484,6 @@ Partial Module mdlGraph
                 frmG.psgoGraph.PeGrid.WorkingAxis = 0
         End Select
         frmG.ShowDialog()
+        frmG.Dispose()
     End Sub
 End Module
