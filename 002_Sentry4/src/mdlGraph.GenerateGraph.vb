@@ -1037,7 +1037,7 @@ Partial Module mdlGraph
                         .PeGrid.Configure.ManualScaleControlY = Gigasoft.ProEssentials.Enums.ManualScaleControl.MinMax
                         ' check for negative flow
                         If LoInj < LoData(AFile) Then
-                            If Int(LoInj) < 0.0# Then .PeGrid.Configure.ManualMinY = 0.0# Else .PeGrid.Configure.ManualMinY = 0.0#
+                            If Int(LoInj) < 0.0# Then .PeGrid.Configure.ManualMinY = 0.0# Else .PeGrid.Configure.ManualMinY = Int(LoInj)
                         Else
                             If Int(LoData(AFile)) < 0.0# Then .PeGrid.Configure.ManualMinY = 0.0# Else .PeGrid.Configure.ManualMinY = Int(LoData(AFile))
                         End If
@@ -2237,9 +2237,10 @@ Partial Module mdlGraph
                         AFile = 0
 
                         If (gDataSets And 1) Then
-                            tempsng = ((Asc(Mid(tempstring, 9, 1)) * 256) + Asc(Mid(tempstring, 10, 1))) / 10.0#
+                            tempsng = (Asc(Mid(tempstring, 9, 1)) * 256) + Asc(Mid(tempstring, 10, 1))
+                            If tempsng > 32767 Then tempsng = tempsng - 65536.0#
+                            tempsng = tempsng / 10.0#
                             If (AFMode = 2) Or (AFMode = 4) Then tempsng = tempsng / 100.0#   ' if v.2 we lost a digit of the pressure
-                            If tempsng > 255 Then tempsng = 65536.0# - tempsng
                             .PeData.Xii(AFile, PCount) = CHours
                             .PeData.Y(AFile, PCount) = tempsng
                             AFile = AFile + 1
@@ -2373,6 +2374,7 @@ Partial Module mdlGraph
         ' Reached only by paths that did not exit early. The call returns once the chart window is
         ' closed.
         PlotForm.ShowDialog()
+        PlotForm.Dispose()
 
     End Sub
 
