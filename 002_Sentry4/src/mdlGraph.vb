@@ -131,7 +131,8 @@ Nextzeo:
             Next zeoTotalN
             ' With fewer than two accepted records, the form is never shown and the user sees
             ' nothing.
-            If ptCount < 2 Then Exit Sub      ' nothing to plot
+            If ptCount < 2 Then GraphForm.Dispose() : Exit Sub      ' nothing to plot
+            .PeData.Points = ptCount
 
             ' adjust the minunits and maxUnits
             Dim diffUnits
@@ -218,6 +219,7 @@ Nextzeo:
         End With
         ' The dialog is modal; this call returns only after the user closes the plot.
         GraphForm.ShowDialog()
+        GraphForm.Dispose()
     End Sub
     ''' <summary>
     ''' Same as GenerateGraphLOU_4 except for the title and the detail reader. A change to the flag
@@ -320,7 +322,8 @@ Nextzeo:
 Nextzeo:
             Next zeoTotalN
             ' With fewer than two accepted records, the form is never shown.
-            If ptCount < 2 Then Exit Sub      ' nothing to plot
+            If ptCount < 2 Then GraphForm.Dispose() : Exit Sub      ' nothing to plot
+            .PeData.Points = ptCount
 
             ' adjust the minunits and maxUnits
             Dim diffUnits
@@ -398,5 +401,6 @@ Nextzeo:
             End Select
         End With
         GraphForm.ShowDialog()
+        GraphForm.Dispose()
     End Sub
 End Module
