@@ -105,6 +105,7 @@ Partial Module mdlGraph
                 n = n + 1
                 .PeData.Points = .PeData.Points + 1
             Next i
+            If n > 0 Then .PeData.Points = n
 
             axis = 0
             If gDataSets And 1 Then
@@ -187,6 +188,7 @@ Partial Module mdlGraph
 
         'Plot the data
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 #End Region
 
@@ -298,6 +300,7 @@ Partial Module mdlGraph
                 n = n + 1
                 .PeData.Points = .PeData.Points + 1
             Next i
+            If n > 0 Then .PeData.Points = n
 
             axis = 0
             If gDataSets And 1 Then
@@ -412,6 +415,7 @@ Partial Module mdlGraph
 
         'Plot the data
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 #End Region

@@ -625,7 +625,7 @@ Public Class HistoryJobTests
             Next
         Next
         Assert.Equal({"Odorant Usage (DOU):2", "Running Status:3", "Tank Status:3", "Pump Performance:3", "Verometer Performance:3",
-                      "Odorant Usage (DOU):3", "Running Status:2", "Tank Status:3", "Pump Status:3"}, titles)
+                      "Odorant Usage (DOU):3", "Running Status:2", "Tank Status:2", "Pump Status:2"}, titles)
     End Sub
 
     ''' <summary>An N200 unit's module: parameters, pump failure on, a DOU, pump failure off, a parameter change, a DOU.</summary>
