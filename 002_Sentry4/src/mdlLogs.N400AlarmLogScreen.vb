@@ -14,7 +14,7 @@ Partial Public Module mdlLogs
         Dim TextIn As String
         Dim TimeStamp As String
         Dim TimeText As String
-        Dim EventTime As String
+        Dim EventTime As Date
         Dim Alarm As String
         Dim PrevEventPtr As Integer
         Dim PrevEventText As String
@@ -37,9 +37,8 @@ Partial Public Module mdlLogs
         End If
         TimeStamp = Left(TextIn, 6)
         TimeText = ExtractTimeStampN400(TimeStamp)
-        ' EventTime is kept as a string and parsed back with CDate_US when it is compared with the
-        ' next entry's time.
-        EventTime = CStr(DateFix.CDate_US(TimeText))
+        ' EventTime is kept as a Date and compared directly with the next entry's time.
+        EventTime = DateFix.CDate_US(TimeText)
         ' An empty TimeText or a conversion error means the timestamp could not be read, so the
         ' entry is not shown.
         If Err.Number <> 0 Or TimeText = "" Then Err.Clear() : Exit Function
@@ -87,7 +86,7 @@ Partial Public Module mdlLogs
                 ' The period ends one second before the next entry starts. For example, a next
                 ' entry at 10:15:00 shows To as 10:14:59. This step is skipped when both entries
                 ' share a timestamp, because otherwise To would fall before From.
-                If DateFix.CDate_US(CStr(EventTime)) <> NextEventTime Then
+                If EventTime <> NextEventTime Then
                     ' 1 / 24 / 60 / 60 is one second as a fraction of an OLE Automation day, which
                     ' is 1/86400.
                     NextEventTime = DateTime.FromOADate(NextEventTime.ToOADate() - 1 / 24 / 60 / 60) ' back up one second
