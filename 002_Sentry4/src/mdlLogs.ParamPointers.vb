@@ -608,7 +608,7 @@ Partial Public Module mdlLogs
                 End If
             End If
             'check for start of file
-            If Not foundP And rp < (reclParm + 371) Then foundP = True
+            If Not foundP And rr < (reclParm + 371) Then foundP = True
 
         Loop Until foundP
 
