@@ -269,6 +269,7 @@ Partial Public Module mdlLogs
             TMP = MMLogsReader.ExtractText(Filename, Cnt + 2, 32)
           Else
             TMP = ExtractText(Filename, Cnt + 2, 12)
+            VB.FileSystem.FileOpen(OpenTest, Filename, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
           End If
           If TMP = "" Then
             VB.FileSystem.FileClose(OpenTest)
