@@ -1758,9 +1758,17 @@ Partial Public Module mdlLogs
         Err.Clear()
         ' The old log becomes the .bak before the merged .tlg takes the .log name.
         Rename(logFilename, Left(logFilename, Len(logFilename) - 3) & "bak")
-        Err.Clear()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Exit Function
+        End If
         Rename(logCTFilename, logFilename)
-        Err.Clear()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Rename(Left(logFilename, Len(logFilename) - 3) & "bak", logFilename)
+            Err.Clear()
+            Exit Function
+        End If
         AppendToLOG = True
     End Function
 
