@@ -507,6 +507,12 @@ Partial Public Module mdlLogs
         Kill(RPTFName)
         Err.Clear()
         Rename(TLGName, RPTFName)
+        If Err.Number <> 0 Then
+            Err.Clear()
+
+            Exit Function
+
+        End If
         Err.Clear()
 
         CreateRPTFile = True
