@@ -146,6 +146,8 @@ Partial Public Module mdlLogs
                     Err.Clear()
                     FileClose(ptrTmp2)
                     Err.Clear()
+                    FileClose(ptrDB)
+                    Err.Clear()
                     Exit Function
             End Select
             rtn = ExtractText2(ptrDB, dbrow, dbL)
