@@ -575,7 +575,12 @@ Partial Public Module mdlLogs
             Exit Function
         End If
         Kill(curFilename)
-        Err.Clear()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Kill(newFile)
+            Err.Clear()
+            Exit Function
+        End If
         Rename(newFile, curFilename)
         CloseFile()
         ' The reload uses the path captured at entry.
