@@ -179,6 +179,8 @@ Partial Public Module mdlLogs
                     Err.Clear()
                     FileClose(LOGFILEID)
                     Err.Clear()
+                    FileClose(LOGFILEIDTMP)
+                    Err.Clear()
                     Kill(LOGFILENAME)
                     Err.Clear()
                     Return False
@@ -679,11 +681,16 @@ Partial Public Module mdlLogs
         'move the original file to backup
         Kill(Left(sDt, Len(sDt) - 3) & "bak")
         Err.Clear()
-        ' Any older .bak is deleted first so the rename can succeed. From here on, failures delete
+        ' Any older .bak is deleted first so the rename can succeed. Once the rename succeeds, failures delete
         ' the partial output at the original name and rename the .bak back, since sDt and
         ' curFilename name the same file.
         Rename(sDt, Left(sDt, Len(sDt) - 3) & "bak")
-        Err.Clear()
+        If Err.Number Then
+            Err.Clear()
+            Kill(LOGFILENAME)
+            Err.Clear()
+            Return False
+        End If
 
         ' The length of the trimmed .tlg, needed to copy its tail in one read.
         LogFileLen = FileLen(LOGFILENAME)
