@@ -75,6 +75,7 @@ Partial Public Module mdlLogs
             ' Layout is suspended while dozens of labels and check boxes change, so the form does
             ' not relayout after each assignment.
             T.SuspendLayout()
+            Try
 
             'Set Time Stamp Labels as appropriate
             T.lblFrom.Text = LI.TimeStamp.ToString("MM/dd/yyyy (HH:mm:ss)")
@@ -1124,6 +1125,9 @@ Partial Public Module mdlLogs
 
             ' True means every label and check box was written for this set.
             Return True
+            Finally
+                T.ResumeLayout()
+            End Try
 
         End Function
 
