@@ -83,7 +83,7 @@ Partial Public Module mdlLogs
             ClearData()
 
             'ok... at this point the first event is first and the last event is just that and I have the rollover status flag 
-            Do Until FirstEventIdx = LastEventIdx OrElse FirstEventIdx < 0
+            Do Until FirstEventIdx = LastEventIdx OrElse FirstEventIdx < 0 OrElse LastEventIdx >= 2048
                 ThisLogFileItem_Event = New LogFileItem_Event
 
                 ' Each record is 32 bytes in a 2048-slot ring starting at &H10000, so the ring
