@@ -99,7 +99,7 @@ Partial Public Module mdlLogs
                 End If
             Else
                 ' OK, may be Circular Data.
-                If LiveRecord > 0 Then
+                If LiveRecord >= 0 Then
                     StartRecord = 0
                 End If
                 ' Otherwise, It's just a value of 0.
@@ -734,7 +734,7 @@ Partial Public Module mdlLogs
                 End If
             Else
                 ' OK, May be Circular Data.
-                If LiveRecord > 0 Then
+                If LiveRecord >= 0 Then
                     StartRecord = 0
                 End If
                 ' Otherwise, It's just a value of 0.
@@ -909,7 +909,7 @@ Partial Public Module mdlLogs
                 End If
             Else
                 ' OK, May be Circular Data.
-                If LiveRecord > 0 Then
+                If LiveRecord >= 0 Then
                     StartRecord = 0
                 End If
                 ' Otherwise, It's just a value of 0.
