@@ -102,7 +102,7 @@ Partial Public Module mdlLogs
                     ReadIndex = 0
                 End If
             Else
-                If WriteIndex > 0 Then
+                If WriteIndex >= 0 Then
                     ReadIndex = 0
                 End If
             End If
