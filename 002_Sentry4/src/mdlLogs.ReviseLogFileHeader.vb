@@ -118,7 +118,9 @@ Partial Public Module mdlLogs
             st = Chr(170) & "U"
             Print(TempPt, st)
             If Err.Number <> 0 Then Call Err.Clear() : FileClose(TempPt) : Call Err.Clear() : FileClose(Pt) : Call Err.Clear() : Exit Function
-            ' Copies 30 bytes from the current read position into output bytes 41 to 70.
+            ' Copies old bytes 41 to 70 into output bytes 41 to 70.
+            Seek(Pt, 41)
+            If Err.Number <> 0 Then Call Err.Clear() : FileClose(TempPt) : Call Err.Clear() : FileClose(Pt) : Call Err.Clear() : Exit Function
             For I = 41 To 70
                 FileGet(Pt, Data)
                 If Err.Number <> 0 Then Call Err.Clear() : FileClose(TempPt) : Call Err.Clear() : FileClose(Pt) : Call Err.Clear() : Exit Function
@@ -250,8 +252,9 @@ Partial Public Module mdlLogs
         Call Err.Clear()
         ' The old log is deleted first because Rename fails when the target name already exists.
         Kill(My.Application.Info.DirectoryPath & "\log\" & bralalixFormat(SN, "00000") & ".log")
-        Call Err.Clear()
+        If Err.Number <> 0 Then Call Err.Clear() : Exit Function
         Rename(TempLog, My.Application.Info.DirectoryPath & "\log\" & bralalixFormat(SN, "00000") & ".log")
+        If Err.Number <> 0 Then Call Err.Clear() : Exit Function
         ReviseLogFileHeader = True
     End Function
 #End Region
