@@ -517,7 +517,7 @@ Partial Public Module mdlLogs
         Day = Asc(RawTimeStamp.Substring(1, 1)).ToString
 
         'Extract year
-        Year = "20" & Asc(RawTimeStamp.Substring(2, 1)).ToString
+        Year = "20" & Asc(RawTimeStamp.Substring(2, 1)).ToString("00")
 
         'Extract hour
         Hour = Asc(RawTimeStamp.Substring(3, 1)).ToString
