@@ -24,9 +24,9 @@ Partial Public Module mdlLogs
         ' GetPrevEventPtr returning -1 means no previous record could be located, and the function
         ' returns False.
         Dim PrevLogEventPtr As Integer
-        ' This holds the current event's start time as text after the date conversion. It is used
+        ' This holds the current event's start time as a date after the conversion. It is used
         ' for both the From label and the end-time comparison.
-        Dim x As String
+        Dim x As Date
         Dim NextLogEventString As String
         ' GetNextEventPtr returning -1 means no next record could be located, and the function
         ' returns False.
@@ -52,9 +52,8 @@ Partial Public Module mdlLogs
 
         '---- get the current log event date/time 
         TSDate = ExtractTimeStamp(Left(LogEventString, 7))
-        ' The converted date lands in a String because Option Strict is off. x is read again for
-        ' the From label and converted back to a date for the same-time comparison with the next
-        ' event.
+        ' The converted date is kept as a Date. x is read again for the From label and for the
+        ' same-time comparison with the next event.
         x = MM_N400.DateFix.CDate_US(TSDate)
         ' Either a failed conversion or an empty timestamp aborts. Nothing on the form has been
         ' changed yet.
@@ -93,6 +92,18 @@ Partial Public Module mdlLogs
         ' then returns this event's own pointer. An unreadable next record aborts before the form
         ' is touched.
         If (NextLogEventString = "") = True Then Exit Function
+
+        ' When this is not the last event, the next event's start is converted here, so a failed
+        ' conversion aborts before the form is touched. TSDate is reused for the next event's
+        ' start, and the current start is kept only in x from this point on.
+        If (FPtr = NextLogEventPtr) = False Then
+            TSDate = ExtractTimeStamp(Left(NextLogEventString, 7))
+            TSDate_DT = MM_N400.DateFix.CDate_US(TSDate)
+            If ((Err.Number <> 0) Or (TSDate = "")) = True Then
+                Err.Clear()
+                Exit Function
+            End If
+        End If
 
         '********************************************************************
         '*  Set up the form for the next page load
@@ -144,20 +155,10 @@ Partial Public Module mdlLogs
                 ' keeps its button state between calls.
                 .cmdNext.Enabled = True
                 .cmdNext.BackColor = My.Resources.FgDarkColor
-                ' TSDate is reused here for the next event's start. The current start is kept only
-                ' in x from this point on.
-                TSDate = ExtractTimeStamp(Left(NextLogEventString, 7))
-                TSDate_DT = MM_N400.DateFix.CDate_US(TSDate)
-                ' By this point AlarmPtr, AlarmDataString, FileToUse, the back and next buttons
-                ' and the From label already show the new event. An exit here returns False, while
-                ' the To label and all the check boxes still hold what the previous call put
-                ' there.
-                If ((Err.Number <> 0) Or (TSDate = "")) = True Then
-                    Err.Clear()
-                    Exit Function
-                End If
+                ' TSDate_DT already holds the next event's start, converted before the form was
+                ' touched.
                 ' check and see if both times are the same...
-                If (MM_N400.DateFix.CDate_US(x) = TSDate_DT) = False Then
+                If (x = TSDate_DT) = False Then
                     ' no, end the current event one second before the next event starts...
                     TSDate_DT = System.DateTime.FromOADate(TSDate_DT.ToOADate - 1.0 / (24.0 * 60 * 60))
                 End If
