@@ -1164,7 +1164,7 @@ Module mdlParameters
         Dim R As Single
         R = V
         With frmParamEdit
-            If R < 0.01 Then
+            If R < 0.01F Then
                 .txtTimePerStroke.Text = "Disabled"
             Else
                 .txtTimePerStroke.Text = bralalixFormat(R, TimePerStrokeFormat(UType, UMode))

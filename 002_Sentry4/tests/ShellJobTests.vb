@@ -194,16 +194,17 @@ Public Class ShellJobTests
                                                                      ' What the user sees: an editor that takes input, with the defaults.
                                                                      shown.Add(editor.Enabled & " " & editor.txtInjRate.Text)
                                                                      editor.txtInjRate.Text = "2.50"
+                                                                     editor.txtTimePerStroke.Text = "0.01" ' the shortest time per stroke
                                                                      editor.cmdSave.PerformClick()
                                                                      editor.cmdClear.PerformClick()
                                                                      shown.Add(editor.txtInjRate.Text)
                                                                      editor.cmdOpen.PerformClick()
-                                                                     shown.Add(editor.txtInjRate.Text)
+                                                                     shown.Add(editor.txtInjRate.Text & " " & editor.txtTimePerStroke.Text)
                                                                      editor.txtInjRate.Text = "999"
                                                                      editor.cmdSave.PerformClick()
                                                                      editor.cmdClose.PerformClick()
                                                                  End Sub)
-            Assert.Equal({"True 1.00", "1.00", "2.50"}, shown)
+            Assert.Equal({"True 1.00", "1.00", "2.50 0.01"}, shown)
             Assert.Equal("2.50", File.ReadAllLines(prm)(2))
             Assert.Equal({"Value is outside the valid range!"}, messages)
         Finally
