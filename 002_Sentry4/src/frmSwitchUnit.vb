@@ -167,7 +167,7 @@ Friend Class frmSwitchUnit
 			Pwd = ReadMM(&H10S, NewID, 6)
 			i = i + 1
 		Loop Until i > 5 Or Len(Pwd) = 6
-		If i > 5 Or Len(Pwd) <> 6 Then
+		If Len(Pwd) <> 6 Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
 			SetComStat(cstatPoll) ' run background polls
@@ -192,7 +192,7 @@ Friend Class frmSwitchUnit
 			Pwd = ReadMM(&H20S, NewID, 16)
 			i = i + 1
 		Loop Until i > 5 Or Len(Pwd) = 16
-		If i > 5 Or Len(Pwd) <> 16 Then
+		If Len(Pwd) <> 16 Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
 			SetComStat(cstatPoll) ' run background polls
@@ -210,7 +210,7 @@ Friend Class frmSwitchUnit
 			Pwd = ReadMM(&H30S, NewID, 9)
 			i = i + 1
 		Loop Until i > 5 Or Len(Pwd) = 9
-		If i > 5 Or Len(Pwd) <> 9 Then
+		If Len(Pwd) <> 9 Then
 			MsgBox("Could not retrieve data from selected Controller/Unit!")
 			MsgBox("Will reconnect with original Controller/Unit.")
 			SetComStat(cstatPoll) ' run background polls
