@@ -317,7 +317,7 @@ Partial Module mdlComm
 
         ' Reply layout: 4 header bytes, then Count data bytes, then one BCC. The data therefore
         ' starts at position 5.
-        If ((ErrCnt < 5) And (Len(RespData) = (Count + 5)) AndAlso (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
+        If ((Len(RespData) = (Count + 5)) AndAlso (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
             ReadRAM = Mid(RespData, 5, Count)
         End If
 
@@ -362,7 +362,7 @@ Partial Module mdlComm
                 ErrCnt = ErrCnt + 1
             Loop While Not (MsgData <> "" And MsgData <> ErrCode) And ErrCnt < 5
 
-            If ((ErrCnt < 5) And (Len(MsgData) = (Count + 5)) _
+            If ((Len(MsgData) = (Count + 5)) _
                     AndAlso (BCCcomp(Left(MsgData, Len(MsgData) - 1)) = Asc(Right(MsgData, 1)))) Then
                 ReadMM = Mid(MsgData, 5, Count)
             End If
@@ -382,7 +382,7 @@ Partial Module mdlComm
 
             Loop While Not (MsgData <> "" And MsgData <> ErrCode) And ErrCnt < 250
 
-            If ((ErrCnt < 250) And (Len(MsgData) = 336)) Then
+            If ((Len(MsgData) = 336)) Then
                 For i = 1 To 16
                     ' Chunk i starts at (i-1)*21+1. For i = 3, the header is bytes 43–46, the data
                     ' 47–62 and the BCC 63.
@@ -448,7 +448,7 @@ Partial Module mdlComm
 
         Loop While Not (RespData <> "" And RespData <> ErrCode) And ErrCnt < 5
 
-        If ((ErrCnt < 5) And (Len(RespData) = 5) AndAlso (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
+        If ((Len(RespData) = 5) AndAlso (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1)))) Then
             WriteMM = True
         End If
 
@@ -628,7 +628,7 @@ err_port:
             ErrCnt = ErrCnt + 1
 
         Loop While Not (RespData <> "" And RespData <> ErrCode) And ErrCnt <> 3
-        If (ErrCnt < 3) Then
+        If (RespData <> "" And RespData <> ErrCode) Then
 
             If ((Len(RespData) = 3)) Then
                 If (BCCcomp(Left(RespData, Len(RespData) - 1)) = Asc(Right(RespData, 1))) Then
