@@ -408,9 +408,17 @@ Partial Public Module mdlLogs
         Kill(Left(logFilename, Len(logFilename) - 3) & "bak")
         Err.Clear()
         Rename(logFilename, Left(logFilename, Len(logFilename) - 3) & "bak")
-        Err.Clear()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Exit Function
+        End If
         Rename(logCTFilename, logFilename)
-        Err.Clear()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Rename(Left(logFilename, Len(logFilename) - 3) & "bak", logFilename)
+            Err.Clear()
+            Exit Function
+        End If
 
         AppendToN200Log = True
 

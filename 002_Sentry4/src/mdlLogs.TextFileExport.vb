@@ -708,7 +708,10 @@ Partial Public Module mdlLogs
 
         ' The finished .tlg takes the report's name.
         Rename(TLGFName, TXTFName)
-        Err.Clear()
+        If Err.Number <> 0 Then
+            Err.Clear()
+            Exit Function
+        End If
 
         CreateTXTFile = True
 
