@@ -30,7 +30,6 @@ Partial Module mdlComm
         Dim outarray() As Byte
 
         stopWatch1 = Stopwatch.StartNew 'replaces VB Timer function which doesn't work for > 24 hrs
-        Dim helpme As Object = Nothing
         outstr = "ATA" & Chr(13)
         ' ReDim gives Len(outstr)+1 elements, but only the first Len(outstr) bytes are written to
         ' the port, so the extra element is never sent.
@@ -38,9 +37,6 @@ Partial Module mdlComm
         For i = 1 To Len(outstr)
             outarray(i - 1) = CByte(Asc(Mid(outstr, i, 1)))
         Next
-
-        helpme = New Byte(outarray.Length - 1) {}
-        Array.Copy(outarray, helpme, outarray.Length)
 
         ' Cleared before the ATA is sent so that text left from an earlier exchange cannot satisfy
         ' the "connect" test below.
