@@ -64,12 +64,9 @@ Friend Class frmAddUnit
             txtUnitID.Text = ""
             txtUnitName.Text = ""
 
-            ' A connection holds at most eight units, so OK stays off once the list is full.
-            If frmAddConnection.lvUnits.Items.Count >= 8 Then
-                cmdOK.Enabled = False
-            Else
-                cmdOK.Enabled = False
-            End If
+            ' Both fields are empty again, so OK stays off until the text rules enable it. They
+            ' also keep it off once the connection holds eight units.
+            cmdOK.Enabled = False
 
         ElseIf CallingDisplay = 1 And DisplayFunction = 2 Then 'Edit Mode
             For I = 1 To frmAddConnection.lvUnits.Items.Count
