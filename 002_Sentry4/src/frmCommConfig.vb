@@ -231,7 +231,8 @@ Partial Friend Class frmCommConfig
                 Exit Sub
             End If
             ' Int(Val()) truncates, so "3.7", which passes IsNumeric, is tested and stored as port
-            ' 3.
+            ' 3. A value too large for a Short is skipped by Resume Next and leaves -1, which the
+            ' range check refuses.
             PortNum = -1
             PortNum = Int(Val((txtPropCOMPort.Text)))
             If PortNum < 0 Or PortNum > 255 Then
@@ -285,6 +286,7 @@ Partial Friend Class frmCommConfig
                 txtModemCOMPort.Focus()
                 Exit Sub
             End If
+            ' -1 is left when the value is too large for a Short.
             PortNum = -1
             PortNum = Int(Val((txtModemCOMPort.Text)))
             If PortNum < 0 Or PortNum > 255 Then

@@ -232,7 +232,8 @@ Partial Module mdlComm
                             End If
                         End If
                         ' A return of 0 or less ends the loop. Otherwise another task runs on the
-                        ' same connection without redialing.
+                        ' same connection without redialing. An error in the lookup is skipped by
+                        ' Resume Next and leaves -1, which also ends it.
                         I = -1
                         I = ModemMonTaskReady(Port, Temp) - 1
                         If I < 0 Then UseModem = True
