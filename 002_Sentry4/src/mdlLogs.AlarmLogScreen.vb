@@ -26,7 +26,7 @@ Partial Public Module mdlLogs
         Dim PrevLogEventPtr As Integer
         ' This holds the current event's start time as a date after the conversion. It is used
         ' for both the From label and the end-time comparison.
-        Dim x As Date
+        Dim EventStart As Date
         Dim NextLogEventString As String
         ' GetNextEventPtr returning -1 means no next record could be located, and the function
         ' returns False.
@@ -52,9 +52,9 @@ Partial Public Module mdlLogs
 
         '---- get the current log event date/time 
         TSDate = ExtractTimeStamp(Left(LogEventString, 7))
-        ' The converted date is kept as a Date. x is read again for the From label and for the
-        ' same-time comparison with the next event.
-        x = MM_N400.DateFix.CDate_US(TSDate)
+        ' The converted date is kept as a Date. EventStart is read again for the From label and
+        ' for the same-time comparison with the next event.
+        EventStart = MM_N400.DateFix.CDate_US(TSDate)
         ' Either a failed conversion or an empty timestamp aborts. Nothing on the form has been
         ' changed yet.
         If ((Err.Number <> 0) Or (TSDate = "")) = True Then
@@ -95,7 +95,7 @@ Partial Public Module mdlLogs
 
         ' When this is not the last event, the next event's start is converted here, so a failed
         ' conversion aborts before the form is touched. TSDate is reused for the next event's
-        ' start, and the current start is kept only in x from this point on.
+        ' start, and the current start is kept only in EventStart from this point on.
         If (FPtr = NextLogEventPtr) = False Then
             TSDate = ExtractTimeStamp(Left(NextLogEventString, 7))
             TSDate_DT = MM_N400.DateFix.CDate_US(TSDate)
@@ -136,7 +136,7 @@ Partial Public Module mdlLogs
             End If
             ' From is always the current event's own timestamp. Only the To label depends on
             ' whether a next event exists.
-            .lblFrom.Text = bralalixFormat(x, "MM/dd/yyyy (HH:mm:ss)")
+            .lblFrom.Text = bralalixFormat(EventStart, "MM/dd/yyyy (HH:mm:ss)")
 
             '-- Check to see if this is the last event in the log file.
             '   if no, calc the end time for the current event based on the start time of the next event in the log file.
@@ -158,7 +158,7 @@ Partial Public Module mdlLogs
                 ' TSDate_DT already holds the next event's start, converted before the form was
                 ' touched.
                 ' check and see if both times are the same...
-                If (x = TSDate_DT) = False Then
+                If (EventStart = TSDate_DT) = False Then
                     ' no, end the current event one second before the next event starts...
                     TSDate_DT = System.DateTime.FromOADate(TSDate_DT.ToOADate - 1.0 / (24.0 * 60 * 60))
                 End If
