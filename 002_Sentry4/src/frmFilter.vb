@@ -170,7 +170,7 @@ Friend Class frmFilter
 	End Sub
 	
 	Private Sub frmFilter_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim art As Short
+        Dim FileUnitMode As Short
 
 		'Set defaults
         If (curDisplayFlags And 4) Then
@@ -192,9 +192,9 @@ Friend Class frmFilter
         End If
 		
 		'Update DOU/LOU text
-		art = ExtractUnitMode(curFilename, curFileType)
+		FileUnitMode = ExtractUnitMode(curFilename, curFileType)
         ' Unit modes 1 and 2 are labelled DOU. Every other mode is labelled LOU.
-        If art = 1 Or art = 2 Then
+        If FileUnitMode = 1 Or FileUnitMode = 2 Then
             ckDOUs.Text = "DOU Entries"
         Else
             ckDOUs.Text = "LOU Entries"

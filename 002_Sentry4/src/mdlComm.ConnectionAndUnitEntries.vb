@@ -605,7 +605,7 @@ Partial Module mdlComm
             ShowErrorMessage(lErrNum, sErrDesc)
             Exit Function
         End If
-        Dim tsi As Short = u
+        Dim IntervalType As Short = u
         FileGet(iFileNum, u, ich + 1)
         If Err.Number <> 0 Then
             lErrNum = Err.Number
@@ -616,7 +616,7 @@ Partial Module mdlComm
             ShowErrorMessage(lErrNum, sErrDesc)
             Exit Function
         End If
-        Dim sii As Short = u
+        Dim IntervalCount As Short = u
 
         FileClose(iFileNum)
         If Err.Number <> 0 Then
@@ -626,17 +626,17 @@ Partial Module mdlComm
 
         ' Type bytes outside 0 to 4 keep this text.
         Dim outstr As String = "Not Done!"
-        Select Case tsi
+        Select Case IntervalType
             Case 0  '  "N/A"
                 outstr = "n/a"
             Case 1  '  hours
-                outstr = bralalixFormat(sii, "0") & " Hour(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Hour(s)"
             Case 2  '  days
-                outstr = bralalixFormat(sii, "0") & " Day(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Day(s)"
             Case 3  '  weeks
-                outstr = bralalixFormat(sii, "0") & " Week(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Week(s)"
             Case 4  '  months
-                outstr = bralalixFormat(sii, "0") & " Month(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Month(s)"
         End Select
         GetUnitPollIntervalText = outstr
 
@@ -792,7 +792,7 @@ Partial Module mdlComm
             ShowErrorMessage(lErrNum, sErrDesc)
             Exit Function
         End If
-        Dim tsi As Short = u
+        Dim IntervalType As Short = u
         FileGet(iFileNum, u, ich + 1)
         If Err.Number <> 0 Then
             lErrNum = Err.Number
@@ -803,7 +803,7 @@ Partial Module mdlComm
             ShowErrorMessage(lErrNum, sErrDesc)
             Exit Function
         End If
-        Dim sii As Short = u
+        Dim IntervalCount As Short = u
 
         FileClose(iFileNum)
         If Err.Number <> 0 Then
@@ -812,17 +812,17 @@ Partial Module mdlComm
         End If
 
         Dim outstr As String = "Not Done!"
-        Select Case tsi
+        Select Case IntervalType
             Case 0  '  "N/A"
                 outstr = "n/a"
             Case 1  '  hours
-                outstr = bralalixFormat(sii, "0") & " Hour(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Hour(s)"
             Case 2  '  days
-                outstr = bralalixFormat(sii, "0") & " Day(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Day(s)"
             Case 3  '  weeks
-                outstr = bralalixFormat(sii, "0") & " Week(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Week(s)"
             Case 4  '  months
-                outstr = bralalixFormat(sii, "0") & " Month(s)"
+                outstr = bralalixFormat(IntervalCount, "0") & " Month(s)"
         End Select
         GetUnitDownloadIntervalText = outstr
 
