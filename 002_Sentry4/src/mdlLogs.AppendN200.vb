@@ -404,21 +404,7 @@ Partial Public Module mdlLogs
             Exit Function
         End If
 
-        ' The old log becomes the .bak before the merged .tlg takes the .log name.
-        Kill(Left(logFilename, Len(logFilename) - 3) & "bak")
-        Err.Clear()
-        Rename(logFilename, Left(logFilename, Len(logFilename) - 3) & "bak")
-        If Err.Number <> 0 Then
-            Err.Clear()
-            Exit Function
-        End If
-        Rename(logCTFilename, logFilename)
-        If Err.Number <> 0 Then
-            Err.Clear()
-            Rename(Left(logFilename, Len(logFilename) - 3) & "bak", logFilename)
-            Err.Clear()
-            Exit Function
-        End If
+        If Not ReplaceLogWithMerged(logFilename, logCTFilename) Then Exit Function
 
         AppendToN200Log = True
 

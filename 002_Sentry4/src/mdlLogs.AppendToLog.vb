@@ -1752,11 +1752,18 @@ Partial Public Module mdlLogs
             Err.Clear()
             Exit Function
         End If
+        If Not ReplaceLogWithMerged(logFilename, logCTFilename) Then Exit Function
+        AppendToLOG = True
+    End Function
+
+    ' The old log becomes the .bak before the merged .tlg takes the .log name. False when either
+    ' rename fails; the log is then put back under its own name.
+    Private Function ReplaceLogWithMerged(ByVal logFilename As String, ByVal logCTFilename As String) As Boolean
+        On Error Resume Next
         ' Rename cannot replace an existing file, so the previous .bak is deleted first. The error
         ' raised when there is no .bak is cleared.
         Kill(Left(logFilename, Len(logFilename) - 3) & "bak")
         Err.Clear()
-        ' The old log becomes the .bak before the merged .tlg takes the .log name.
         Rename(logFilename, Left(logFilename, Len(logFilename) - 3) & "bak")
         If Err.Number <> 0 Then
             Err.Clear()
@@ -1769,7 +1776,7 @@ Partial Public Module mdlLogs
             Err.Clear()
             Exit Function
         End If
-        AppendToLOG = True
+        Return True
     End Function
 
     ' The clean-up AppendToLOG runs inline on a failure: closes the three files and deletes the
