@@ -671,13 +671,12 @@ Partial Friend Class frmMain
                 Exit Sub
         End Select
 
+        MC.Close()
         If ReadResult <> clsMMCable.YZMM_ReadWriteResults.SUCCESS Then
             MessageBox.Show("Error downloading the memory module.", "MM Error", MessageBoxButtons.OK)
-            MC.Close()
             TaskIsRunning = False
             Exit Sub
         End If
-        MC.Close()
 
         ' The downloaded file is opened straight away as type 0.
         Call LoadFile(MMFilepath, 0)
