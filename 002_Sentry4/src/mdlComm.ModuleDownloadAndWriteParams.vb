@@ -262,7 +262,6 @@ Partial Module mdlComm
                 End If
             End If
             'UPDATE PROGRESS BAR BELOW
-            LTotalBytesReceived += 256
             frmDownloadPrg.prgDownload.Value = ReadAddress + 255
         Next ReadAddress
 
