@@ -2,7 +2,6 @@ Imports System.IO
 Imports MM_N400
 Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
-	Private ReadOnly iBufFlagsLock As New Object
 	
     ''' <summary>
     ''' Every toolbar button routes here and is dispatched on its Name. A button renamed in the
@@ -374,7 +373,7 @@ Partial Friend Class frmMain
         ' Bits are ORed into the flags so an earlier &H1 from PinChanged is kept. &H2 is set only
         ' when RingInBuffer reports true.
         If RingInBuffer() Then
-            SyncLock iBufFlagsLock
+            SyncLock IBufFlagsLock
                 SetIBufFlags(GetIBufFlags() Or &H2)
             End SyncLock
         End If
@@ -383,7 +382,7 @@ Partial Friend Class frmMain
 
     Private Sub commPort_PinChanged(ByVal sender As Object, ByVal e As System.IO.Ports.SerialPinChangedEventArgs) Handles commPort.PinChanged
 
-        SyncLock iBufFlagsLock
+        SyncLock IBufFlagsLock
             Call SetIBufFlags(GetIBufFlags() Or &H1)
         End SyncLock
 

@@ -463,7 +463,9 @@ getpass:
 
         If MonPortType = 1 Then
             If (ibufFlagStat And 3) Then
-                ibufFlagStat = ibufFlagStat And 252
+                SyncLock IBufFlagsLock
+                    ibufFlagStat = ibufFlagStat And 252
+                End SyncLock
                 ProcessIncomingAlarm()
                 MonCounter = 75 ''always a call out...
             End If
@@ -491,7 +493,9 @@ getpass:
         If MonPortType = 1 Then ''call in for alarms
             'call in alarms
             If (ibufFlagStat And 3) Then
-                ibufFlagStat = ibufFlagStat And 252
+                SyncLock IBufFlagsLock
+                    ibufFlagStat = ibufFlagStat And 252
+                End SyncLock
                 ProcessIncomingAlarm()
             End If
         Else  ''serial connection

@@ -100,6 +100,9 @@ Partial Module mdlComm
     Public Const ibufErrDCB As Integer = &H40   'windows setup error
 
     Private ibufFlagStat As Integer     'communication port event status from OnCommApp
+    ' Held while ibufFlagStat is read and written back: the serial port's events set its bits on
+    ' worker threads while the monitor clears them.
+    Friend ReadOnly IBufFlagsLock As New Object
     Public Const ibufFlgRingEvt As Integer = &H1    'ring event status flag
     Public Const ibufFlgRingTxt As Integer = &H2    'ringing indication token
 
