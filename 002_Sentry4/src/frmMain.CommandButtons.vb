@@ -168,9 +168,6 @@ Partial Friend Class frmMain
             Exit Sub
         End If
 
-        'Check for Default Password
-        If Trim(GetSysPassword()) = "yzYZyz" Then controllerPassword = ""
-
         'Check for passwords matching if controllerPassword contains something
         'and does not equal the user entered password
         If Trim(controllerPassword) <> "" And Trim(controllerPassword) <> Trim(GetSysPassword()) Then

@@ -174,9 +174,7 @@ Friend Class frmSwitchUnit
 			Me.Close()
 			Exit Sub
 		End If
-		If Trim(GetSysPassword()) = "yzYZyz" Then Pwd = ""
-		' A blank password from the unit passes, and so does any password when the system password
-		' is the fixed value above.
+		' A blank password from the unit passes.
 		If Trim(Pwd) <> "" And Trim(GetSysPassword()) <> Trim(Pwd) Then
 			MsgBox("Unable to Switch - Passwords do not match.")
 			MsgBox("Will reconnect with original Controller/Unit.")

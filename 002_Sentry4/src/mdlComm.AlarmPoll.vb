@@ -59,10 +59,6 @@ Partial Module mdlComm
         If Retries >= 5 And Len(Tmp5) <> 6 Then
             Exit Function
         End If
-        'Changing system password to "yzYZyz" disables system password
-        If Trim(GetSysPassword()) = "yzYZyz" Then
-            Tmp5 = ""
-        End If
         ' A blank module password also counts as a match. Both sides are trimmed before comparing.
         If Trim(Tmp5) <> "" And Trim(Tmp5) <> Trim(GetSysPassword()) Then
             AlarmPoll = Chr(5)

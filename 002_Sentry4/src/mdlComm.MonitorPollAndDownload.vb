@@ -39,10 +39,6 @@ getpass:
         Loop While Len(buf) <> 6 And retry < 5
         If retry >= 5 And Len(buf) <> 6 Then Exit Function
 
-        If Trim(GetSysPassword()) = "yzYZyz" Then
-            buf = ""
-        End If
-
         ''check password
         If Trim(buf) <> "" And _
            Trim(buf) <> Trim(GetSysPassword()) Then
@@ -252,10 +248,6 @@ getpass:
             retry += 1
         Loop While Len(buf) <> 6 And retry < 5
         If retry >= 5 And Len(buf) <> 6 Then Exit Function
-
-        If Trim(GetSysPassword()) = "yzYZyz" Then
-            buf = ""
-        End If
 
 
         ''check password

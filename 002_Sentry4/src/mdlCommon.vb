@@ -7,7 +7,6 @@ Module mdlCommon
     Public PrintFontSize As Single = 0
     Public Const DefaultMode As Byte = 1
     Public Const DefaultProcess As Byte = 1
-    Public Const BackDoorPassword As String = "yzYZyz"
     Public Const DefaultPassword As String = "      "
 
     Public Sub ShowErrorMessage(ByRef Number As Integer, ByRef Message As String)

@@ -29,11 +29,11 @@ Public Class ControllerJobTests
     Public Sub New()
         Directory.CreateDirectory(Work)
         StandIn("--make-images", Ram, MM, "1234").WaitForExit()
-        For Each name As String In {"Comm.cfg", "Mon.cfg"}
+        OnUi(Sub() MainForm().mnuViewCommunications_Click(Nothing, EventArgs.Empty))
+        For Each name As String In {"Comm.cfg", "Mon.cfg", "Sentry_Utility.cfg"}
             Dim f As String = Path.Combine(ProgramFolder, name)
             If File.Exists(f) Then Saved(f) = File.ReadAllBytes(f)
         Next
-        OnUi(Sub() MainForm().mnuViewCommunications_Click(Nothing, EventArgs.Empty))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -89,6 +89,9 @@ Public Class ControllerJobTests
         Against(Sub()
                     Assert.Equal({"Error - Passwords do not match.  Connection refused!"}, Connect())
                     Assert.Equal("No Connection", MainForm().lblSysStatus.Text)
+                    ' No system password lets a unit with another password through.
+                    ChangeSysPassword("yzYZyz")
+                    Assert.Equal({"Error - Passwords do not match.  Connection refused!"}, Connect())
                 End Sub)
 
         ' Nothing listens on the port: the connection error once the polls have failed, no hang.
@@ -113,7 +116,9 @@ Public Class ControllerJobTests
 
     <Fact>
     Public Sub SwitchMovesTheLinkToTheConnectionsOtherUnit()
+        Patch(MM, &H10, Text.Encoding.ASCII.GetBytes("SECRET").Select(Function(b) CInt(b)).ToArray())
         Against(Sub()
+                    ChangeSysPassword("SECRET")
                     Assert.Empty(Connect())
                     Dim main As frmMain = MainForm()
                     NextPoll()                             ' Switch is enabled from the first poll on
@@ -125,6 +130,19 @@ Public Class ControllerJobTests
                     switch.lvUnits.Items(0).Selected = True
                     Raise(switch.lvUnits, "OnClick", EventArgs.Empty)
                     Assert.Empty(Answering(Sub() switch.cmdOK.PerformClick()))
+                    NextPoll()
+                    Assert.Equal({"Unit Two", "2", "Running", "False"}, {main.lblUnitName.Text, CStr(GetDeviceID()), main.lblSysStatus.Text, CStr(main.CommandPopup)})
+
+                    ' With another system password the switch back is refused and unit 2 stays.
+                    ChangeSysPassword("yzYZyz")
+                    main.cmdSwitch.PerformClick()
+                    switch = Program.frmSwitchUnit
+                    Raise(switch.lvUnits, "OnEnter", EventArgs.Empty)
+                    switch.lvUnits.Items(0).Focused = True
+                    switch.lvUnits.Items(0).Selected = True
+                    Raise(switch.lvUnits, "OnClick", EventArgs.Empty)
+                    Assert.Equal({"Unable to Switch - Passwords do not match.", "Will reconnect with original Controller/Unit."},
+                                 Answering(Sub() switch.cmdOK.PerformClick()))
                     NextPoll()
                     Assert.Equal({"Unit Two", "2", "Running", "False"}, {main.lblUnitName.Text, CStr(GetDeviceID()), main.lblSysStatus.Text, CStr(main.CommandPopup)})
                 End Sub)
