@@ -122,27 +122,14 @@ Public Class ControllerJobTests
                     Assert.Empty(Connect())
                     Dim main As frmMain = MainForm()
                     NextPoll()                             ' Switch is enabled from the first poll on
-                    main.cmdSwitch.PerformClick()
-                    Dim switch As frmSwitchUnit = Program.frmSwitchUnit
-                    ' A click on the unit: the list is entered before the item has the focus.
-                    Raise(switch.lvUnits, "OnEnter", EventArgs.Empty)
-                    switch.lvUnits.Items(0).Focused = True
-                    switch.lvUnits.Items(0).Selected = True
-                    Raise(switch.lvUnits, "OnClick", EventArgs.Empty)
-                    Assert.Empty(Answering(Sub() switch.cmdOK.PerformClick()))
+                    Assert.Empty(SwitchToTheListedUnit())
                     NextPoll()
                     Assert.Equal({"Unit Two", "2", "Running", "False"}, {main.lblUnitName.Text, CStr(GetDeviceID()), main.lblSysStatus.Text, CStr(main.CommandPopup)})
 
                     ' With another system password the switch back is refused and unit 2 stays.
                     ChangeSysPassword("yzYZyz")
-                    main.cmdSwitch.PerformClick()
-                    switch = Program.frmSwitchUnit
-                    Raise(switch.lvUnits, "OnEnter", EventArgs.Empty)
-                    switch.lvUnits.Items(0).Focused = True
-                    switch.lvUnits.Items(0).Selected = True
-                    Raise(switch.lvUnits, "OnClick", EventArgs.Empty)
                     Assert.Equal({"Unable to Switch - Passwords do not match.", "Will reconnect with original Controller/Unit."},
-                                 Answering(Sub() switch.cmdOK.PerformClick()))
+                                 SwitchToTheListedUnit())
                     NextPoll()
                     Assert.Equal({"Unit Two", "2", "Running", "False"}, {main.lblUnitName.Text, CStr(GetDeviceID()), main.lblSysStatus.Text, CStr(main.CommandPopup)})
                 End Sub)
@@ -415,6 +402,18 @@ Public Class ControllerJobTests
                              pick.treeUnits.SelectedNode = pick.treeUnits.Nodes.Find("001-001", True)(0)
                              pick.cmdConnect.PerformClick()
                          End Sub)
+    End Function
+
+    ' Switch, picking the one other unit in Switch Controller/Unit, then OK; returns the messages shown.
+    Private Shared Function SwitchToTheListedUnit() As List(Of String)
+        MainForm().cmdSwitch.PerformClick()
+        Dim switch As frmSwitchUnit = Program.frmSwitchUnit
+        ' A click on the unit: the list is entered before the item has the focus.
+        Raise(switch.lvUnits, "OnEnter", EventArgs.Empty)
+        switch.lvUnits.Items(0).Focused = True
+        switch.lvUnits.Items(0).Selected = True
+        Raise(switch.lvUnits, "OnClick", EventArgs.Empty)
+        Return Answering(Sub() switch.cmdOK.PerformClick())
     End Function
 
     ' The link as Connect sets it up for a Tcp/Ip connection.
