@@ -513,6 +513,8 @@ Friend Class frmPoll
                     updnDate.Value = 2        ' Set the Day value
                     Interval(Index) = updnInterval.Value
             End Select
+            ' A count bar already at 2 raises no ValueChanged, so the clamped count is shown here.
+            updnValue_Change(Index, updnValue, updnInterval)
             If Loaded Then
                 txtInterval(Index).Focus()
             End If

@@ -58,7 +58,7 @@ Public Class ControllerJobTests
                  Assert.Equal("Link A edited", Trim(GetConnectionName(1)))
                  Assert.Equal("127.000.000.001:" & unitPort.ToString("00000"), Trim(GetConnectionTCPIPString(1)))
                  Assert.Equal({2S, 1S, 2S}, {GetUnitCount(1), GetUnitID(1, 1), GetUnitID(1, 2)})
-                 Assert.Equal({1S, 2S}, {GetUnitPollIntervalType(1, 1), GetUnitPollIntervalIncrement(1, 1)})
+                 Assert.Equal({4S, 6S}, {GetUnitPollIntervalType(1, 1), GetUnitPollIntervalIncrement(1, 1)})
              End Sub)
         Assert.Equal({Changed, Changed, Changed, Changed}, said)
     End Sub
@@ -437,7 +437,8 @@ Public Class ControllerJobTests
     End Sub
 
     ' On the open Communications Setup: network link on (Apply); connections "Link A" (units 1
-    ' and 2) and "Link B" added; A renamed by Edit; B removed; unit 1's poll set to every 2 hours.
+    ' and 2) and "Link B" added; A renamed by Edit; B removed; unit 1's poll set to every 7 hours,
+    ' then to months, which holds the count at 6.
     Private Shared Function SetUp(ByVal cfg As frmCommConfig, ByVal port As Integer) As List(Of String)
         Dim said As New List(Of String)
         cfg.ckPropTCPIPEnabled.CheckState = CheckState.Checked     ' as a click sets it (Checked raises no CheckStateChanged on Mono)
@@ -461,7 +462,11 @@ Public Class ControllerJobTests
                                     Dim poll As frmPoll = TryCast(f, frmPoll)
                                     If poll Is Nothing Then Exit Sub
                                     Scroll(poll._updnInterval_1, 1)      ' Hour(s)
-                                    Scroll(poll._updnValue_1, 3)         ' one more: 2
+                                    For i As Integer = 1 To 6
+                                        Scroll(poll._updnValue_1, 3)     ' six more: 7
+                                    Next
+                                    Scroll(poll._updnInterval_1, 4)      ' Month(s): at most 6
+                                    Assert.Equal("6", poll._txtValue_1.Text)
                                     poll.cmdApply.PerformClick()
                                 End Sub))
         Return said
