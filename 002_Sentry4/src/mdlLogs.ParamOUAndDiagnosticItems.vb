@@ -1090,37 +1090,37 @@ Partial Public Module mdlLogs
             End Get
         End Property
 
-        ReadOnly Property IR_Flow_60s() As UInt16
+        ReadOnly Property IR_Flow_60s() As UInt32
             Get
                 Return GetResult_32bU(22)
             End Get
         End Property
 
-        ReadOnly Property IR_Flow_15min() As UInt16
+        ReadOnly Property IR_Flow_15min() As UInt32
             Get
                 Return GetResult_32bU(26)
             End Get
         End Property
 
-        ReadOnly Property IR_Flow_1hr() As UInt16
+        ReadOnly Property IR_Flow_1hr() As UInt32
             Get
                 Return GetResult_32bU(30)
             End Get
         End Property
 
-        ReadOnly Property IR_Time_60s() As UInt16
+        ReadOnly Property IR_Time_60s() As UInt32
             Get
                 Return GetResult_32bU(34)
             End Get
         End Property
 
-        ReadOnly Property IR_Time_15min() As UInt16
+        ReadOnly Property IR_Time_15min() As UInt32
             Get
                 Return GetResult_32bU(38)
             End Get
         End Property
 
-        ReadOnly Property IR_Time_1hr() As UInt16
+        ReadOnly Property IR_Time_1hr() As UInt32
             Get
                 Return GetResult_32bU(42)
             End Get

@@ -173,7 +173,7 @@ Friend Module HistoryFiles
     ''' An N400 gas module image (&amp;H80000 bytes): header (serial LE, firmware 1.1.0.2, password,
     ''' model Z7400, gas, contract hour 6, location), two parameter blocks, three event records
     ''' (power up and start; pump capacity low alarm on; off), 48 hourly OU records over two days
-    ''' and two diagnostic records.
+    ''' and two diagnostic records, their injection rates above 16 bits.
     ''' </summary>
     Friend Function N400Mod(ByVal sn As Integer, ByVal password As String, ByVal location As String, ByVal first As Date) As Byte()
         Dim mm(&H80000 - 1) As Byte
@@ -221,6 +221,7 @@ Friend Module HistoryFiles
             Array.Copy(N400Time(first.AddHours(d * 12 + 2)), 0, mm, o, 6)
             PutLE16(mm, o + 8, 500 + d * 100)
             PutLE16(mm, o + 14, 75)
+            PutLE32(mm, o + 22, 70000) : PutLE32(mm, o + 34, 70000)     ' injection rates of 700.00
         Next
         PutLE16(mm, &H1E1A, 2)
         Return mm
