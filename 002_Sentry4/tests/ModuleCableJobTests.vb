@@ -152,6 +152,11 @@ Public Class ModuleCableJobTests
                                     cfg.cbContractHour.Text, CStr(cfg.cbOUInterval.SelectedIndex)})
                 End Sub)
         Assert.Equal({"True", "31002", "Cable unit", "6", "1"}, texts)
+
+        ' Again, the module pulled out once the overwrite is confirmed: the failed download is
+        ' shown, and the earlier .mod is not opened in its place.
+        Assert.Equal({"The file '31002.mod' will be overwritten." & vbCr & vbCr & "Continue?", "Error downloading the memory module."},
+                     Dialogs(Sub() MainForm().USBDownloadMM300ToolStripMenuItem.PerformClick(), Sub(f, text) If text.StartsWith("The file") Then File.Delete(image)))
     End Sub
 
     <Fact>
