@@ -156,7 +156,7 @@ Public Class ModuleCableJobTests
         ' Again, the module pulled out once the overwrite is confirmed: the failed download is
         ' shown, and the earlier .mod is not opened in its place.
         Assert.Equal({"The file '31002.mod' will be overwritten." & vbCr & vbCr & "Continue?", "Error downloading the memory module."},
-                     Dialogs(Sub() MainForm().USBDownloadMM300ToolStripMenuItem.PerformClick(), Sub(f, text) If text.StartsWith("The file") Then File.Delete(image)))
+                     Download(Sub(f, text) If text.StartsWith("The file") Then File.Delete(image)))
     End Sub
 
     <Fact>
@@ -322,8 +322,8 @@ Public Class ModuleCableJobTests
                End Sub
     End Function
 
-    Private Function Download() As String()
-        Return Dialogs(Sub() MainForm().USBDownloadMM300ToolStripMenuItem.PerformClick()).ToArray()
+    Private Function Download(Optional ByVal answer As Action(Of Form, String) = Nothing) As String()
+        Return Dialogs(Sub() MainForm().USBDownloadMM300ToolStripMenuItem.PerformClick(), answer).ToArray()
     End Function
 
     Private Function Clear() As String()
